@@ -1,0 +1,54 @@
+Partial Class MainForm
+	Inherits System.Windows.Forms.Form
+
+	Friend WithEvents Label1 As System.Windows.Forms.Label
+	Friend WithEvents Label2 As System.Windows.Forms.Label
+	Friend WithEvents Combo1 As System.Windows.Forms.ComboBox
+	Friend WithEvents Label3 As System.Windows.Forms.Label
+	Friend WithEvents Label4 As System.Windows.Forms.Label
+	Friend WithEvents Label5 As System.Windows.Forms.Label
+	Friend WithEvents Label6 As System.Windows.Forms.Label
+	Friend WithEvents Label7 As System.Windows.Forms.Label
+	Friend WithEvents Label8 As System.Windows.Forms.Label
+	Friend WithEvents Label9 As System.Windows.Forms.Label
+	Friend WithEvents Label17 As System.Windows.Forms.Label
+	Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
+	Friend WithEvents Label25 As System.Windows.Forms.Label
+	Friend WithEvents Label24 As System.Windows.Forms.Label
+	Friend WithEvents Label23 As System.Windows.Forms.Label
+	Friend WithEvents Label22 As System.Windows.Forms.Label
+	Friend WithEvents Label21 As System.Windows.Forms.Label
+	Friend WithEvents Label20 As System.Windows.Forms.Label
+	Friend WithEvents Label19 As System.Windows.Forms.Label
+	Friend WithEvents Label18 As System.Windows.Forms.Label
+	Friend WithEvents GroupBox2 As System.Windows.Forms.GroupBox
+	Friend WithEvents Label26 As System.Windows.Forms.Label
+	Friend WithEvents PictureBox1 As System.Windows.Forms.PictureBox
+	Friend WithEvents Grid2 As System.Windows.Forms.DataGridView
+	Friend WithEvents Grid1 As System.Windows.Forms.DataGridView
+	Friend WithEvents Label34 As System.Windows.Forms.Label
+	Friend WithEvents lblPredictedBJP As System.Windows.Forms.Label
+	Friend WithEvents lblEstimatedFlow As System.Windows.Forms.Label
+	Friend WithEvents lblLoadRequired As System.Windows.Forms.Label
+	Friend WithEvents lblNumStages As System.Windows.Forms.Label
+	Friend WithEvents Label33 As System.Windows.Forms.Label
+	Friend WithEvents Label32 As System.Windows.Forms.Label
+	Friend WithEvents Label31 As System.Windows.Forms.Label
+	Friend WithEvents chkDACylinders As System.Windows.Forms.CheckBox
+	Friend WithEvents chkAutoUpdate As System.Windows.Forms.CheckBox
+	Friend WithEvents lblBadZs As System.Windows.Forms.Label
+	Friend WithEvents HighVelocityLabel As System.Windows.Forms.Label
+	Friend WithEvents Label30 As System.Windows.Forms.Label
+	Friend WithEvents Combo4 As System.Windows.Forms.ComboBox
+	Friend WithEvents Label29 As System.Windows.Forms.Label
+	Friend WithEvents Combo2 As System.Windows.Forms.ComboBox
+	Friend WithEvents Label28 As System.Windows.Forms.Label
+	Friend WithEvents Label27 As System.Windows.Forms.Label
+	Friend WithEvents Combo3 As System.Windows.Forms.ComboBox
+	Friend WithEvents ToolTip1 As System.Windows.Forms.ToolTip
+	Friend WithEvents LoadFD As System.Windows.Forms.OpenFileDialog
+	Friend WithEvents SaveFD As System.Windows.Forms.SaveFileDialog
+	Friend WithEvents MenuStrip As System.Windows.Forms.MenuStrip
+	Friend WithEvents mnuFile As System.Windows.Forms.ToolStripMenuItem
+	Friend WithEvents mnuLoad As System.Windows.Forms.ToolStripMenuItem
+End Class

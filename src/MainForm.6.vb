@@ -1,0 +1,668 @@
+Imports System.IO
+
+Partial Public Class MainForm
+    Inherits System.Windows.Forms.Form
+
+    ''' <summary>
+    ''' Loads a binary file.
+    ''' </summary>
+    Private Sub LoadBinaryFile()
+        Dim NORLETECMsgBox1 As New NORLETEC_Message_Box.NORLETECMsgBox
+
+        Try
+
+
+            Dim View As String
+
+            ' Each read depends on the length of every read before it, so this order must match
+            ' the writer field for field. The first Int32 is the configuration number, and it is
+            ' applied before any unit value is shown. Unlike the text format, every field is
+            ' required. A short file raises an end-of-stream error and ends in the Catch below.
+            Using mingo As New System.IO.BinaryReader(File.Open(ExportUtils.ProjectName, FileMode.Open, FileAccess.Read))
+
+
+                'Reads the version number from the first Integer in the file.
+                _configVersion = mingo.ReadInt32()
+
+                'Set CONFIG number to match current config.
+                SetMetricUnits(_configVersion)
+
+                'Loads combo1 selection 
+                View = mingo.ReadInt32()
+                ' View holds the integer as text and is converted back on assignment. An index
+                ' outside the combo's items throws and is handled by the Catch.
+                Combo1.SelectedIndex = View
+
+                ' Only index 2 selects mode 2; every other index selects mode 1.
+                If Combo1.SelectedIndex = 2 Then
+                    ExportUtils.ActingMode = 2
+                Else
+                    ExportUtils.ActingMode = 1
+                End If
+
+
+                'Loads unit convert box values.
+                UnitConvert1.DisplayValue = NormalizeDecimalSeparator(mingo.ReadString())
+                UnitConvert2.DisplayValue = NormalizeDecimalSeparator(mingo.ReadString())
+                UnitConvert3.DisplayValue = NormalizeDecimalSeparator(mingo.ReadString())
+                UnitConvert4.DisplayValue = NormalizeDecimalSeparator(mingo.ReadString())
+                UnitConvert5.DisplayValue = NormalizeDecimalSeparator(mingo.ReadString())
+                UnitConvert6.DisplayValue = NormalizeDecimalSeparator(mingo.ReadString())
+
+                Combo3.SelectedIndex = mingo.ReadInt32()
+
+
+                'Select read results, show in labels only if CFM is good
+                View = NormalizeDecimalSeparator(mingo.ReadString())
+                ' The string is read even in mode 2, where the label shows "0", so every later
+                ' read stays at its right position in the stream. The same holds for the three
+                ' labels below.
+                If ExportUtils.ActingMode = 1 Then
+                    Label22.Text = View
+                Else
+                    Label22.Text = "0"
+                End If
+
+                View = NormalizeDecimalSeparator(mingo.ReadString())
+                If ExportUtils.ActingMode = 1 Then
+                    Label23.Text = View
+                Else
+                    Label23.Text = "0"
+                End If
+
+                View = NormalizeDecimalSeparator(mingo.ReadString())
+                If ExportUtils.ActingMode = 1 Then
+                    Label24.Text = View
+                Else
+                    Label24.Text = "0"
+                End If
+
+                View = NormalizeDecimalSeparator(mingo.ReadString())
+                If ExportUtils.ActingMode = 1 Then
+                    Label25.Text = View
+                Else
+                    Label25.Text = "0"
+                End If
+
+
+                'Combos and Labels
+                Combo2.Text = NormalizeDecimalSeparator(mingo.ReadString())
+                Combo4.Text = NormalizeDecimalSeparator(mingo.ReadString())
+
+
+                'Load table grids
+                lblNumStages.Text = NormalizeDecimalSeparator(mingo.ReadString())																			'Version 7 Edit
+                lblLoadRequired.Text = NormalizeDecimalSeparator(mingo.ReadString())																		'Version 7 Edit
+                lblPredictedBJP.Text = NormalizeDecimalSeparator(mingo.ReadString())																		'Version 7 Edit
+
+                ' The stage count comes from the file itself. Every stage uses nine Singles: eight
+                ' for Grid1 columns 0 to 7 and one for Grid2 column 0. Three stages consume 27
+                ' Singles (108 bytes). A count of zero reads no rows, and text that is not a whole
+                ' number makes CInt throw into the Catch.
+                For Table_Index As Integer = 1 To CInt(lblNumStages.Text)
+                    For inloop As Integer = 0 To 7
+                        View = CStr(mingo.ReadSingle())
+                        Grid1(Table_Index, inloop).Value = CSng(View)
+                    Next
+
+                    View = CStr(mingo.ReadSingle())
+                    Grid2(Table_Index, 0).Value = CSng(View)
+                Next
+
+
+                'Motor capacity
+                ExportUtils.ExitPressure = CSng(mingo.ReadSingle())																	'Version 7 Edit
+                ExportUtils.ExitTemperature = CSng(mingo.ReadSingle())																	'Version 7 Edit
+                ExportUtils.OutletArea = CSng(mingo.ReadSingle())																	'Version 7 Edit
+                ExportUtils.OutletDiameter = CSng(mingo.ReadSingle())																	'Version 7 Edit
+                ExportUtils.InletArea = CSng(mingo.ReadSingle())																	'Version 7 Edit
+                ExportUtils.InletDiameter = CSng(mingo.ReadSingle())																	'Version 7 Edit
+
+                'Throttle Valve Settings
+                For Index As Integer = 0 To 31																										'version 7 
+                    ' Exactly 32 spring rates, indices 0 to 31, four bytes each.
+                    ExportUtils.SpringRates(Index) = CSng(mingo.ReadSingle())																	'version 7 
+                Next
+
+
+                'Temperature Limit Warnings
+                For Index As Integer = 1 To 21																										'version 7 
+                    ' Exactly 21 coefficients, indices 1 to 21, read as eight-byte Doubles. Index
+                    ' 0 is never filled from the file.
+                    ExportUtils.CoefficientList(Index) = CDbl(mingo.ReadDouble())																	'version 7 
+                Next
+
+
+                'Configuration																															'version 8 
+                UnitConvert7.ActualText = NormalizeDecimalSeparator(mingo.ReadString())
+
+
+                'Values stored in the files.
+                With ExportUtils.CurrentSet
+
+                    '====================================================================================================
+                    .PointA.X = CSng(mingo.ReadSingle())																	'version 7 
+                    .PointA.Y = CSng(mingo.ReadSingle())																	'version 7 
+
+                    .PointB.X = CSng(mingo.ReadSingle())																	'version 7 
+                    .PointB.Y = CSng(mingo.ReadSingle())																	'version 7 
+
+                    .PointC.X = CSng(mingo.ReadSingle())																	'version 7 
+                    .PointC.Y = CSng(mingo.ReadSingle())																	'version 7 
+
+                    .PointD.X = CSng(mingo.ReadSingle())																	'version 7 
+                    .PointD.Y = CSng(mingo.ReadSingle())																	'version 7 
+                    '====================================================================================================
+
+                    '====================================================================================================
+                    For i As Integer = 1 To 6
+                        ' The six entries are read as segment X, segment Y, width and height, 24
+                        ' Singles in all. With the eight point coordinates above and the rating
+                        ' below, the geometry block is 33 Singles.
+                        .Segments(i).X = CSng(mingo.ReadSingle())																	'version 7 
+                        .Segments(i).Y = CSng(mingo.ReadSingle())																	'version 7 
+                        .Widths(i) = CSng(mingo.ReadSingle())																							'version 7 
+                        .Heights(i) = CSng(mingo.ReadSingle())																							'version 7 
+                    Next
+                    .Rating = CSng(mingo.ReadSingle())
+                    '====================================================================================================
+                End With
+
+                'Automatic Update.
+                chkAutoUpdate.Checked = CBool(mingo.ReadBoolean())																							'version 7
+
+                'Dead air cylinders
+                chkDACylinders.Checked = CBool(mingo.ReadBoolean())																							'version 7
+
+            End Using
+
+        Catch ex As Exception
+            ' ResetForm clears whatever was filled in before the failure. The error is not passed
+            ' on, so the caller still runs its post-load steps on the reset form.
+            Dim NORLETECMsgBox As New NORLETEC_Message_Box.NORLETECMsgBox
+            NORLETECMsgBox.Display(ResourceStrings.GetString("sLoadingError"), MsgBoxStyle.OkOnly, ResourceStrings.GetString("sMsgBoxTitle"), "", ResourceStrings.GetString("sOk"), "", Nothing, Nothing)
+
+            Call ResetForm(False)
+        End Try
+
+    End Sub
+
+    ''' <summary>
+    ''' Loads a binary file. Hooks into the load button.
+    ''' </summary>
+    Private Sub OnLoadSizingFileClicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuLoad.Click
+
+        'Create new NORLETEC Message Box
+        Dim NORLETECMsgBox2 As New NORLETEC_Message_Box.NORLETECMsgBox
+
+        'Set load file to sizing filter
+        LoadFD.Filter = "Mini Sizing files (*.arsf)|*.arsf;"
+
+        'Show load dialog
+        LoadFD.FileName = ""
+        Dim Ret As DialogResult = LoadFD.ShowDialog
+
+
+        'Within if/then that's called only if user selects a file to load
+        If Ret = Windows.Forms.DialogResult.OK Then
+
+            'Clear data in case button is clicked before current CFM run is saved -- not a proper close
+            ResetForm(False)
+
+
+            'Read in selected file name--full path and just file name
+            ExportUtils.ProjectName = LoadFD.FileName						   '<------entire file path saved here
+            _savedFilePath = LoadFD.FileName														   '<------entire file path saved here
+            _pendingFileName = System.IO.Path.GetFileName(LoadFD.FileName)							   '<------pretty name saved here
+
+
+            'Remove extension from title
+            _pendingFileName = _pendingFileName.Remove(_pendingFileName.LastIndexOf("."), 5)
+
+            'Change Window Title to saved file name
+            Text = _baseTitle & "  " & ShortenPath(_savedFilePath, 50)
+
+            '**** Set this to true so that it's known that this window is being created from a load ****
+            _isInitializing = True
+
+            'Load file
+            LoadBinaryFile()
+
+            '**** Set this to let program know this create is finished ****
+            _isInitializing = False
+
+            ''CoolProp setup
+            If ExportUtils.ActingMode = 2 Then
+                GasCalculator.RunMixtureCalculation()
+            End If
+
+
+            ' UpdateResults runs between these lines. The text read from the file is put back
+            ' afterwards, so the loaded choice is what remains in Combo4.
+            Dim savedCombo4Text As String = Combo4.Text
+
+
+            UpdateResults()
+            Combo4.Text = savedCombo4Text
+
+
+            'set up throttle valve controls and prepare them for data entry
+            RecalculateStages()
+
+
+            'Return focus to selections area
+            Combo1.Focus()
+            UnitConvert2.Focus()
+
+            'End of dialog if statement
+        End If
+    End Sub
+
+
+    ''' <summary>
+    ''' A method that fires when 'Legacy' is clicked in the menu.
+    ''' </summary>
+    ''' <param name="sender">The object raising the event.</param>
+    ''' <param name="e">The event arguments.</param>
+    Private Sub OnLoadLegacyFileClicked(ByVal sender As Object, ByVal e As EventArgs) Handles mnuOpenLegacy.Click
+
+
+        'Create a new message box.
+        Dim NORLETECMsgBox2 As New NORLETEC_Message_Box.NORLETECMsgBox
+
+
+        'Filter to only allow *.rsf files.  
+        LoadFD.Filter = "Legacy sizing files (*.rsf)|*.rsf"
+        LoadFD.FilterIndex = 2
+
+        'Show the file dialog and wait for a response
+        LoadFD.FileName = ""
+        Dim r As DialogResult = LoadFD.ShowDialog
+
+        'If OK is clicked, then read in the file
+        If r = Windows.Forms.DialogResult.OK Then
+            'clear in case someone clicks new while a save is already opened
+            ResetForm(False)
+
+            ' Set the path
+            ExportUtils.ProjectName = LoadFD.FileName
+
+            ' Set the path and pretty names.
+            _savedFilePath = LoadFD.FileName
+            _pendingFileName = System.IO.Path.GetFileName(LoadFD.FileName)
+
+            ' Remove the extention
+            _pendingFileName = _pendingFileName.Remove(_pendingFileName.LastIndexOf("."), 4)
+
+            ' Change the window title
+            Text = _baseTitle & "  " & ShortenPath(_savedFilePath, 50)
+
+
+            ' Set the flag saying the form is being loaded from a file.
+            _isInitializing = True
+
+            ' Read in data only in the format of the legacy file format.
+            LoadTextFile()
+
+            ' Set the configuration number.
+            SetMetricUnits(_configVersion)
+
+
+            ' Clear the flag once loading is finished.
+            _isInitializing = False
+
+            ' Setup the CoolProp.
+            If ExportUtils.ActingMode = 2 Then
+                GasCalculator.RunMixtureCalculation()
+            End If
+
+            Dim s1 As String = Combo4.Text
+
+            Combo4.Text = s1
+
+
+            ' Setup throttle valve controls
+            RecalculateStages()
+
+
+            ' Asks if you want to save your work so when you hit ok on the next page, nothing is lost.
+            If NORLETECMsgBox2.Display(ResourceStrings.GetString("sLoadWarning"), MsgBoxStyle.YesNo, ResourceStrings.GetString("sMsgBoxTitle"), ResourceStrings.GetString("sYes"), ResourceStrings.GetString("sNo"), "", Nothing, Nothing) = vbYes Then
+                ' Yes runs the same handler as the Save menu item, so the loaded project can be
+                ' stored at once.
+                mnuSave.PerformClick()
+            End If
+
+            Combo1.Focus()
+            UnitConvert2.Focus()
+        End If
+    End Sub
+
+
+    ''' <summary>
+    ''' Loads a text file
+    ''' </summary>
+    Private Sub LoadTextFile()
+
+        ' Setup a new box to say that you want to load something this old/with illegal values.
+        Dim NORLETECMsgBox1 As New NORLETEC_Message_Box.NORLETECMsgBox
+
+        Try
+
+            Dim View As String
+
+
+            ' One value per line, in the same order as the binary format. Everything after the
+            ' stage tables is optional. The Peek tests below let older, shorter files load section
+            ' by section.
+            Using mingo As New System.IO.StreamReader(File.Open(ExportUtils.ProjectName, FileMode.Open, FileAccess.Read))
+
+                'Loads combo1 selection
+                View = mingo.ReadLine
+                View = NormalizeDecimalSeparator(View)
+
+                ' TryParse writes into the property through VB's copy-back of a ByRef argument, so
+                ' SelectedIndex is set even when parsing fails, and a failed parse already leaves
+                ' 0. A number outside the combo's items throws into the Catch.
+                If Not Integer.TryParse(View, Combo1.SelectedIndex) Then
+                    Combo1.SelectedIndex = 0
+                End If
+
+                If Combo1.SelectedIndex = 2 Then
+                    ExportUtils.ActingMode = 2
+                Else
+                    ExportUtils.ActingMode = 1
+                End If
+
+                'Loads unit convert box values.
+                View = mingo.ReadLine
+                View = NormalizeDecimalSeparator(View)
+                ' Each of the six unit values is one line. Text that does not parse gives 0
+                ' instead of failing the load.
+                If Not Single.TryParse(View, UnitConvert1.DisplayValue) Then
+                    UnitConvert1.DisplayValue = 0
+                End If
+
+                View = mingo.ReadLine
+                View = NormalizeDecimalSeparator(View)
+                If Not Single.TryParse(View, UnitConvert2.DisplayValue) Then
+                    UnitConvert2.DisplayValue = 0
+                End If
+
+                View = mingo.ReadLine
+                View = NormalizeDecimalSeparator(View)
+                If Not Single.TryParse(View, UnitConvert3.DisplayValue) Then
+                    UnitConvert3.DisplayValue = 0
+                End If
+
+                View = mingo.ReadLine
+                View = NormalizeDecimalSeparator(View)
+                If Not Single.TryParse(View, UnitConvert4.DisplayValue) Then
+                    UnitConvert4.DisplayValue = 0
+                End If
+
+                View = mingo.ReadLine
+                View = NormalizeDecimalSeparator(View)
+                If Not Single.TryParse(View, UnitConvert5.DisplayValue) Then
+                    UnitConvert5.DisplayValue = 0
+                End If
+
+                View = mingo.ReadLine
+                View = NormalizeDecimalSeparator(View)
+                If Not Single.TryParse(View, UnitConvert6.DisplayValue) Then
+                    UnitConvert6.DisplayValue = 0
+                End If
+
+                ' Unlike the lines around it, this one has no fallback. Text that is not a whole
+                ' number throws into the Catch.
+                Combo3.SelectedIndex = NormalizeDecimalSeparator(mingo.ReadLine())
+
+                'Select read results, show in labels only if CFM is good
+                View = NormalizeDecimalSeparator(mingo.ReadLine())
+                ' The line is read in both modes so later lines stay matched to their fields.
+                If ExportUtils.ActingMode = 1 Then
+                    Label22.Text = View
+
+                Else
+                    Label22.Text = "0"
+                End If
+
+                View = NormalizeDecimalSeparator(mingo.ReadLine())
+                If ExportUtils.ActingMode = 1 Then
+                    Label23.Text = View
+
+                Else
+                    Label23.Text = "0"
+                End If
+
+                View = NormalizeDecimalSeparator(mingo.ReadLine())
+                If ExportUtils.ActingMode = 1 Then
+                    Label24.Text = View
+
+                Else
+                    Label24.Text = "0"
+                End If
+
+                View = NormalizeDecimalSeparator(mingo.ReadLine())
+                If ExportUtils.ActingMode = 1 Then
+                    Label25.Text = View
+
+                Else
+                    Label25.Text = "0"
+                End If
+
+                'Combos and Labels
+                Combo2.Text = NormalizeDecimalSeparator(mingo.ReadLine())
+                Combo4.Text = NormalizeDecimalSeparator(mingo.ReadLine())
+
+                'Load table grids
+                lblNumStages.Text = NormalizeDecimalSeparator(mingo.ReadLine())
+                lblLoadRequired.Text = NormalizeDecimalSeparator(mingo.ReadLine())
+                lblPredictedBJP.Text = NormalizeDecimalSeparator(mingo.ReadLine())
+
+                ' Nine lines per stage, as in the binary format. A stage count that is not a whole
+                ' number throws into the Catch.
+                For table_Index As Integer = 1 To CInt(lblNumStages.Text)
+                    For inloop As Integer = 0 To 7
+                        View = NormalizeDecimalSeparator(mingo.ReadLine())
+                        If Not Single.TryParse(View, Grid1(table_Index, inloop).Value) Then
+                            Grid1(table_Index, inloop).Value = 0
+                        End If
+
+                    Next
+
+                    View = NormalizeDecimalSeparator(mingo.ReadLine())
+                    If Not Single.TryParse(View, Grid2(table_Index, 0).Value) Then
+                        Grid2(table_Index, 0).Value = 0
+                    End If
+
+                Next
+
+                'First things first -- don't attempt to load these values if no additional lines of text to read
+                If mingo.Peek <> -1 Then
+
+                    'Motor capacity
+
+                    View = NormalizeDecimalSeparator(mingo.ReadLine())
+                    ' Reached only when lines remain after the stage tables. Otherwise the Else at
+                    ' the end of this block supplies defaults.
+                    If Not Single.TryParse(View, ExportUtils.ExitPressure) Then
+                        ExportUtils.ExitPressure = 0
+                    End If
+
+                    View = NormalizeDecimalSeparator(mingo.ReadLine())
+                    If Not Single.TryParse(View, ExportUtils.ExitTemperature) Then
+                        ExportUtils.ExitTemperature = 0
+                    End If
+
+                    View = NormalizeDecimalSeparator(mingo.ReadLine())
+                    If Not Single.TryParse(View, ExportUtils.OutletArea) Then
+                        ExportUtils.OutletArea = 0
+                    End If
+
+                    View = NormalizeDecimalSeparator(mingo.ReadLine())
+                    If Not Single.TryParse(View, ExportUtils.OutletDiameter) Then
+                        ExportUtils.OutletDiameter = 0
+                    End If
+
+                    View = NormalizeDecimalSeparator(mingo.ReadLine())
+                    If Not Single.TryParse(View, ExportUtils.InletArea) Then
+                        ExportUtils.InletArea = 0
+                    End If
+
+                    View = NormalizeDecimalSeparator(mingo.ReadLine())
+                    If Not Single.TryParse(View, ExportUtils.InletDiameter) Then
+                        ExportUtils.InletDiameter = 0
+                    End If
+
+                    'Throttle Valve Settings
+                    For Index As Integer = 0 To 31
+                        View = NormalizeDecimalSeparator(mingo.ReadLine())
+                        If Not Single.TryParse(View, ExportUtils.SpringRates(Index)) Then
+                            ExportUtils.SpringRates(Index) = 0
+                        End If
+                    Next
+
+                    ' Each further section is tested at its boundary. A file may end at any of
+                    ' them, and the fields after that point keep what ResetForm left, apart from
+                    ' the Else branches.
+                    If mingo.Peek <> -1 Then
+
+                        'Temperature Limit Warnings
+                        For Index As Integer = 1 To 21
+                            View = NormalizeDecimalSeparator(mingo.ReadLine())
+                            ' Indices 1 to 21, parsed as Double; index 0 is not read.
+                            If Not Double.TryParse(View, ExportUtils.CoefficientList(Index)) Then
+                                ExportUtils.CoefficientList(Index) = 0
+                            End If
+                        Next
+
+                        If mingo.Peek <> -1 Then
+                            'Configuration
+                            View = NormalizeDecimalSeparator(mingo.ReadLine())
+                            ' The configuration number comes this late in the text format, so the
+                            ' caller applies the units only after the whole file has been read.
+                            If Not Integer.TryParse(View, _configVersion) Then
+                                _configVersion = 0
+                            End If
+
+                            If mingo.Peek <> -1 Then
+                                UnitConvert7.ActualText = NormalizeDecimalSeparator(mingo.ReadLine())
+
+                                If mingo.Peek <> -1 Then
+                                    With ExportUtils.CurrentSet
+                                        View = NormalizeDecimalSeparator(mingo.ReadLine())
+                                        If Not Single.TryParse(View, .PointA.X) Then
+                                            .PointA.X = 0
+                                        End If
+                                        View = NormalizeDecimalSeparator(mingo.ReadLine())
+                                        If Not Single.TryParse(View, .PointA.Y) Then
+                                            .PointA.Y = 0
+                                        End If
+
+                                        View = NormalizeDecimalSeparator(mingo.ReadLine())
+                                        If Not Single.TryParse(View, .PointB.X) Then
+                                            .PointB.X = 0
+                                        End If
+
+                                        View = NormalizeDecimalSeparator(mingo.ReadLine())
+                                        If Not Single.TryParse(View, .PointB.Y) Then
+                                            .PointB.Y = 0
+                                        End If
+
+                                        View = NormalizeDecimalSeparator(mingo.ReadLine())
+                                        If Not Single.TryParse(View, .PointC.X) Then
+                                            .PointC.X = 0
+                                        End If
+
+                                        View = NormalizeDecimalSeparator(mingo.ReadLine())
+                                        If Not Single.TryParse(View, .PointC.Y) Then
+                                            .PointC.Y = 0
+                                        End If
+
+                                        View = NormalizeDecimalSeparator(mingo.ReadLine())
+                                        If Not Single.TryParse(View, .PointD.X) Then
+                                            .PointD.X = 0
+                                        End If
+
+                                        View = NormalizeDecimalSeparator(mingo.ReadLine())
+                                        If Not Single.TryParse(View, .PointD.Y) Then
+                                            .PointD.Y = 0
+                                        End If
+
+                                        For i As Integer = 1 To 6
+                                            View = NormalizeDecimalSeparator(mingo.ReadLine())
+                                            If Not Single.TryParse(View, .Segments(i).X) Then
+                                                .Segments(i).X = 0
+                                            End If
+
+                                            View = NormalizeDecimalSeparator(mingo.ReadLine())
+                                            If Not Single.TryParse(View, .Segments(i).Y) Then
+                                                .Segments(i).Y = 0
+                                            End If
+
+                                            View = NormalizeDecimalSeparator(mingo.ReadLine())
+                                            If Not Single.TryParse(View, .Widths(i)) Then
+                                                .Widths(i) = 0
+                                            End If
+
+                                            View = NormalizeDecimalSeparator(mingo.ReadLine())
+                                            If Not Single.TryParse(View, .Heights(i)) Then
+                                                .Heights(i) = 0
+                                            End If
+                                        Next
+
+                                        View = NormalizeDecimalSeparator(mingo.ReadLine())
+                                        If Not Single.TryParse(View, .Rating) Then
+                                            .Rating = 0
+                                        End If
+
+                                        ' Both check-box lines are read under one test. CBool
+                                        ' accepts "True", "False" or a number. Any other text
+                                        ' throws into the Catch, which resets the whole form.
+                                        If mingo.Peek <> -1 Then
+                                            'Automatic Update.
+                                            chkAutoUpdate.Checked = CBool(NormalizeDecimalSeparator(mingo.ReadLine()))
+                                            chkDACylinders.Checked = CBool(NormalizeDecimalSeparator(mingo.ReadLine()))
+                                        End If
+                                    End With
+                                End If
+                            End If
+                        Else
+                            ' A file that ends right after the coefficients is taken as
+                            ' configuration 1. A file that ends right after the spring rates sets
+                            ' no configuration, so the number keeps whatever value it had before.
+                            _configVersion = 1
+                        End If
+                    End If
+                Else
+                    ' A file that ends right after the stage tables gets these fixed values. Exit
+                    ' temperature and both diameters become 0.02; the other three values and all
+                    ' 32 spring rates become zero.
+                    ExportUtils.ExitPressure = 0
+                    ExportUtils.ExitTemperature = 0.02                                    'version 7.34
+                    ExportUtils.OutletArea = 0
+                    ExportUtils.OutletDiameter = 0.02                                    'version 7.34
+                    ExportUtils.InletArea = 0
+                    ExportUtils.InletDiameter = 0.02                                    'version 7.34
+
+                    For indexa As Integer = 0 To 31
+
+                        ExportUtils.SpringRates(indexa) = 0
+
+                    Next
+                End If
+            End Using
+
+        Catch ex As Exception
+
+            ' The error is shown and the form reset here, not passed on. The caller still sets the
+            ' units, runs its post-load steps and offers to save.
+            Dim NORLETECMsgBox As New NORLETEC_Message_Box.NORLETECMsgBox
+            Call NORLETECMsgBox.Display(ResourceStrings.GetString("sLoadingError"), MsgBoxStyle.OkOnly, ResourceStrings.GetString("sMsgBoxTitle"), "", ResourceStrings.GetString("sOk"), "", Nothing, Nothing)
+
+            Call ResetForm(False)
+
+        End Try
+    End Sub
+
+End Class

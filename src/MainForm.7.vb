@@ -1,0 +1,582 @@
+Imports System.IO
+Imports System.Threading
+
+Partial Public Class MainForm
+    Inherits Form
+
+    ''' <summary>
+    ''' Replaces dots if any are present. Commas are replaced only when there is no dot, so
+    ''' "1,234.5" keeps its comma.
+    ''' </summary>
+    Private Function NormalizeDecimalSeparator(ByVal sDecimalIn As String) As String
+
+        If InStr(sDecimalIn, ".") <> 0 Then
+            sDecimalIn = Replace(sDecimalIn, ".", Thread.CurrentThread.CurrentCulture.NumberFormat.NumberDecimalSeparator)
+            Return sDecimalIn
+        ElseIf InStr(sDecimalIn, ",") <> 0 Then
+            sDecimalIn = Replace(sDecimalIn, ",", Thread.CurrentThread.CurrentCulture.NumberFormat.NumberDecimalSeparator)
+            Return sDecimalIn
+        Else
+            Return sDecimalIn
+
+        End If
+    End Function
+
+    Private Sub OnResourcesButtonClick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnuCompRes.Click
+        ' Setting TopMost on and then off brings the open window to the front without leaving it
+        ' pinned above other windows.
+        If _compressorResourcesForm.Visible = True Then
+            _compressorResourcesForm.TopMost = True
+            _compressorResourcesForm.TopMost = False
+        Else
+            Dim frmTempCompRes As New Compressor_Resources.frmCompressorResourcesMain() 'Added 4/2/2015
+
+            ' Centers the new window over this form. For example, a width of 800 and a child of
+            ' 400 give an offset of 200.
+            frmTempCompRes.Location = New Point(Location.X + (Width - frmTempCompRes.Width) / 2, Location.Y + (Height - frmTempCompRes.Height) / 2)
+            _compressorResourcesForm = frmTempCompRes
+            _compressorResourcesForm.Show()
+        End If
+
+
+    End Sub
+
+    Private Sub OnInputValueChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles chkAutoUpdate.CheckedChanged
+        If Not _isInitializing Then Call Recalculate()
+    End Sub
+
+    Private Sub OnOutputValueChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles chkDACylinders.CheckedChanged
+        If Not _isInitializing Then Call Recalculate()
+    End Sub
+
+    Private Sub ResetForm(Optional ByVal bNoMsgs As Boolean = True)
+
+        Dim mbMsgBoxResult As NORLETEC_Message_Box.NORLETECMsgBox = New NORLETEC_Message_Box.NORLETECMsgBox
+
+        Dim bIsMetric As Boolean
+        Dim iTemp As Integer
+
+        If bNoMsgs Then
+            If Trim(UnitConvert1.DisplayValue) <> "" Then
+                ' A return of 2 is Cancel, which leaves the form untouched.
+                If mbMsgBoxResult.Display(_resources.GetString("sNew"), MsgBoxStyle.OkCancel, _resources.GetString("sMsgBoxTitle"), _resources.GetString("sOk"), _resources.GetString("sCancel"), "", Nothing, Nothing) = 2 Then Exit Sub
+            End If
+        End If
+
+        ' The unit choice is read before the reset so it can be restored at the end.
+        bIsMetric = mnuMetricUnits.Checked
+
+        ExportUtils.ProjectName = ""
+        _savedFilePath = ""
+        Text = _baseTitle
+
+        Label22.Text = ""
+        Label23.Text = ""
+        Label24.Text = ""
+        Label25.Text = ""
+
+        For iTemp = 0 To 31
+            ExportUtils.SpringRates(iTemp) = 0
+        Next iTemp
+
+        ' Change handlers check this flag, so the combo and value assignments below do not each
+        ' trigger a recalculation. It must be cleared again before the labels are reset.
+        _isInitializing = True
+
+        Combo1.SelectedIndex = 0
+
+        UnitConvert1.DisplayValue = 0
+        UnitConvert2.DisplayValue = 0
+        UnitConvert3.DisplayValue = 0
+        UnitConvert4.DisplayValue = 0
+        UnitConvert5.DisplayValue = 14.7F
+        UnitConvert6.DisplayValue = 0
+        UnitConvert7.DisplayValue = 0
+
+        ExportUtils.ExitPressure = 0
+        ExportUtils.ExitTemperature = 0.02F
+        ExportUtils.OutletArea = 0
+        ExportUtils.OutletDiameter = 0.02F
+        ExportUtils.InletArea = 0
+        ExportUtils.InletDiameter = 0.02F
+
+        Combo3.SelectedIndex = 3
+        Combo2.Text = "0"
+        Combo4.Text = "0"
+
+        _isInitializing = False
+
+        lblNumStages.Text = "0"
+        lblLoadRequired.Text = "0"
+        lblPredictedBJP.Text = "0"
+        lblEstimatedFlow.Text = "0"
+        lblBadFlowRate.Visible = False
+        lblBadZs.Visible = False
+
+        Grid1.EndEdit()
+
+        ' Clears columns 1 to 6 in both grids and copies column 1's visibility to them. Columns 5
+        ' and 6 are then hidden again.
+        For iTemp = 1 To 6
+            Dim iTempy As Integer = Grid1.Rows.Count - 1
+            Dim iTempx As Integer
+
+            For iTempx = 0 To iTempy
+                Grid1(iTemp, iTempx).Value = Nothing
+            Next iTempx
+            For iTempx = 0 To 3
+                Grid2(iTemp, iTempx).Value = Nothing
+            Next iTempx
+
+            Grid1.Columns(iTemp).Visible = Grid1.Columns(1).Visible
+            Grid2.Columns(iTemp).Visible = Grid1.Columns(1).Visible
+        Next iTemp
+
+        Grid1.Columns(5).Visible = False
+        Grid1.Columns(6).Visible = False
+        Grid2.Columns(5).Visible = False
+        Grid2.Columns(6).Visible = False
+        HighVelocityLabel.Visible = False
+
+        chkAutoUpdate.Checked = True
+        ApplicationHost.DialogSet.OptionsForm.optVol1.Checked = True
+
+        If bIsMetric Then
+            mnuMetricUnits.Checked = True
+            SetMetricUnits(2)
+        Else
+            mnuMetricUnits.Checked = False
+            SetMetricUnits(1)
+        End If
+
+        UnitConvert1.Focus()
+
+    End Sub
+
+    Private Sub CalculateSizing(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnueRCM.Click
+        Dim sTemp, sOutStr As String
+        Dim iTemp As Integer
+        Dim fTemp As Single
+        Dim i_a, i_b As Integer
+        Dim mbMsgBoxResult As NORLETEC_Message_Box.NORLETECMsgBox = New NORLETEC_Message_Box.NORLETECMsgBox
+        Dim BoreSize As Single
+
+        If ExportUtils.ExportEnabled Then
+            ' Any answer other than Yes cancels the export before units are switched.
+            If mbMsgBoxResult.Display(_resources.GetString("sConversionWarning"), MsgBoxStyle.YesNo, _resources.GetString("sMsgBoxTitle"), _resources.GetString("sYes"), _resources.GetString("sNo"), "", Nothing, Nothing) <> MsgBoxResult.Yes Then Exit Sub
+
+            '    Caution:  changing units or compressor size will clear
+            '    this screen and erase drawing
+
+            SetMetricUnits(1)
+
+            'SET ROD LOADS TO ZERO
+            For i_b = 1 To ExportUtils.StageTotal
+                Grid1(i_b, 0).Value = CInt(0)
+            Next i_b
+
+            ' BoreSize first holds the size entry for conversion and is then reused for the
+            ' predicted value.
+            If Single.TryParse(Combo4.Text, BoreSize) = False Then
+                BoreSize = 0
+            End If
+            Combo4.Text = ConvertUnit(BoreSize, "MM", "IN")
+            UnitConvert1.Focus()
+
+        End If
+
+        Randomize(DateAndTime.Timer)
+
+        If Single.TryParse(lblPredictedBJP.Text, BoreSize) = False Then
+            BoreSize = 0
+        End If
+
+        ' A predicted value of zero or less, including unparsable text, stops the export with an
+        ' error.
+        If BoreSize <= 0 Then
+            mbMsgBoxResult = New NORLETEC_Message_Box.NORLETECMsgBox
+            mbMsgBoxResult.Display(_resources.GetString("sError01"), MsgBoxStyle.OkOnly, _resources.GetString("sMsgBoxTitle"), "", _resources.GetString("sOk"), "", Nothing, Nothing)
+
+            Exit Sub
+
+        Else
+            '     BJP IS GREATER THAN ZERO, ACCEPT AS IS
+        End If
+
+
+        ' Both sides of Or are evaluated. When no project file exists, a fixed name in the temp
+        ' folder is used.
+        If File.Exists(ExportUtils.ProjectName) = False Or ExportUtils.ProjectName = "" Then
+            sOutStr = System.IO.Path.GetTempPath
+            If Microsoft.VisualBasic.Right(sOutStr, 1) <> "\" Then sOutStr = sOutStr & "\"
+            sOutStr = sOutStr & "$NORLETEC_TEMP$.fsf"
+        Else
+            sOutStr = ExportUtils.ProjectName
+        End If
+
+        '--------------------------------------------------------------------------
+        '--------------------------------------------------------------------------
+
+        With ExportUtils.CurrentSet
+
+            ' The band is a quarter of the suction value but never less than 25. For example, 200
+            ' gives 50 and 40 gives 25. The lower limit is not allowed below -10.
+            fTemp = System.Math.Max(25.0#, 0.25 * System.Math.Abs(CSng(UnitConvert1.DisplayValue)))
+            ' Each limit is filled only while it is zero or negative, so values set earlier are
+            ' not overwritten.
+            If .PointA.Minimum <= 0 Then .PointA.Minimum = System.Math.Max(-10, CSng(UnitConvert1.DisplayValue) - fTemp)
+            'SUCTION VALVE LOSS (MMHg or InHg)
+            If .PointA.Maximum <= 0 Then .PointA.Maximum = CSng(UnitConvert1.DisplayValue) + fTemp
+            'DISCHARGE VALVE LOSS (mmHg OR inHg)
+            'VALVE LOSS TOLERANCE
+
+            fTemp = System.Math.Min(100.0#, 0.25 * CSng(UnitConvert2.DisplayValue))
+            If .PointB.Minimum <= 0 Then .PointB.Minimum = CSng(UnitConvert2.DisplayValue) - fTemp
+            'MINIMUM DISCHARGE PRESSURE (PSI OR BAR)
+            If .PointB.Maximum <= 0 Then .PointB.Maximum = CSng(UnitConvert2.DisplayValue) + fTemp
+            'MAXIMUM DISCHARGE PRESSURE (PSI OR BAR)
+            'PRESSURE TOLERANCE
+
+            fTemp = CSng(Combo2.Text)
+            ' Integer division drops the fraction, so 1201 gives a minimum of 600.
+            If .PointC.Minimum <= 0 Then .PointC.Minimum = fTemp \ 2
+            'MINIMUM RPM
+            If .PointC.Maximum <= 0 Then .PointC.Maximum = fTemp
+            'MAXIMUM RPM
+            'RPM TOLERANCE
+
+            If .PointD.Minimum <= 0 Then .PointD.Minimum = 0.6F
+            'PISTON SPEED TOLERANCE (LOWER)
+
+            If .PointD.Maximum <= 0 Then .PointD.Maximum = 1
+            'PISTON SPEED TOLERANCE (UPPER)
+
+            fTemp = UnitConvert3.DisplayValue                           'STROKE (MMs)
+            If .Segments(1).Minimum <= 0 Then .Segments(1).Minimum = fTemp - 30
+            'STROKE LOWER TOLERANCE (MMs)
+            If .Segments(1).Maximum <= 0 Then .Segments(1).Maximum = fTemp + 30
+            'STROKE UPPER TOLERANCE (MMs)
+
+            fTemp = CSng(UnitConvert4.DisplayValue)                     'STAGE 1 BORE (MMs)
+            For i_b = 2 To 6
+                If .Segments(i_b).Minimum <= 0 Then .Segments(i_b).Minimum = fTemp - 30
+                'BORE LOWER TOLERANCE (MMs)
+                If .Segments(i_b).Maximum <= 0 Then .Segments(i_b).Maximum = fTemp + 30
+                'BORE UPPER TOLERANCE (MMs)
+            Next i_b
+
+            For i_b = 1 To 6
+                fTemp = CSng(Grid1(i_b, 2).Value)                 'SUCTION TEMPERATURE
+                fTemp = (((9848.1512 * fTemp) - 10788.88) * fTemp) + 4690                              'STAGE 1 SUCTION VOLUMETRIC EFFICIENCY (%)
+                ' Rounds to the nearest thousand. With a temperature of 0 the polynomial gives
+                ' 4690, and Int(4.69 + 0.5) * 1000 = 5000.
+                fTemp = Int(fTemp / 1000 + 0.5) * 1000
+
+                If chkDACylinders.Checked Then fTemp = 2 * fTemp
+                'IF DBL ACTING CYL.
+                If i_b > ExportUtils.StageTotal Then fTemp = 0
+                ' Widths or heights already above 1 are kept. Only unset entries take the computed
+                ' value, and stages beyond StageTotal get 0.
+                If .Widths(i_b) <= 1 Then .Widths(i_b) = fTemp
+                If .Heights(i_b) <= 1 Then .Heights(i_b) = fTemp
+            Next i_b
+
+            ' Takes the larger of the load and the predicted value. Both labels must hold numbers,
+            ' or CSng throws.
+            If .Rating <= 0 Then .Rating = Math.Max(CSng(lblLoadRequired.Text), CSng(lblPredictedBJP.Text))
+            'BRAKE JOULES (load in ft-lbs)
+        End With
+        '--------------------------------------------------------------------------
+        '--------------------------------------------------------------------------
+
+        ApplicationHost.DialogSet.ExportOptionsForm.Cancelled = False
+
+        ' Cancelled is reset before showing so a previous cancel does not carry over.
+        ApplicationHost.DialogSet.ExportOptionsForm.ShowDialog(Me)
+
+        If ApplicationHost.DialogSet.ExportOptionsForm.Cancelled = False Then
+            iTemp = 0
+            If ApplicationHost.DialogSet.ExportOptionsForm.Check1.Checked = True Then    'AUTOMATIC HP LOSS CHECKED
+
+                '----------------------------------------------------------------------
+                '----------------------------------------------------------------------
+                'THIS MIXED LOSS CALC TAKEN FROM FRMCAT
+                '----------------------------------------------------------------------
+                '----------------------------------------------------------------------
+
+                For i_a = 1 To 6
+                    Dim bRepeatStageSizeTemp As Integer = CInt(Grid1(i_a, 0).Value)
+                    For i_b = 1 To bRepeatStageSizeTemp
+                        iTemp = iTemp + 1
+                        If iTemp > 12 Then iTemp = 12
+                        ' iTemp is capped at 12 because Ratios is filled only through index 12.
+                        ' Any repeats past the twelfth keep overwriting slot 12.
+                        ExportUtils.CurrentSet.Ratios(iTemp) = 0.7853981852531433 * (CSng(Grid1(i_a, 7).Value) ^ 2) * CSng(Combo4.Text)
+                    Next i_b
+                Next i_a
+            Else
+                For i_a = 1 To 12
+                    ExportUtils.CurrentSet.Ratios(i_a) = 0
+                Next i_a
+            End If
+
+            sTemp = System.IO.Path.GetTempPath
+            If Microsoft.VisualBasic.Right(sTemp, 1) <> "\" Then sTemp = sTemp & "\"
+
+            ' Rnd was seeded from the timer above. The format pads to at least eight digits, e.g.
+            ' 0.0123 gives "12300000", and values of 1e8 or more give nine.
+            sTemp = sTemp & "eSF_" & Format(Rnd() * 1000000000.0F, "00000000") & ".rvf"
+
+            If ExportUtils.ExportSizingFile(sTemp) Then
+                ' Stops without a message if the export reported success but no file exists.
+                If File.Exists(sTemp) = False Or sTemp = "" Then Exit Sub
+                With Grid1
+                    ' Each value takes seven characters, e.g. 14.7 gives "00014.7". Ten fields
+                    ' give 70 characters, then "0" and "001" follow.
+                    sOutStr = Format(CSng(UnitConvert1.DisplayValue), "00000.0")
+                    sOutStr = sOutStr & Format(CSng(UnitConvert2.DisplayValue), "00000.0")
+                    sOutStr = sOutStr & Format(CSng(UnitConvert3.DisplayValue), "00000.0")
+                    sOutStr = sOutStr & Format(CSng(Combo2.Text), "00000.0")
+                    sOutStr = sOutStr & Format(CSng(UnitConvert4.DisplayValue), "00000.0")
+                    sOutStr = sOutStr & Format(CSng(UnitConvert4.DisplayValue), "00000.0")
+                    sOutStr = sOutStr & Format(CSng(UnitConvert4.DisplayValue), "00000.0")
+                    sOutStr = sOutStr & Format(CSng(UnitConvert4.DisplayValue), "00000.0")
+                    sOutStr = sOutStr & Format(CSng(UnitConvert4.DisplayValue), "00000.0")
+                    sOutStr = sOutStr & Format(CSng(UnitConvert5.DisplayValue), "00000.0")
+                    sOutStr = sOutStr & ("0")
+                    sOutStr = sOutStr & "001"
+                    ' Format uses the current culture's decimal separator, so commas are turned
+                    ' back into dots and the record reads the same under any locale.
+                    If InStr(sOutStr, ",") <> 0 Then sOutStr = Replace(sOutStr, ",", ".")
+                    sOutStr = "eRCM:" & sOutStr
+
+                    Dim outFileSF As String = sTemp
+                    ' Overwrites the second-to-last character with "$", so "eSF_01234567.rvf"
+                    ' becomes "eSF_01234567.r$f". The export and this side file then share one
+                    ' base name.
+                    Mid(outFileSF, Len(outFileSF) - 1, 1) = "$"
+                    Try
+                        ' The second argument opens in append mode, so an existing file of this
+                        ' name is added to, not replaced.
+                        Using sw7 As StreamWriter = New StreamWriter(outFileSF, True)
+                            sw7.Write(sOutStr)
+                        End Using
+
+                        System.Threading.Thread.Sleep(1000)
+
+                        Dim psiToStartWith As New ProcessStartInfo
+                        psiToStartWith.FileName = sTemp
+
+
+                        psiToStartWith.Verb = "open"
+                        psiToStartWith.UseShellExecute = True
+                        Process.Start(psiToStartWith)
+                    Catch ex As Exception
+                        MsgBox("eRCM Viewer could not be loaded!", MsgBoxStyle.OkOnly, "Mini Sizing Warning:")
+                    End Try
+                End With
+            End If
+            '--------------------------------------------------------------------------
+        End If
+
+
+    End Sub
+
+    Private Sub OnFirstFieldKeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles Combo1.KeyPress
+
+        ' Clearing KeyChar swallows the Enter key, so no character or beep follows the focus move.
+        If eventArgs.KeyChar = Chr(13) Then
+            eventArgs.KeyChar = Chr(0)
+            UnitConvert1.Focus()
+        End If
+
+    End Sub
+
+    Private Sub OnFlowRateEnter(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Combo2.Enter
+
+        Call Combo2.SelectAll()
+
+    End Sub
+
+    Private Sub OnFlowRateLeave(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Combo2.SelectedIndexChanged
+
+        RecalculateSizeSteps()
+
+    End Sub
+
+    Private Sub RecalculateSizeSteps()
+        If _isInitializing Then Exit Sub
+
+        Dim fSpeed As Single
+        Dim fBore As Single
+
+
+        If Single.TryParse(Combo2.Text, fSpeed) = False Then
+            fSpeed = 0
+        End If
+        'SET COMBO 1
+        If fSpeed <= 0 Then Exit Sub
+
+        ' For a speed of 1000 this gives about 5.65. Flooring to a quarter makes it 5.5, and the
+        ' result is capped at 20.
+        fBore = CSng(3160.2 * (fSpeed ^ -0.916))
+        fBore = Int(fBore * 4) / 4
+        If fBore > 20 Then fBore = 20
+
+        If ExportUtils.ExportEnabled Then
+            fBore = ConvertUnit(fBore, "IN", "MM")
+
+            ' The text already holds this value, so assigning it would raise no change. The size
+            ' is processed directly instead.
+            If Combo4.Text = Format(fBore, "##0.00") Then
+                ProcessSizeEntry()
+            Else
+                Combo4.Text = Format(fBore, "##0.00")
+            End If      'This will indirectly do a recalculation
+
+            fBore = 0
+            ' Recalculates until an estimated flow appears, up to about eleven passes. fBore
+            ' serves only as the pass counter from here on.
+            Do
+                Recalculate()
+                fBore = fBore + 25.4
+            Loop Until fBore > 254 Or CSng(lblEstimatedFlow.Text) > 0
+
+        Else
+            If Combo4.Text = Format(fBore, "#0.00") Then
+                ProcessSizeEntry()
+            Else
+                Combo4.Text = Format(fBore, "#0.00")
+            End If      'This will indirectly do a recalculation
+
+            fBore = 0
+            Do
+
+                Recalculate()
+
+                fBore = fBore + 1
+
+            Loop Until fBore > 10 Or CSng(lblEstimatedFlow.Text) > 0
+
+        End If
+
+    End Sub
+
+    Private Sub OnSizeLeave(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Combo4.SelectedIndexChanged
+
+        ProcessSizeEntry()
+
+    End Sub
+
+    Private Sub ProcessSizeEntry()
+
+        Dim fBore As Single
+        Dim fSpeed As Single
+        Dim fTemp As Single
+        Dim sTemp As String
+
+
+        If _isInitializing Then Exit Sub
+
+        sTemp = Combo4.Text
+        ' Keeps only the part before the first space, so "5.50 in" becomes "5.50".
+        If InStr(sTemp, " ") <> 0 Then
+            'strip-off any trailing string after the first space
+            Dim s2() As String
+            s2 = sTemp.Split(" "c)
+            Combo4.Text = s2(0)
+        End If
+
+        If Single.TryParse(Combo4.Text, fBore) = False Then
+            fBore = 0
+        End If
+
+        If ExportUtils.ExportEnabled Then fBore = ConvertUnit(fBore, "MM", "IN")
+
+        If fBore <= 0 Then Exit Sub
+
+
+        If Single.TryParse(Combo2.Text, fSpeed) = False Then
+            fSpeed = 0
+        End If
+
+        ' In metric mode the size was converted to inches above, so the limit of 1200 is always
+        ' compared in the same units. For example, 900 × 2 × 9 / 12 = 1350 shows the warning.
+        fTemp = fSpeed * 2.0F * fBore / 12.0F
+
+        If fTemp <= 0 Then Exit Sub
+        If fTemp > 1200 Then
+            HighVelocityLabel.Visible = True
+        Else
+            HighVelocityLabel.Visible = False
+        End If
+
+        fTemp = 0
+        If ExportUtils.ExportEnabled Then
+            Do
+                Recalculate()
+                fTemp = fTemp + 25.4
+            Loop Until fTemp > 254 Or CSng(lblEstimatedFlow.Text) > 0  'THIS CAN ONLY HAPPEN WHILE FLOWRATE IS EQUAL TO ZERO
+
+
+        Else
+            Do
+
+                Recalculate()
+
+                fTemp = fTemp + 1           'ONLY USE WHOLE INCHES AS LOWER LIMIT Combo1 DOES NOT ALLOW FOR EIGTHS/16THS
+            Loop Until fTemp > 10 Or CSng(lblEstimatedFlow.Text) > 0  'THIS CAN ONLY HAPPEN WHILE FLOWRATE IS EQUAL TO ZERO
+        End If
+
+    End Sub
+
+    Private Sub OnFlowRateKeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles Combo2.KeyPress
+
+        ' Only digits, dot, comma, backspace and Enter get through; all other keys are discarded.
+        If eventArgs.KeyChar <> Chr(13) Then
+            If Not (eventArgs.KeyChar = Chr(8) Or eventArgs.KeyChar = "."c) Then
+                If InStr("0123456789.,", eventArgs.KeyChar) = 0 Then
+                    eventArgs.KeyChar = Chr(0)
+                End If
+            End If
+        End If
+
+    End Sub
+
+    Private Sub OnFlowRateChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Combo3.SelectedIndexChanged
+        If _isInitializing Then Exit Sub
+        RecalculateStages()
+    End Sub
+
+    Private Sub OnSizeKeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles Combo4.KeyPress
+
+        If eventArgs.KeyChar <> Chr(13) Then
+            If Not (eventArgs.KeyChar = Chr(8) Or eventArgs.KeyChar = "."c) Then
+                If InStr("0123456789.,", eventArgs.KeyChar) = 0 Then
+                    eventArgs.KeyChar = Chr(0)
+                End If
+            End If
+        End If
+
+    End Sub
+
+    Private Sub OnSizeEnterKeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles Combo3.KeyPress
+
+        If eventArgs.KeyChar = Chr(13) Then
+            eventArgs.KeyChar = Chr(0)
+            Combo2.Focus()
+        End If
+
+    End Sub
+
+    Private Sub OnSizeEnter(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Combo4.Enter
+        Call Combo4.SelectAll()
+    End Sub
+
+    Private Sub OnSettingsClick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnuPressureDrops.Click
+        ' Stages are recalculated after the dialog closes, whichever way it was closed.
+        ApplicationHost.DialogSet.PressureDropsForm.ShowDialog(Me)
+        RecalculateStages()
+    End Sub
+
+End Class
