@@ -329,10 +329,10 @@ Module GasCalculator
         ' Find density intervals that bound solutions
         ' Source:  AGA Report 8 2nd Ed Nov 8, 2003
         Dim resultsDialog As New NORLETEC_Message_Box.NORLETECMsgBox
-        dialogOffsetX = Dialogs.Views.MainForm.Width / 16
-        dialogOffsetY = Dialogs.Views.MainForm.Height / 7
-        formLeft = Dialogs.Views.MainForm.Location.X
-        formTop = Dialogs.Views.MainForm.Location.Y
+        dialogOffsetX = My.Forms.MainForm.Width / 16
+        dialogOffsetY = My.Forms.MainForm.Height / 7
+        formLeft = My.Forms.MainForm.Location.X
+        formTop = My.Forms.MainForm.Location.Y
 
         resultsDialog.Location = New Point(formLeft + dialogOffsetX, formTop + dialogOffsetY)
 
@@ -424,7 +424,7 @@ Module GasCalculator
         densityEstimate = lastDensity
 
         If phaseOption = 0 Then
-            Dialogs.Views.MainForm.lblBadZs.Visible = True
+            My.Forms.MainForm.lblBadZs.Visible = True
         Else
             phaseOption = -1
         End If

@@ -433,7 +433,7 @@ Partial Public Class MainForm
 
                 Case 1
 
-                    mConvForm1 = ApplicationHost.DialogSet.FlowInputDialog
+                    mConvForm1 = My.Forms.FlowInputDialog
 
                     ' The dialog's result is ignored, so its text boxes are read even after a
                     ' cancel. With _convertGridUnits set, no dialog is shown and the current text
@@ -473,7 +473,7 @@ Partial Public Class MainForm
 
                     ' Only two values are read here. Weight and Load keep their earlier values,
                     ' and ActingMode 2 makes them show as N/A.
-                    mConvForm2 = ApplicationHost.DialogSet.PressureInputDialog
+                    mConvForm2 = My.Forms.PressureInputDialog
 
                     If _convertGridUnits = False Then mConvForm2.ShowDialog(Me)
 

@@ -141,17 +141,17 @@ Partial Public Class MainForm
                 With ExportUtils.CurrentSet
 
                     '====================================================================================================
-                    .PointA.X = CSng(mingo.ReadSingle())																	'version 7 
-                    .PointA.Y = CSng(mingo.ReadSingle())																	'version 7 
+                    .PointA.Primary = CSng(mingo.ReadSingle())																	'version 7 
+                    .PointA.Secondary = CSng(mingo.ReadSingle())																	'version 7 
 
-                    .PointB.X = CSng(mingo.ReadSingle())																	'version 7 
-                    .PointB.Y = CSng(mingo.ReadSingle())																	'version 7 
+                    .PointB.Primary = CSng(mingo.ReadSingle())																	'version 7 
+                    .PointB.Secondary = CSng(mingo.ReadSingle())																	'version 7 
 
-                    .PointC.X = CSng(mingo.ReadSingle())																	'version 7 
-                    .PointC.Y = CSng(mingo.ReadSingle())																	'version 7 
+                    .PointC.Primary = CSng(mingo.ReadSingle())																	'version 7 
+                    .PointC.Secondary = CSng(mingo.ReadSingle())																	'version 7 
 
-                    .PointD.X = CSng(mingo.ReadSingle())																	'version 7 
-                    .PointD.Y = CSng(mingo.ReadSingle())																	'version 7 
+                    .PointD.Primary = CSng(mingo.ReadSingle())																	'version 7 
+                    .PointD.Secondary = CSng(mingo.ReadSingle())																	'version 7 
                     '====================================================================================================
 
                     '====================================================================================================
@@ -159,8 +159,8 @@ Partial Public Class MainForm
                         ' The six entries are read as segment X, segment Y, width and height, 24
                         ' Singles in all. With the eight point coordinates above and the rating
                         ' below, the geometry block is 33 Singles.
-                        .Segments(i).X = CSng(mingo.ReadSingle())																	'version 7 
-                        .Segments(i).Y = CSng(mingo.ReadSingle())																	'version 7 
+                        .Segments(i).Primary = CSng(mingo.ReadSingle())																	'version 7 
+                        .Segments(i).Secondary = CSng(mingo.ReadSingle())																	'version 7 
                         .Widths(i) = CSng(mingo.ReadSingle())																							'version 7 
                         .Heights(i) = CSng(mingo.ReadSingle())																							'version 7 
                     Next
@@ -180,7 +180,7 @@ Partial Public Class MainForm
             ' ResetForm clears whatever was filled in before the failure. The error is not passed
             ' on, so the caller still runs its post-load steps on the reset form.
             Dim NORLETECMsgBox As New NORLETEC_Message_Box.NORLETECMsgBox
-            NORLETECMsgBox.Display(ResourceStrings.GetString("sLoadingError"), MsgBoxStyle.OkOnly, ResourceStrings.GetString("sMsgBoxTitle"), "", ResourceStrings.GetString("sOk"), "", Nothing, Nothing)
+            NORLETECMsgBox.Display(_resources.GetString("sLoadingError"), MsgBoxStyle.OkOnly, _resources.GetString("sMsgBoxTitle"), "", _resources.GetString("sOk"), "", Nothing, Nothing)
 
             Call ResetForm(False)
         End Try
@@ -326,7 +326,7 @@ Partial Public Class MainForm
 
 
             ' Asks if you want to save your work so when you hit ok on the next page, nothing is lost.
-            If NORLETECMsgBox2.Display(ResourceStrings.GetString("sLoadWarning"), MsgBoxStyle.YesNo, ResourceStrings.GetString("sMsgBoxTitle"), ResourceStrings.GetString("sYes"), ResourceStrings.GetString("sNo"), "", Nothing, Nothing) = vbYes Then
+            If NORLETECMsgBox2.Display(_resources.GetString("sLoadWarning"), MsgBoxStyle.YesNo, _resources.GetString("sMsgBoxTitle"), _resources.GetString("sYes"), _resources.GetString("sNo"), "", Nothing, Nothing) = vbYes Then
                 ' Yes runs the same handler as the Save menu item, so the loaded project can be
                 ' stored at once.
                 mnuSave.PerformClick()
@@ -551,53 +551,53 @@ Partial Public Class MainForm
                                 If mingo.Peek <> -1 Then
                                     With ExportUtils.CurrentSet
                                         View = NormalizeDecimalSeparator(mingo.ReadLine())
-                                        If Not Single.TryParse(View, .PointA.X) Then
-                                            .PointA.X = 0
+                                        If Not Single.TryParse(View, .PointA.Primary) Then
+                                            .PointA.Primary = 0
                                         End If
                                         View = NormalizeDecimalSeparator(mingo.ReadLine())
-                                        If Not Single.TryParse(View, .PointA.Y) Then
-                                            .PointA.Y = 0
-                                        End If
-
-                                        View = NormalizeDecimalSeparator(mingo.ReadLine())
-                                        If Not Single.TryParse(View, .PointB.X) Then
-                                            .PointB.X = 0
+                                        If Not Single.TryParse(View, .PointA.Secondary) Then
+                                            .PointA.Secondary = 0
                                         End If
 
                                         View = NormalizeDecimalSeparator(mingo.ReadLine())
-                                        If Not Single.TryParse(View, .PointB.Y) Then
-                                            .PointB.Y = 0
+                                        If Not Single.TryParse(View, .PointB.Primary) Then
+                                            .PointB.Primary = 0
                                         End If
 
                                         View = NormalizeDecimalSeparator(mingo.ReadLine())
-                                        If Not Single.TryParse(View, .PointC.X) Then
-                                            .PointC.X = 0
+                                        If Not Single.TryParse(View, .PointB.Secondary) Then
+                                            .PointB.Secondary = 0
                                         End If
 
                                         View = NormalizeDecimalSeparator(mingo.ReadLine())
-                                        If Not Single.TryParse(View, .PointC.Y) Then
-                                            .PointC.Y = 0
+                                        If Not Single.TryParse(View, .PointC.Primary) Then
+                                            .PointC.Primary = 0
                                         End If
 
                                         View = NormalizeDecimalSeparator(mingo.ReadLine())
-                                        If Not Single.TryParse(View, .PointD.X) Then
-                                            .PointD.X = 0
+                                        If Not Single.TryParse(View, .PointC.Secondary) Then
+                                            .PointC.Secondary = 0
                                         End If
 
                                         View = NormalizeDecimalSeparator(mingo.ReadLine())
-                                        If Not Single.TryParse(View, .PointD.Y) Then
-                                            .PointD.Y = 0
+                                        If Not Single.TryParse(View, .PointD.Primary) Then
+                                            .PointD.Primary = 0
+                                        End If
+
+                                        View = NormalizeDecimalSeparator(mingo.ReadLine())
+                                        If Not Single.TryParse(View, .PointD.Secondary) Then
+                                            .PointD.Secondary = 0
                                         End If
 
                                         For i As Integer = 1 To 6
                                             View = NormalizeDecimalSeparator(mingo.ReadLine())
-                                            If Not Single.TryParse(View, .Segments(i).X) Then
-                                                .Segments(i).X = 0
+                                            If Not Single.TryParse(View, .Segments(i).Primary) Then
+                                                .Segments(i).Primary = 0
                                             End If
 
                                             View = NormalizeDecimalSeparator(mingo.ReadLine())
-                                            If Not Single.TryParse(View, .Segments(i).Y) Then
-                                                .Segments(i).Y = 0
+                                            If Not Single.TryParse(View, .Segments(i).Secondary) Then
+                                                .Segments(i).Secondary = 0
                                             End If
 
                                             View = NormalizeDecimalSeparator(mingo.ReadLine())
@@ -658,7 +658,7 @@ Partial Public Class MainForm
             ' The error is shown and the form reset here, not passed on. The caller still sets the
             ' units, runs its post-load steps and offers to save.
             Dim NORLETECMsgBox As New NORLETEC_Message_Box.NORLETECMsgBox
-            Call NORLETECMsgBox.Display(ResourceStrings.GetString("sLoadingError"), MsgBoxStyle.OkOnly, ResourceStrings.GetString("sMsgBoxTitle"), "", ResourceStrings.GetString("sOk"), "", Nothing, Nothing)
+            Call NORLETECMsgBox.Display(_resources.GetString("sLoadingError"), MsgBoxStyle.OkOnly, _resources.GetString("sMsgBoxTitle"), "", _resources.GetString("sOk"), "", Nothing, Nothing)
 
             Call ResetForm(False)
 

@@ -139,7 +139,7 @@ Partial Public Class MainForm
         HighVelocityLabel.Visible = False
 
         chkAutoUpdate.Checked = True
-        ApplicationHost.DialogSet.OptionsForm.optVol1.Checked = True
+        My.Forms.OptionsForm.optVol1.Checked = True
 
         If bIsMetric Then
             mnuMetricUnits.Checked = True
@@ -224,44 +224,44 @@ Partial Public Class MainForm
             fTemp = System.Math.Max(25.0#, 0.25 * System.Math.Abs(CSng(UnitConvert1.DisplayValue)))
             ' Each limit is filled only while it is zero or negative, so values set earlier are
             ' not overwritten.
-            If .PointA.Minimum <= 0 Then .PointA.Minimum = System.Math.Max(-10, CSng(UnitConvert1.DisplayValue) - fTemp)
+            If .PointA.Primary <= 0 Then .PointA.Primary = System.Math.Max(-10, CSng(UnitConvert1.DisplayValue) - fTemp)
             'SUCTION VALVE LOSS (MMHg or InHg)
-            If .PointA.Maximum <= 0 Then .PointA.Maximum = CSng(UnitConvert1.DisplayValue) + fTemp
+            If .PointA.Secondary <= 0 Then .PointA.Secondary = CSng(UnitConvert1.DisplayValue) + fTemp
             'DISCHARGE VALVE LOSS (mmHg OR inHg)
             'VALVE LOSS TOLERANCE
 
             fTemp = System.Math.Min(100.0#, 0.25 * CSng(UnitConvert2.DisplayValue))
-            If .PointB.Minimum <= 0 Then .PointB.Minimum = CSng(UnitConvert2.DisplayValue) - fTemp
+            If .PointB.Primary <= 0 Then .PointB.Primary = CSng(UnitConvert2.DisplayValue) - fTemp
             'MINIMUM DISCHARGE PRESSURE (PSI OR BAR)
-            If .PointB.Maximum <= 0 Then .PointB.Maximum = CSng(UnitConvert2.DisplayValue) + fTemp
+            If .PointB.Secondary <= 0 Then .PointB.Secondary = CSng(UnitConvert2.DisplayValue) + fTemp
             'MAXIMUM DISCHARGE PRESSURE (PSI OR BAR)
             'PRESSURE TOLERANCE
 
             fTemp = CSng(Combo2.Text)
             ' Integer division drops the fraction, so 1201 gives a minimum of 600.
-            If .PointC.Minimum <= 0 Then .PointC.Minimum = fTemp \ 2
+            If .PointC.Primary <= 0 Then .PointC.Primary = fTemp \ 2
             'MINIMUM RPM
-            If .PointC.Maximum <= 0 Then .PointC.Maximum = fTemp
+            If .PointC.Secondary <= 0 Then .PointC.Secondary = fTemp
             'MAXIMUM RPM
             'RPM TOLERANCE
 
-            If .PointD.Minimum <= 0 Then .PointD.Minimum = 0.6F
+            If .PointD.Primary <= 0 Then .PointD.Primary = 0.6F
             'PISTON SPEED TOLERANCE (LOWER)
 
-            If .PointD.Maximum <= 0 Then .PointD.Maximum = 1
+            If .PointD.Secondary <= 0 Then .PointD.Secondary = 1
             'PISTON SPEED TOLERANCE (UPPER)
 
             fTemp = UnitConvert3.DisplayValue                           'STROKE (MMs)
-            If .Segments(1).Minimum <= 0 Then .Segments(1).Minimum = fTemp - 30
+            If .Segments(1).Primary <= 0 Then .Segments(1).Primary = fTemp - 30
             'STROKE LOWER TOLERANCE (MMs)
-            If .Segments(1).Maximum <= 0 Then .Segments(1).Maximum = fTemp + 30
+            If .Segments(1).Secondary <= 0 Then .Segments(1).Secondary = fTemp + 30
             'STROKE UPPER TOLERANCE (MMs)
 
             fTemp = CSng(UnitConvert4.DisplayValue)                     'STAGE 1 BORE (MMs)
             For i_b = 2 To 6
-                If .Segments(i_b).Minimum <= 0 Then .Segments(i_b).Minimum = fTemp - 30
+                If .Segments(i_b).Primary <= 0 Then .Segments(i_b).Primary = fTemp - 30
                 'BORE LOWER TOLERANCE (MMs)
-                If .Segments(i_b).Maximum <= 0 Then .Segments(i_b).Maximum = fTemp + 30
+                If .Segments(i_b).Secondary <= 0 Then .Segments(i_b).Secondary = fTemp + 30
                 'BORE UPPER TOLERANCE (MMs)
             Next i_b
 
@@ -289,14 +289,14 @@ Partial Public Class MainForm
         '--------------------------------------------------------------------------
         '--------------------------------------------------------------------------
 
-        ApplicationHost.DialogSet.ExportOptionsForm.Cancelled = False
+        My.Forms.RcmViewerForm.CancelRequested = False
 
         ' Cancelled is reset before showing so a previous cancel does not carry over.
-        ApplicationHost.DialogSet.ExportOptionsForm.ShowDialog(Me)
+        My.Forms.RcmViewerForm.ShowDialog(Me)
 
-        If ApplicationHost.DialogSet.ExportOptionsForm.Cancelled = False Then
+        If My.Forms.RcmViewerForm.CancelRequested = False Then
             iTemp = 0
-            If ApplicationHost.DialogSet.ExportOptionsForm.Check1.Checked = True Then    'AUTOMATIC HP LOSS CHECKED
+            If My.Forms.RcmViewerForm.Check1.Checked = True Then    'AUTOMATIC HP LOSS CHECKED
 
                 '----------------------------------------------------------------------
                 '----------------------------------------------------------------------
@@ -575,7 +575,7 @@ Partial Public Class MainForm
 
     Private Sub OnSettingsClick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnuPressureDrops.Click
         ' Stages are recalculated after the dialog closes, whichever way it was closed.
-        ApplicationHost.DialogSet.PressureDropsForm.ShowDialog(Me)
+        My.Forms.PressureDropForm.ShowDialog(Me)
         RecalculateStages()
     End Sub
 

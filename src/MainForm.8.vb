@@ -10,7 +10,7 @@ Partial Public Class MainForm
     ''' language change does not ask to confirm. Shutdown and Task Manager closes also skip the
     ''' prompt but still delete the temp files.
     ''' </summary>
-    Private Sub ConfirmClose(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs)
+    Private Sub ConfirmClose(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         If _closingForInstall = False Then
             Dim form As Form
             Dim MyMsgBox As New NORLETEC_Message_Box.NORLETECMsgBox
@@ -291,21 +291,21 @@ Partial Public Class MainForm
                 ' entries, so its place in the file differs from the other UnitConvert values.
                 bw.Write(Me.UnitConvert7.ActualText)
                 With ExportUtils.CurrentSet
-                    bw.Write(.PointA.RodLdAdjTensile)
-                    bw.Write(.PointA.RodLdAdjCompression)
+                    bw.Write(.PointA.Primary)
+                    bw.Write(.PointA.Secondary)
 
-                    bw.Write(.PointB.RodLdAdjTensile)
-                    bw.Write(.PointB.RodLdAdjCompression)
+                    bw.Write(.PointB.Primary)
+                    bw.Write(.PointB.Secondary)
 
-                    bw.Write(.PointC.RodLdAdjTensile)
-                    bw.Write(.PointC.RodLdAdjCompression)
+                    bw.Write(.PointC.Primary)
+                    bw.Write(.PointC.Secondary)
 
-                    bw.Write(.PointD.RodLdAdjTensile)
-                    bw.Write(.PointD.RodLdAdjCompression)
+                    bw.Write(.PointD.Primary)
+                    bw.Write(.PointD.Secondary)
 
                     For i = 1 To 6
-                        bw.Write(.Segments(i).RodLdAdjTensile)
-                        bw.Write(.Segments(i).RodLdAdjCompression)
+                        bw.Write(.Segments(i).Primary)
+                        bw.Write(.Segments(i).Secondary)
                         bw.Write(.Widths(i))
                         bw.Write(.Heights(i))
                     Next
@@ -426,7 +426,7 @@ Partial Public Class MainForm
     End Sub
 
     Private Sub ShowAbout(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuAbout.Click
-        My.Forms.frmAboutBox.ShowDialog(Me)
+        My.Forms.AboutForm.ShowDialog(Me)
     End Sub
 
     Private Sub MetricUnitsChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuMetricUnits.Click

@@ -12,7 +12,7 @@ Partial Public Class MainForm
     Public _savedFilePath As String
 
     Private Sub OnAboutClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox3.Click
-        ApplicationHost.DialogSet.Viewecams.ShowDialog(Me)
+        My.Forms.CompressorTypesForm.ShowDialog(Me)
     End Sub
 
     Private Sub OnStageKeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Combo2.KeyDown
@@ -50,7 +50,7 @@ Partial Public Class MainForm
     'Show a license dialog after clicking the license button on the menu
     Private Sub OnMessageShown(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuLicense.Click
 
-        With ApplicationHost.DialogSet.License
+        With My.Forms.LicenseDialog
             ' The licence dialog is reused as a read-only view: Reject is hidden and Accept
             ' becomes OK. Show is non-modal.
             .cmdReject.Visible = False
@@ -197,18 +197,18 @@ Partial Public Class MainForm
                 ' Layout: points A to D as TCVF/Req pairs, then six segments of TCVF, Req, width
                 ' and height, then the rating.
                 With ExportUtils.CurrentSet
-                    myStreamWriter.Write(.PointA.mTCVF)
-                    myStreamWriter.Write(.PointA.mReq)
-                    myStreamWriter.Write(.PointB.mTCVF)
-                    myStreamWriter.Write(.PointB.mReq)
-                    myStreamWriter.Write(.PointC.mTCVF)
-                    myStreamWriter.Write(.PointC.mReq)
-                    myStreamWriter.Write(.PointD.mTCVF)
-                    myStreamWriter.Write(.PointD.mReq)
+                    myStreamWriter.Write(.PointA.Primary)
+                    myStreamWriter.Write(.PointA.Secondary)
+                    myStreamWriter.Write(.PointB.Primary)
+                    myStreamWriter.Write(.PointB.Secondary)
+                    myStreamWriter.Write(.PointC.Primary)
+                    myStreamWriter.Write(.PointC.Secondary)
+                    myStreamWriter.Write(.PointD.Primary)
+                    myStreamWriter.Write(.PointD.Secondary)
 
                     For K = 1 To 6
-                        myStreamWriter.Write(.Segments(K).mTCVF)
-                        myStreamWriter.Write(.Segments(K).mReq)
+                        myStreamWriter.Write(.Segments(K).Primary)
+                        myStreamWriter.Write(.Segments(K).Secondary)
                         myStreamWriter.Write(.Widths(K))
                         myStreamWriter.Write(.Heights(K))
                     Next

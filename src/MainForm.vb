@@ -12,6 +12,9 @@ Partial Public Class MainForm
     Public _isLoaded As Boolean
     Public _baseTitle As String
     Public KeepSuppressed As Boolean
+    Private _configVersion As Integer
+    Private printImage As Bitmap
+    Private _compressorResourcesForm As Form = New Compressor_Resources.frmCompressorResourcesMain
     Friend WithEvents AutomaticUpdater1 As wyDay.Controls.AutomaticUpdater
     Friend WithEvents mnuLicense As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuSaveAs As System.Windows.Forms.ToolStripMenuItem
@@ -31,7 +34,7 @@ Partial Public Class MainForm
     Friend WithEvents ToolStripSeparator7 As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents ToolStripSeparator8 As System.Windows.Forms.ToolStripSeparator
 
-    Private Sub OnFormLoad(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnFormLoad(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' The form stays invisible until setup ends; on the install-closing path Opacity is never
         ' set back to 1.
         Opacity = 0
@@ -69,11 +72,11 @@ Partial Public Class MainForm
 
             ' New T(6) {} makes seven elements, indices 0 to 6; the (12) arrays below have
             ' thirteen.
-            ExportUtils.CurrentSet.Points = New ExportUtils.Point2(6) {}
-            ExportUtils.CurrentSet.Values = New Single(6) {}
-            ExportUtils.CurrentSet.Factors = New Single(6) {}
-            ExportUtils.CurrentSet.Values = New Single(12) {}
-            ExportUtils.CurrentSet.Totals = New Single(12) {}
+            ExportUtils.CurrentSet.Segments = New ExportUtils.Point2(6) {}
+            ExportUtils.CurrentSet.Widths = New Single(6) {}
+            ExportUtils.CurrentSet.Heights = New Single(6) {}
+            ExportUtils.CurrentSet.Widths = New Single(12) {}
+            ExportUtils.CurrentSet.Ratios = New Single(12) {}
             ExportUtils.ExitTemperature = 0.02F
             ExportUtils.OutletDiameter = 0.02F
             ExportUtils.InletDiameter = 0.02F

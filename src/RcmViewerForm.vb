@@ -308,24 +308,24 @@ Public Class RcmViewerForm
         ' least 6.
         With ExportUtils.CurrentSet
             '   - - - Pressures - - -
-            Me.UnitConvert0.DisplayValue = CSng(Format(.PointA.Value1, "####0.0"))
-            Me.UnitConvert1.DisplayValue = CSng(Format(.PointA.Value2, "####0.0"))
-            Me.UnitConvert2.DisplayValue = CSng(Format(.PointB.Value1, "####0.0"))
-            Me.UnitConvert3.DisplayValue = CSng(Format(.PointB.Value2, "####0.0"))
+            Me.UnitConvert0.DisplayValue = CSng(Format(.PointA.Primary, "####0.0"))
+            Me.UnitConvert1.DisplayValue = CSng(Format(.PointA.Secondary, "####0.0"))
+            Me.UnitConvert2.DisplayValue = CSng(Format(.PointB.Primary, "####0.0"))
+            Me.UnitConvert3.DisplayValue = CSng(Format(.PointB.Secondary, "####0.0"))
             '   - - - Speed - - -
-            Me.UnitConvert4.DisplayValue = CSng(Format(.PointC.Value1, "####0"))
-            Me.UnitConvert5.DisplayValue = CSng(Format(.PointC.Value2, "####0"))
+            Me.UnitConvert4.DisplayValue = CSng(Format(.PointC.Primary, "####0"))
+            Me.UnitConvert5.DisplayValue = CSng(Format(.PointC.Secondary, "####0"))
             '   - - - Load Rating - - -
-            Me.UnitConvert6.DisplayValue = CSng(Format(.PointD.Value1 * 100, "####0.0"))
-            Me.UnitConvert7.DisplayValue = CSng(Format(.PointD.Value2 * 100, "####0.0"))
+            Me.UnitConvert6.DisplayValue = CSng(Format(.PointD.Primary * 100, "####0.0"))
+            Me.UnitConvert7.DisplayValue = CSng(Format(.PointD.Secondary * 100, "####0.0"))
             ' Stage i fills four array slots: two temperatures at 6+2i and 7+2i, and two rod loads
             ' at 18+2i and 19+2i. For example, i=1 uses slots 8, 9, 20 and 21, and i=6 uses 18,
             ' 19, 30 and 31. That is why unitArray must keep each control at the index equal to
             ' its number.
             For i = 1 To 6
                 idx = 2 * i
-                Me.unitArray(6 + idx).DisplayValue = CSng(Format(.Segments(i).Value1, "##0.0"))
-                Me.unitArray(7 + idx).DisplayValue = CSng(Format(.Segments(i).Value2, "##0.0"))
+                Me.unitArray(6 + idx).DisplayValue = CSng(Format(.Segments(i).Primary, "##0.0"))
+                Me.unitArray(7 + idx).DisplayValue = CSng(Format(.Segments(i).Secondary, "##0.0"))
                 ' Widths and Heights are rounded to whole numbers for display, and that rounding
                 ' is kept on save.
                 Me.unitArray(18 + idx).DisplayValue = CSng(Format(.Widths(i), "#####0"))
@@ -407,24 +407,24 @@ Public Class RcmViewerForm
 
         With ExportUtils.CurrentSet
             'Pressure
-            .PointA.Value1 = CType(Me.UnitConvert0.DisplayValue, Single)
-            .PointA.Value2 = CType(Me.UnitConvert1.DisplayValue, Single)
-            .PointB.Value1 = CType(Me.UnitConvert2.DisplayValue, Single)
-            .PointB.Value2 = CType(Me.UnitConvert3.DisplayValue, Single)
+            .PointA.Primary = CType(Me.UnitConvert0.DisplayValue, Single)
+            .PointA.Secondary = CType(Me.UnitConvert1.DisplayValue, Single)
+            .PointB.Primary = CType(Me.UnitConvert2.DisplayValue, Single)
+            .PointB.Secondary = CType(Me.UnitConvert3.DisplayValue, Single)
             'Speed
-            .PointC.Value1 = CType(Me.UnitConvert4.DisplayValue, Single)
-            .PointC.Value2 = CType(Me.UnitConvert5.DisplayValue, Single)
+            .PointC.Primary = CType(Me.UnitConvert4.DisplayValue, Single)
+            .PointC.Secondary = CType(Me.UnitConvert5.DisplayValue, Single)
             'Load Rating
-            .PointD.Value1 = CType(Me.UnitConvert6.DisplayValue / 100, Single)
-            .PointD.Value2 = CType(Me.UnitConvert7.DisplayValue / 100, Single)
+            .PointD.Primary = CType(Me.UnitConvert6.DisplayValue / 100, Single)
+            .PointD.Secondary = CType(Me.UnitConvert7.DisplayValue / 100, Single)
             For i = 1 To 6
                 ' This uses the same slot mapping as InitUserObject, so the two loops must change
                 ' together. Locked stages are written back too, holding whatever value was loaded
                 ' for them.
                 unit = Me.unitArray(6 + 2 * i)
-                .Segments(i).Value1 = CType(unit.DisplayValue, Single)
+                .Segments(i).Primary = CType(unit.DisplayValue, Single)
                 unit = Me.unitArray(7 + 2 * i)
-                .Segments(i).Value2 = CType(unit.DisplayValue, Single)
+                .Segments(i).Secondary = CType(unit.DisplayValue, Single)
                 unit = Me.unitArray(18 + 2 * i)
                 .Widths(i) = CType(unit.DisplayValue, Single)
                 unit = Me.unitArray(19 + 2 * i)
