@@ -384,7 +384,12 @@ Partial Public Class MainForm
     Private Sub OpenCompanyWebsite(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox1.Click
 
         ' Process.Start hands the address to the shell, which opens it with the default handler.
-        Process.Start("http://www.vendor.example/")
+        ' Mono's shell execute no longer reaches the desktop's opener, so there it is named.
+        If Environment.OSVersion.Platform = PlatformID.Unix Then
+            Process.Start("xdg-open", "http://www.vendor.example/")
+        Else
+            Process.Start("http://www.vendor.example/")
+        End If
 
     End Sub
 

@@ -370,6 +370,8 @@ Partial Public Class MainForm
 
                         psiToStartWith.Verb = "open"
                         psiToStartWith.UseShellExecute = True
+                        ' Mono's shell execute no longer reaches the desktop's opener, so there it is named.
+                        If Environment.OSVersion.Platform = PlatformID.Unix Then psiToStartWith = New ProcessStartInfo("xdg-open", """" & sTemp.Replace("\", "/") & """")
                         Process.Start(psiToStartWith)
                     Catch ex As Exception
                         MsgBox("eRCM Viewer could not be loaded!", MsgBoxStyle.OkOnly, "Mini Sizing Warning:")

@@ -372,9 +372,10 @@ Partial Public Class MainForm
     End Sub
 
     Private Sub DrawPrintPage(ByVal sender As System.Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles PrintDocument1.PrintPage
-        ' With inch units, the image is placed half an inch from the page's top-left corner.
+        ' With inch units, the image is placed half an inch from the page's top-left corner, at
+        ' 96 pixels an inch (Mono would otherwise take each pixel for an inch).
         e.Graphics.PageUnit = GraphicsUnit.Inch
-        e.Graphics.DrawImage(printImage, 0.5F, 0.5F)
+        e.Graphics.DrawImage(printImage, 0.5F, 0.5F, printImage.Width / 96.0F, printImage.Height / 96.0F)
     End Sub
 
     Private Function CaptureForm(ByVal c As Form) As Bitmap
@@ -411,10 +412,23 @@ Partial Public Class MainForm
 
         Dim _NewImage As New Bitmap(target.Width, target.Height)
         target.DrawToBitmap(_NewImage, New Rectangle(0, 0, target.Width, target.Height))
+        ' Mono's DrawToBitmap draws the control alone, without the controls on it.
+        If Environment.OSVersion.Platform = PlatformID.Unix Then DrawChildren(target, target, _NewImage)
 
         Return _NewImage
 
     End Function
+
+    Private Sub DrawChildren(ByVal target As Control, ByVal parent As Control, ByVal image As Bitmap)
+        For i As Integer = parent.Controls.Count - 1 To 0 Step -1
+            Dim c As Control = parent.Controls(i)
+            If c.Visible Then
+                Dim p As Point = c.PointToScreen(Point.Empty)
+                c.DrawToBitmap(image, New Rectangle(p.X - target.Left, p.Y - target.Top, c.Width, c.Height))
+                DrawChildren(target, c, image)
+            End If
+        Next
+    End Sub
 
     Private Sub OpenManual(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuShowHelp.Click
         Try
