@@ -217,7 +217,7 @@ Public Class JobTests
     End Sub
 
     <Fact>
-    Public Sub ExportForTheViewer()
+    Public Sub ExportAndLogoHandOffToTheDesktop()
         Dim log = Path.Combine(Path.GetTempPath(), "minisizing-test-xdg-open.log")
         IO.File.Delete(log)
         Environment.SetEnvironmentVariable("XDG_OPEN_LOG", log)
@@ -254,6 +254,10 @@ Public Class JobTests
                 Assert.Equal("Mini Sizing Application Error:", refused)
                 Threading.Thread.Sleep(500)
                 Assert.Equal(handed, IO.File.ReadAllText(log).Trim())
+                ' The logo hands the maker's address to the desktop the same way.
+                Raise(main.PictureBox1, "OnClick")
+                Threading.Thread.Sleep(1000)
+                Assert.EndsWith("xdg-open stand-in: http://www.vendor.example/", IO.File.ReadAllText(log).Trim())
             End Sub)
     End Sub
 
