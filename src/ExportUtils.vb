@@ -326,12 +326,9 @@ Module ExportUtils
                         writer.WriteLine(" " & 0 & " ")
                         writer.WriteLine(" " & 0 & " ")
                         writer.WriteLine(" " & 0 & " ")
-                        ' Indexed by the cylinder's position within its stage, not by
-                        ' cylinderNumber. The first cylinder of every stage reads Ratios(1).
-                        ' Ratios needs at least as many entries as the largest stage count.
-                        writer.WriteLine(CurrentSet.Ratios(cylinder) > 0)
+                        writer.WriteLine(CurrentSet.Ratios(cylinderNumber) > 0)
                         writer.WriteLine(" " & 10 & " ")
-                        text = FormatDecimal(CurrentSet.Ratios(cylinder))
+                        text = FormatDecimal(CurrentSet.Ratios(cylinderNumber))
                         writer.WriteLine(" " & text & " ")
                         writer.WriteLine(" " & 0 & " ")
                         writer.WriteLine(" " & 0 & " ")

@@ -223,8 +223,12 @@ Public Class JobTests
         Environment.SetEnvironmentVariable("XDG_OPEN_LOG", log)
         Environment.SetEnvironmentVariable("PATH", Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "../../../../stubs")) & ":" & Environment.GetEnvironmentVariable("PATH"))
         Run(Sub()
-                Dim main = Typical()
-                WhenOpen(Of RcmViewerForm)(Sub(f) f.cmdProceed.PerformClick())
+                ' Two stages, exported with "Automatic HP loss".
+                Dim main = EnterSizing(Fresh(), "60", "600", "100", "6", "600")
+                WhenOpen(Of RcmViewerForm)(Sub(f)
+                                               f.Check1.Checked = True
+                                               f.cmdProceed.PerformClick()
+                                           End Sub)
                 main.mnueRCM.PerformClick()
                 Dim handed = ""
                 For i = 1 To 50
@@ -234,10 +238,12 @@ Public Class JobTests
                 Next
                 Dim export = handed.Replace("xdg-open stand-in: ", "")
                 Assert.Matches("/eSF_\d{8,9}\.rvf$", export)
-                Assert.StartsWith("eRCM:00050.001000.000080.001200.0", IO.File.ReadAllText(export.Replace(".rvf", ".r$f")))
+                Assert.StartsWith("eRCM:00060.000600.000080.000600.0", IO.File.ReadAllText(export.Replace(".rvf", ".r$f")))
                 ExportUtils.XorCopyFile(export, export & ".txt")
                 Dim lines = IO.File.ReadAllLines(export & ".txt")
-                Assert.Equal({"A002", "Sizing", " 0 ", " 0 ", " 3 ", "3"}, lines.Take(6))
+                Assert.Equal({"A002", "Sizing", " 0 ", " 0 ", " 2 ", "2"}, lines.Take(6))
+                ' Each cylinder carries its own swept volume, 0.7854 x bore² x stroke: bores 15.0 and 8.9 in, stroke 9 in.
+                Assert.Equal({" 1590.431 ", " 559.9025 "}, lines.Where(Function(l, i) i > 1 AndAlso lines(i - 1) = " 10 " AndAlso lines(i - 2) = "True"))
                 Assert.Contains("=====ERCM VIEWER=====", lines)
                 Assert.Equal("""Mini Sizer""", lines.Last())
                 ' The file has ten cylinder slots: more is refused.

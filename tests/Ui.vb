@@ -148,14 +148,15 @@ Public Module Ui
         Return EnterSizing(Fresh())
     End Function
 
-    ''' <summary>Suction 50 psig, discharge 1000 psig, 80 °F, cooled to 120 °F, 5 MMscfd at 1200 RPM.</summary>
-    Public Function EnterSizing(ByVal main As MainForm) As MainForm
-        main.UnitConvert1.ActualText = "50"
-        main.UnitConvert2.ActualText = "1000"
+    ''' <summary>Suction 50 psig, discharge 1000 psig, 80 °F, cooled to 120 °F, 5 MMscfd at 1200 RPM, unless told otherwise.</summary>
+    Public Function EnterSizing(ByVal main As MainForm, Optional ByVal suction As String = "50", Optional ByVal discharge As String = "1000",
+                                Optional ByVal cooled As String = "120", Optional ByVal flow As String = "5", Optional ByVal speed As String = "1200") As MainForm
+        main.UnitConvert1.ActualText = suction
+        main.UnitConvert2.ActualText = discharge
         main.UnitConvert3.ActualText = "80"
-        main.UnitConvert4.ActualText = "120"
-        main.UnitConvert6.ActualText = "5"
-        main.Combo2.Text = "1200"
+        main.UnitConvert4.ActualText = cooled
+        main.UnitConvert6.ActualText = flow
+        main.Combo2.Text = speed
         Raise(main.Combo2, "OnLeave")
         Return main
     End Function
