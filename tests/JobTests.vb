@@ -291,6 +291,10 @@ Public Class JobTests
                 Assert.Equal("OK", licence.cmdAccept.Text)
                 licence.cmdAccept.PerformClick()
                 Assert.False(Application.OpenForms.OfType(Of LicenseDialog).Any())
+                ' Closed some other way, the read-only view only closes too: the program goes on.
+                main.mnuLicense.PerformClick()
+                Application.OpenForms.OfType(Of LicenseDialog).Single().Close()
+                Assert.True(main.Visible)
             End Sub)
     End Sub
 
