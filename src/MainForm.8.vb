@@ -425,6 +425,13 @@ Partial Public Class MainForm
             If c.Visible Then
                 Dim p As Point = c.PointToScreen(Point.Empty)
                 c.DrawToBitmap(image, New Rectangle(p.X - target.Left, p.Y - target.Top, c.Width, c.Height))
+                ' An editable combo box keeps its text in an inner box that Mono does not list
+                ' among its controls, so the text is drawn here.
+                If TypeOf c Is ComboBox AndAlso CType(c, ComboBox).DropDownStyle = ComboBoxStyle.DropDown Then
+                    Using g As Graphics = Graphics.FromImage(image)
+                        TextRenderer.DrawText(g, c.Text, c.Font, New Point(p.X - target.Left + 3, p.Y - target.Top + 3), c.ForeColor)
+                    End Using
+                End If
                 DrawChildren(target, c, image)
             End If
         Next

@@ -320,13 +320,19 @@ Partial Public Class MainForm
         End If
         ' A long path with fewer than three parts skips the loop and returns String.Empty.
         Dim shortened As String = String.Empty
-        parts = Split(path, "\")
+        ' A path of a Unix host is split on "/"; there Mono takes a backslash for a "/" as well.
+        Dim separator As String = "\"
+        If Environment.OSVersion.Platform = PlatformID.Unix AndAlso path.Contains("/") Then
+            separator = "/"
+            path = path.Replace("\", "/")
+        End If
+        parts = Split(path, separator)
         ' Example: "C:\Users\Name\Docs\f.arsf" (25 chars) with maxLength 22 becomes
         ' "C:\...\...\Docs\f.arsf" (22). If no step fits, the fully shortened form is returned
         ' even though it is still too long.
         For i = 1 To UBound(parts) - 1
             parts(i) = "..."
-            shortened = Join(parts, "\")
+            shortened = Join(parts, separator)
             If Len(shortened) <= maxLength Then Exit For
         Next i
         result = shortened

@@ -7,6 +7,8 @@ Namespace Compressor_Resources
         Public Sub New()
             Text = "Compressor Resources"
             ClientSize = New Size(360, 100)
+            ' The caller places the window through its Location.
+            StartPosition = FormStartPosition.Manual
             Dim l As New Label
             l.Text = "Stand-in: the compressor resources program is not available here."
             l.Dock = DockStyle.Fill

@@ -333,6 +333,7 @@ Public Class JobTests
                 main.mnuCompRes.PerformClick()
                 Dim resources = Application.OpenForms.OfType(Of Compressor_Resources.frmCompressorResourcesMain)().Single()
                 Assert.True(resources.Visible)
+                Assert.Equal(New Point(main.Left + (main.Width - resources.Width) / 2, main.Top + (main.Height - resources.Height) / 2), resources.Location)
                 resources.Close()
                 Dim size As Size
                 WhenOpen(Of CompressorTypesForm)(Sub(f)
@@ -389,6 +390,14 @@ Public Class JobTests
                     Next
                 Next
                 Assert.True(colours.Count > 100, "the page shows the window's controls, not its background alone")
+                ' The editable Speed and Stroke boxes show their text.
+                Dim window = CType(GetType(MainForm).GetField("printImage", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(main), Bitmap)
+                For Each box In {main.Combo2, main.Combo4}
+                    Dim at = main.PointToClient(box.PointToScreen(Point.Empty))
+                    Dim dark = From x In Enumerable.Range(at.X + 3, box.Width - 26), y In Enumerable.Range(at.Y + 3, box.Height - 6)
+                               Where window.GetPixel(x, y).GetBrightness() < 0.5
+                    Assert.True(dark.Any(), box.Name & " shows its text")
+                Next
             End Sub)
     End Sub
 

@@ -96,6 +96,8 @@ Public Class RuleTests
         Assert.Equal("C:\...\...\Docs\f.arsf", form.ShortenPath("C:\Users\Name\Docs\f.arsf", 22))
         Assert.Equal("C:\Users\f.arsf", form.ShortenPath("C:\Users\f.arsf", 22))
         Assert.Equal("", form.ShortenPath("C:\a-long-folder-name.arsf", 10))
+        ' A path of this host, as its file dialog gives it.
+        Assert.Equal("/.../.../.../Sample-Typical Natural Gas.arsf", form.ShortenPath("/root\NORLETEC Demo Files\MiniSizing/Sample-Typical Natural Gas.arsf", 50))
     End Sub
 
     <Fact>
