@@ -783,7 +783,8 @@ Module GasCalculator
 
     Public Sub LoadCoefficientFile()
         Static loaded As Boolean
-        ' The tables are read once per process, and later calls reuse them.
+        ' The tables are read once per process, and later calls reuse them. A read that fails
+        ' leaves the flag down, so the next call reads the file again.
         If loaded = False Then
             ReDim Tables.CoefficientValues(58)
             ReDim Tables.InteractionEnergies(21, 21)
@@ -799,7 +800,6 @@ Module GasCalculator
             ReDim Tables.SizeFactors(21)
             ReDim Tables.ScaleFactors(21)
             ReDim Tables.PolarFactors(21)
-            loaded = True
             Dim fileName As String = ExportUtils.ReportLabel & "AGAConstantsX.DAT"
             Dim dataStream As New System.IO.FileStream(fileName, IO.FileMode.Open, IO.FileAccess.Read)
             ' The reads must follow the file layout exactly. First come 59 coefficients, then
@@ -869,6 +869,7 @@ Module GasCalculator
                 Next
             End Using
             dataStream.Close()
+            loaded = True
         End If
     End Sub
 

@@ -65,6 +65,7 @@ Public Class LanguageSelectForm
                 ' applied.
                 IsThere = True
                 Dim MyLanguage As String = CStr(LKey.GetValue("Language"))
+                LKey.Close()
                 ' The culture must be set before MainForm is created so its resources load in the
                 ' saved language. A name .NET does not recognise throws here.
                 System.Threading.Thread.CurrentThread.CurrentUICulture = New System.Globalization.CultureInfo(MyLanguage)

@@ -29,7 +29,7 @@ Partial Public Class MainForm
                     'given psig
                     Dim w As Single
                     w = 6.894757 * value
-                    If UCase(unitOne) = "KPA" Then
+                    If UCase(unitOne) = "KPA" Or UCase(unitOne) = "KPAG" Then
                         unitOne = "kPaG"
                     Else
                         w = w / 100

@@ -50,8 +50,8 @@ Partial Public Class MainForm
             Bore1 = ConvertUnit(value + Speed, "BAR", "PSIA")
             If Single.TryParse(UnitConvert2.ActualText, value) = False Then value = 0.0F
             Bore2 = ConvertUnit(value + Speed, "BAR", "PSIA")
-            Bore1 = Bore1 * (1 - ExitTemperature) - ConvertUnit(ExitPressure, "BAR", "PSIA")
-            Bore2 = Bore2 * (1 + InletDiameter) + ConvertUnit(InletArea, "BAR", "PSIA")
+            Bore1 = Bore1 * (1 - ExitTemperature) - ExitPressure
+            Bore2 = Bore2 * (1 + InletDiameter) + InletArea
             Speed = ConvertUnit(Speed, "BAR", "PSIA")
         Else
             If Single.TryParse(UnitConvert1.ActualText, value) = False Then

@@ -79,8 +79,8 @@ Partial Public Class MainForm
         If zSuction < 0.75 Or zDischarge < 0.75 Or zSuction > 1.1 Or zDischarge > 1.1 Then lblBadZs.Visible = True
         If Not Single.TryParse(CStr(Grid1(1, 0).Value), cylinderCount) Then
             cylinderCount = 0
-            If cylinderCount <= 0 Or cylinderCount > 12 Then Exit Sub
         End If
+        If cylinderCount <= 0 Or cylinderCount > 12 Then Exit Sub
         If ExportUtils.ExportEnabled Then
             If Not Single.TryParse(CStr(UnitConvert5.DisplayValue), parsedValue) Then parsedValue = 0
             ' Displayed pressures subtract the UnitConvert5 reading in bar, or Speed in imperial
@@ -128,8 +128,9 @@ Partial Public Class MainForm
             boreDia = CSng(Sqrt(work / 2))
         End If
         ' Over 40 in, one more cylinder is written into the grid and the whole method runs again
-        ' from the start, because every bore depends on that count.
-        If boreDia > 40 Then
+        ' from the start, because every bore depends on that count. At 12 cylinders the bore is
+        ' kept as it is.
+        If boreDia > 40 And cylinderCount < 12 Then
             Grid1(1, 0).Value = Format(Min(cylinderCount + 1, 12), "#0")
             Recalculate()
             Exit Sub
@@ -214,11 +215,11 @@ Partial Public Class MainForm
                     If Not Single.TryParse(CStr(Grid1(stage, 2).Value), rodDia) Then rodDia = 0
                 End If
                 If rodDia <= 0 Then Exit Sub
-                If zSuction < 0.75 Or zDischarge < 0.75 Or zSuction > 1.1 Or zDischarge > 1.1 Then lblBadZs.Visible = True
+                If zSuctionStage < 0.75 Or zDischargeStage < 0.75 Or zSuctionStage > 1.1 Or zDischargeStage > 1.1 Then lblBadZs.Visible = True
                 If Not Single.TryParse(CStr(Grid1(stage, 0).Value), cylinderCount) Then
                     cylinderCount = 0
-                    If cylinderCount <= 0 Or cylinderCount > 12 / ExportUtils.StageTotal Then Exit Sub
                 End If
+                If cylinderCount <= 0 Or cylinderCount > 12 / ExportUtils.StageTotal Then Exit Sub
 
                 If Not Single.TryParse(CStr(Grid1(stage, 1).Value), parsedValue) Then
                     clearance = 0
@@ -238,7 +239,7 @@ Partial Public Class MainForm
                     If work <= 0 Then Exit Sub
                     boreDia = CSng(Sqrt(work / 2))
                 End If
-                If boreDia > 40 Then
+                If boreDia > 40 And cylinderCount + 1 <= 12 / ExportUtils.StageTotal Then
                     Grid1(stage, 0).Value = Format(cylinderCount + 1, "#0")
                     Recalculate()
                     Exit Sub
@@ -382,8 +383,8 @@ Partial Public Class MainForm
                     End If
                 End If
                 volEfficiency = 1 - clearance * (capacityRatio * zSuctionStage / zDischargeStage - 1)
-                stagePower = powerFactor * displacement * volEfficiency * suctionPressure * (tempRatio - 1) * (zSuction + zDischarge) / 2
-                stagePower = stagePower + work * displacement ^ 3 * volEfficiency * suctionPressure * valveLift * 0.01268493608 / (ExportUtils.StrokeLength * valveArea * valveArea * zSuction) * 2
+                stagePower = powerFactor * displacement * volEfficiency * suctionPressure * (tempRatio - 1) * (zSuctionStage + zDischargeStage) / (2 * zSuctionStage)
+                stagePower = stagePower + work * displacement ^ 3 * volEfficiency * suctionPressure * valveLift * 0.01268493608 / (ExportUtils.StrokeLength * valveArea * valveArea * zSuctionStage) * 2
                 parsedValue = flowConstant * rpm * displacement * suctionPressure * volEfficiency / (zSuctionStage * ExportUtils.StrokeLength) * cylinderCount
                 ' A non-positive stage-1 flow skips the ratio, which would otherwise divide by
                 ' zero.
@@ -392,7 +393,7 @@ Partial Public Class MainForm
                 Else
                     ' The warning shows when a later stage's flow differs from stage 1 by more
                     ' than 5%.
-                    lblBadFlowRate.Visible = Abs(1 - parsedValue / estimatedFlow) > 0.05
+                    lblBadFlowRate.Visible = Abs(1 - parsedValue / estimatedFlow) > 0.05 Or (stage > 2 And lblBadFlowRate.Visible)
                     ToolTip1.SetToolTip(lblBadFlowRate, ToolTip1.GetToolTip(lblBadFlowRate) & ", Stg-" & Format(stage, "0") & " Pressure=" & Format(suctionPressure, "#####0.00") & " psiG and Flow=" & Format(parsedValue, "####0.00") & " MMscfd")
                 End If
             End If

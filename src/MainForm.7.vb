@@ -237,7 +237,7 @@ Partial Public Class MainForm
             'MAXIMUM DISCHARGE PRESSURE (PSI OR BAR)
             'PRESSURE TOLERANCE
 
-            fTemp = CSng(Combo2.Text)
+            If Not Single.TryParse(Combo2.Text, fTemp) Then fTemp = 0
             ' Integer division drops the fraction, so 1201 gives a minimum of 600.
             If .PointC.Primary <= 0 Then .PointC.Primary = fTemp \ 2
             'MINIMUM RPM
@@ -311,7 +311,7 @@ Partial Public Class MainForm
                         If iTemp > 12 Then iTemp = 12
                         ' iTemp is capped at 12 because Ratios is filled only through index 12.
                         ' Any repeats past the twelfth keep overwriting slot 12.
-                        ExportUtils.CurrentSet.Ratios(iTemp) = 0.7853981852531433 * (CSng(Grid1(i_a, 7).Value) ^ 2) * CSng(Combo4.Text)
+                        ExportUtils.CurrentSet.Ratios(iTemp) = 0.7853981852531433 * (CSng(Grid1(i_a, 7).Value) ^ 2) * If(Single.TryParse(Combo4.Text, fTemp), fTemp, 0)
                     Next i_b
                 Next i_a
             Else
@@ -336,7 +336,7 @@ Partial Public Class MainForm
                     sOutStr = Format(CSng(UnitConvert1.DisplayValue), "00000.0")
                     sOutStr = sOutStr & Format(CSng(UnitConvert2.DisplayValue), "00000.0")
                     sOutStr = sOutStr & Format(CSng(UnitConvert3.DisplayValue), "00000.0")
-                    sOutStr = sOutStr & Format(CSng(Combo2.Text), "00000.0")
+                    sOutStr = sOutStr & Format(If(Single.TryParse(Combo2.Text, fTemp), fTemp, 0), "00000.0")
                     sOutStr = sOutStr & Format(CSng(UnitConvert4.DisplayValue), "00000.0")
                     sOutStr = sOutStr & Format(CSng(UnitConvert4.DisplayValue), "00000.0")
                     sOutStr = sOutStr & Format(CSng(UnitConvert4.DisplayValue), "00000.0")

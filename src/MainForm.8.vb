@@ -221,7 +221,7 @@ Partial Public Class MainForm
         Me.SaveFD.Filter = "Mini Sizing file(*.arsf)|*.arsf"
         Me.SaveFD.FilterIndex = 1
 
-        fstream = File.OpenWrite(_savedFilePath)
+        fstream = File.Create(_savedFilePath)
         If Not (fstream Is Nothing) Then
             Using bw As New BinaryWriter(fstream)
                 Me.Text = _baseTitle + "  " + ShortenPath(_savedFilePath, 50)
@@ -366,6 +366,7 @@ Partial Public Class MainForm
     Private Sub PrintReport(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuPrint.Click
         Me.PrintDocument1.DefaultPageSettings.Landscape = True
         If PrintDialog1.ShowDialog() = DialogResult.OK Then
+            If printImage IsNot Nothing Then printImage.Dispose()
             printImage = CaptureForm(Me)
             Me.PrintDocument1.Print()
         End If

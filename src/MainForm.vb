@@ -176,6 +176,8 @@ Partial Public Class MainForm
                     msgBox.Display("File " & path & " not found.", MsgBoxStyle.OkOnly, "File Load Error")
                 End If
             Catch e As Exception
+                _isInitializing = False
+                KeepSuppressed = False
                 msgBox.Display("An error occurred trying to open the file. The message was: " & e.Message, MsgBoxStyle.OkOnly, "File Load Error")
             End Try
         End If
@@ -318,8 +320,8 @@ Partial Public Class MainForm
             result = path
             Return result
         End If
-        ' A long path with fewer than three parts skips the loop and returns String.Empty.
-        Dim shortened As String = String.Empty
+        ' A long path with fewer than three parts skips the loop and is returned as it is.
+        Dim shortened As String = path
         ' A path of a Unix host is split on "/"; there Mono takes a backslash for a "/" as well.
         Dim separator As String = "\"
         If Environment.OSVersion.Platform = PlatformID.Unix AndAlso path.Contains("/") Then

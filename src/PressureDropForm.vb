@@ -60,13 +60,13 @@ Public Class PressureDropForm
     ''' Writes all six fields back to ExportUtils, then closes the form.
     ''' </summary>
     Private Sub cmdContinue_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdContinue.Click
-        ExportUtils.ExitPressure = UnitConvert0.DisplayValue
+        ExportUtils.ExitPressure = UnitConvert0.ReturnValue
         ' Percent fields are divided by 100 to undo the scaling done on load, so 5 % is stored as
         ' 0.05.
         ExportUtils.ExitTemperature = UnitConvert1.DisplayValue / 100
-        ExportUtils.OutletArea = UnitConvert2.DisplayValue
+        ExportUtils.OutletArea = UnitConvert2.ReturnValue
         ExportUtils.OutletDiameter = UnitConvert3.DisplayValue / 100
-        ExportUtils.InletArea = UnitConvert4.DisplayValue
+        ExportUtils.InletArea = UnitConvert4.ReturnValue
         ExportUtils.InletDiameter = UnitConvert5.DisplayValue / 100
         Me.Close()
     End Sub

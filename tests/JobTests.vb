@@ -28,7 +28,7 @@ Public Class JobTests
                 Dim main = Fresh()
                 ChooseFile(sample)
                 main.mnuLoad.PerformClick()
-                Assert.Equal({"3", "944.3", "916.6", "5.33"}, {main.lblNumStages.Text, main.lblLoadRequired.Text, main.lblPredictedBJP.Text, main.lblEstimatedFlow.Text})
+                Assert.Equal({"3", "944.3", "923.5", "5.33"}, {main.lblNumStages.Text, main.lblLoadRequired.Text, main.lblPredictedBJP.Text, main.lblEstimatedFlow.Text})
             End Sub)
     End Sub
 
@@ -38,7 +38,7 @@ Public Class JobTests
                 Dim main = Typical()
                 Assert.Equal({"1.302", "0.583", "348.9", "668.6"}, {main.Label22.Text, main.Label23.Text, main.Label24.Text, main.Label25.Text})
                 Assert.Equal("4.75", main.Combo4.Text)
-                Assert.Equal({"3", "944.3", "916.6", "5.33"}, {main.lblNumStages.Text, main.lblLoadRequired.Text, main.lblPredictedBJP.Text, main.lblEstimatedFlow.Text})
+                Assert.Equal({"3", "944.3", "923.5", "5.33"}, {main.lblNumStages.Text, main.lblLoadRequired.Text, main.lblPredictedBJP.Text, main.lblEstimatedFlow.Text})
                 Assert.Equal({"14.3", "9.3", "5.9", Nothing, Nothing, Nothing}, Cells(main.Grid2, 0))
                 Assert.Equal({"48.7", "146.1", "393.3", Nothing, Nothing, Nothing}, Cells(main.Grid2, 1))
                 Assert.False(main.lblBadZs.Visible)
@@ -59,7 +59,7 @@ Public Class JobTests
                 main.Combo1.SelectedIndex = 1
                 Assert.Equal({"1.280", "0.650", "375.0", "670.0"}, {main.Label22.Text, main.Label23.Text, main.Label24.Text, main.Label25.Text})
                 EnterSizing(main)
-                Assert.Equal({"3", "938.0", "914.8"}, {main.lblNumStages.Text, main.lblLoadRequired.Text, main.lblPredictedBJP.Text})
+                Assert.Equal({"3", "938.0", "922.6"}, {main.lblNumStages.Text, main.lblLoadRequired.Text, main.lblPredictedBJP.Text})
             End Sub)
     End Sub
 
@@ -86,7 +86,7 @@ Public Class JobTests
                 Assert.Equal(1.173801364147326, GasCalculator.ComputeCompressibilityFactor(density, t), 9)
                 EnterSizing(main)
                 Assert.Equal({"N/A", "N/A"}, {main.Label24.Text, main.Label25.Text})
-                Assert.Equal({"3", "938.2", "921.2"}, {main.lblNumStages.Text, main.lblLoadRequired.Text, main.lblPredictedBJP.Text})
+                Assert.Equal({"3", "938.2", "929.7"}, {main.lblNumStages.Text, main.lblLoadRequired.Text, main.lblPredictedBJP.Text})
                 Assert.Equal({"14.3", "9.3", "5.8", Nothing, Nothing, Nothing}, Cells(main.Grid2, 0))
                 Assert.False(main.lblBadZs.Visible)
             End Sub)
@@ -119,7 +119,7 @@ Public Class JobTests
                 main.chkDACylinders.Checked = True
                 Assert.Equal("14.2", main.Grid2(1, 0).Value)
                 Assert.Equal("10.1", main.Grid1(1, 7).Value)
-                Assert.Equal("466.8", main.lblPredictedBJP.Text)
+                Assert.Equal("470.5", main.lblPredictedBJP.Text)
             End Sub)
     End Sub
 
@@ -152,6 +152,21 @@ Public Class JobTests
                 main.mnuPressureDrops.PerformClick()
                 Assert.Equal(0.1F, ExportUtils.ExitTemperature)
                 Assert.Equal("43.5", main.Grid2(1, 1).Value)
+                ' In metric units a drop is entered in bar, and shown again in bar.
+                main.mnuMetricUnits.PerformClick()
+                Dim shown = ""
+                WhenOpen(Of PressureDropForm)(Sub(f)
+                                                  f.UnitConvert0.ActualText = "1"
+                                                  f.cmdContinue.PerformClick()
+                                              End Sub)
+                main.mnuPressureDrops.PerformClick()
+                WhenOpen(Of PressureDropForm)(Sub(f)
+                                                  shown = f.UnitConvert0.ActualText
+                                                  f.cmdContinue.PerformClick()
+                                              End Sub)
+                main.mnuPressureDrops.PerformClick()
+                Assert.Equal("1.0", shown)
+                Assert.Equal("2.0", main.Grid2(1, 1).Value)
             End Sub)
     End Sub
 
@@ -183,7 +198,7 @@ Public Class JobTests
                 main.mnuLoad.PerformClick()
                 Assert.Equal({"50.000", "1000.000", "5.000"}, {main.UnitConvert1.ActualText, main.UnitConvert2.ActualText, main.UnitConvert6.ActualText})
                 Assert.Equal({"1200", "4.75"}, {main.Combo2.Text, main.Combo4.Text})
-                Assert.Equal({"3", "944.3", "916.6"}, {main.lblNumStages.Text, main.lblLoadRequired.Text, main.lblPredictedBJP.Text})
+                Assert.Equal({"3", "944.3", "923.5"}, {main.lblNumStages.Text, main.lblLoadRequired.Text, main.lblPredictedBJP.Text})
                 Assert.Equal({"14.3", "9.3", "5.9", Nothing, Nothing, Nothing}, Cells(main.Grid2, 0))
             End Sub)
     End Sub
@@ -246,6 +261,18 @@ Public Class JobTests
                 Assert.Equal({" 1590.431 ", " 559.9025 "}, lines.Where(Function(l, i) i > 1 AndAlso lines(i - 1) = " 10 " AndAlso lines(i - 2) = "True"))
                 Assert.Contains("=====ERCM VIEWER=====", lines)
                 Assert.Equal("""Mini Sizer""", lines.Last())
+                ' Speed and stroke cleared without leaving their boxes: the export goes out with speed 0.
+                main.Combo2.Text = ""
+                main.Combo4.Text = ""
+                WhenOpen(Of RcmViewerForm)(Sub(f) f.cmdProceed.PerformClick())
+                main.mnueRCM.PerformClick()
+                For i = 1 To 50
+                    If IO.File.ReadAllLines(log).Length > 1 Then Exit For
+                    Threading.Thread.Sleep(100)
+                Next
+                export = IO.File.ReadAllLines(log).Last().Replace("xdg-open stand-in: ", "")
+                Assert.StartsWith("eRCM:00060.000600.000080.000000.0", IO.File.ReadAllText(export.Replace(".rvf", ".r$f")))
+                handed = IO.File.ReadAllText(log).Trim()
                 ' The file has ten cylinder slots: more is refused.
                 main.Grid1(1, 0).Value = "4"
                 main.Grid1(2, 0).Value = "4"
@@ -337,7 +364,7 @@ Public Class JobTests
                 resources.Close()
                 Dim size As Size
                 WhenOpen(Of CompressorTypesForm)(Sub(f)
-                                                     size = f.Size
+                                                     size = f.ClientSize
                                                      Raise(f, "OnClick")
                                                  End Sub)
                 Raise(main.PictureBox3, "OnClick")

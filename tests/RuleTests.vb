@@ -20,6 +20,7 @@ Public Class RuleTests
     <Theory>
     <InlineData(100.0F, "PSIG", "barg", 6.894757F)>
     <InlineData(100.0F, "psig", "kPa", 689.4757F)>
+    <InlineData(100.0F, "PSIG", "kPaG", 689.4757F)>
     <InlineData(100.0F, "PSIA", "BAR", 6.894757F)>
     <InlineData(1.0F, "BAR", "PSIA", 14.50377F)>
     <InlineData(212.0F, "° F", "C", 100.0F)>
@@ -48,6 +49,12 @@ Public Class RuleTests
         Dim nist = {0.77824, 0.02, 0.06, 0.08, 0.03, 0.0001, 0.0025, 0.004, 0.002, 0.005, 0.0015, 0.003, 0.0005, 0.00165, 0.00215, 0.00088, 0.00024, 0.00015, 0.00009, 0.007, 0.001}
         Run(Sub()
                 MainWindow()
+                ' A first read that fails leaves the tables to be read again.
+                GetType(GasCalculator).GetFields(BindingFlags.Static Or BindingFlags.NonPublic).Single(Function(f) f.Name.EndsWith("$loaded")).SetValue(Nothing, False)
+                Dim folder = ExportUtils.ReportLabel
+                ExportUtils.ReportLabel = Path.GetTempPath() & "minisizing-none/"
+                Assert.ThrowsAny(Of IOException)(Sub() GasCalculator.LoadCoefficientFile())
+                ExportUtils.ReportLabel = folder
                 For i = 1 To 21
                     ExportUtils.CoefficientList(i) = 2 * nist(i - 1)
                 Next
@@ -83,6 +90,19 @@ Public Class RuleTests
     End Sub
 
     <Fact>
+    Public Sub SizingLimitsAndWarnings()
+        Run(Sub()
+                ' The most flow that may be entered: twelve stage-1 cylinders still need a bore over 40 in, and it stands.
+                Dim main = EnterSizing(Fresh(), flow:="500")
+                Assert.Equal({"12", "4"}, Cells(main.Grid1, 0).Take(2))
+                Assert.Equal("41.0", main.Grid2(1, 0).Value)
+                ' Stage 1's Z is in range, the last stage's is not.
+                EnterSizing(Fresh(), discharge:="8000")
+                Assert.True(main.lblBadZs.Visible)
+            End Sub)
+    End Sub
+
+    <Fact>
     Public Sub CommandLineArgumentIsTrimmedAndUnescaped()
         Assert.Equal("/d/a b.arsf", CallPrivate("TrimArgument", "  ""/d/a b.arsf""  "))
         Assert.Equal("""/d/a.arsf", CallPrivate("TrimArgument", """/d/a.arsf"))
@@ -95,7 +115,7 @@ Public Class RuleTests
         Dim form = Main()
         Assert.Equal("C:\...\...\Docs\f.arsf", form.ShortenPath("C:\Users\Name\Docs\f.arsf", 22))
         Assert.Equal("C:\Users\f.arsf", form.ShortenPath("C:\Users\f.arsf", 22))
-        Assert.Equal("", form.ShortenPath("C:\a-long-folder-name.arsf", 10))
+        Assert.Equal("C:\a-long-folder-name.arsf", form.ShortenPath("C:\a-long-folder-name.arsf", 10))
         ' A path of this host, as its file dialog gives it.
         Assert.Equal("/.../.../.../Sample-Typical Natural Gas.arsf", form.ShortenPath("/root\NORLETEC Demo Files\MiniSizing/Sample-Typical Natural Gas.arsf", 50))
     End Sub
