@@ -18,17 +18,17 @@ Partial Public Class MainForm
             ' the writer field for field. The first Int32 is the configuration number, and it is
             ' applied before any unit value is shown. Unlike the text format, every field is
             ' required. A short file raises an end-of-stream error and ends in the Catch below.
-            Using mingo As New System.IO.BinaryReader(File.Open(ExportUtils.ProjectName, FileMode.Open, FileAccess.Read))
+            Using reader As New System.IO.BinaryReader(File.Open(ExportUtils.ProjectName, FileMode.Open, FileAccess.Read))
 
 
                 'Reads the version number from the first Integer in the file.
-                _configVersion = mingo.ReadInt32()
+                _configVersion = reader.ReadInt32()
 
                 'Set CONFIG number to match current config.
                 SetMetricUnits(_configVersion)
 
                 'Loads combo1 selection 
-                View = mingo.ReadInt32()
+                View = reader.ReadInt32()
                 ' View holds the integer as text and is converted back on assignment. An index
                 ' outside the combo's items throws and is handled by the Catch.
                 Combo1.SelectedIndex = View
@@ -42,18 +42,18 @@ Partial Public Class MainForm
 
 
                 'Loads unit convert box values.
-                UnitConvert1.DisplayValue = NormalizeDecimalSeparator(mingo.ReadString())
-                UnitConvert2.DisplayValue = NormalizeDecimalSeparator(mingo.ReadString())
-                UnitConvert3.DisplayValue = NormalizeDecimalSeparator(mingo.ReadString())
-                UnitConvert4.DisplayValue = NormalizeDecimalSeparator(mingo.ReadString())
-                UnitConvert5.DisplayValue = NormalizeDecimalSeparator(mingo.ReadString())
-                UnitConvert6.DisplayValue = NormalizeDecimalSeparator(mingo.ReadString())
+                UnitConvert1.DisplayValue = NormalizeDecimalSeparator(reader.ReadString())
+                UnitConvert2.DisplayValue = NormalizeDecimalSeparator(reader.ReadString())
+                UnitConvert3.DisplayValue = NormalizeDecimalSeparator(reader.ReadString())
+                UnitConvert4.DisplayValue = NormalizeDecimalSeparator(reader.ReadString())
+                UnitConvert5.DisplayValue = NormalizeDecimalSeparator(reader.ReadString())
+                UnitConvert6.DisplayValue = NormalizeDecimalSeparator(reader.ReadString())
 
-                Combo3.SelectedIndex = mingo.ReadInt32()
+                Combo3.SelectedIndex = reader.ReadInt32()
 
 
                 'Select read results, show in labels only if CFM is good
-                View = NormalizeDecimalSeparator(mingo.ReadString())
+                View = NormalizeDecimalSeparator(reader.ReadString())
                 ' The string is read even in mode 2, where the label shows "0", so every later
                 ' read stays at its right position in the stream. The same holds for the three
                 ' labels below.
@@ -63,21 +63,21 @@ Partial Public Class MainForm
                     Label22.Text = "0"
                 End If
 
-                View = NormalizeDecimalSeparator(mingo.ReadString())
+                View = NormalizeDecimalSeparator(reader.ReadString())
                 If ExportUtils.ActingMode = 1 Then
                     Label23.Text = View
                 Else
                     Label23.Text = "0"
                 End If
 
-                View = NormalizeDecimalSeparator(mingo.ReadString())
+                View = NormalizeDecimalSeparator(reader.ReadString())
                 If ExportUtils.ActingMode = 1 Then
                     Label24.Text = View
                 Else
                     Label24.Text = "0"
                 End If
 
-                View = NormalizeDecimalSeparator(mingo.ReadString())
+                View = NormalizeDecimalSeparator(reader.ReadString())
                 If ExportUtils.ActingMode = 1 Then
                     Label25.Text = View
                 Else
@@ -86,14 +86,14 @@ Partial Public Class MainForm
 
 
                 'Combos and Labels
-                Combo2.Text = NormalizeDecimalSeparator(mingo.ReadString())
-                Combo4.Text = NormalizeDecimalSeparator(mingo.ReadString())
+                Combo2.Text = NormalizeDecimalSeparator(reader.ReadString())
+                Combo4.Text = NormalizeDecimalSeparator(reader.ReadString())
 
 
                 'Load table grids
-                lblNumStages.Text = NormalizeDecimalSeparator(mingo.ReadString())																			'Version 7 Edit
-                lblLoadRequired.Text = NormalizeDecimalSeparator(mingo.ReadString())																		'Version 7 Edit
-                lblPredictedBJP.Text = NormalizeDecimalSeparator(mingo.ReadString())																		'Version 7 Edit
+                lblNumStages.Text = NormalizeDecimalSeparator(reader.ReadString())																			'Version 7 Edit
+                lblLoadRequired.Text = NormalizeDecimalSeparator(reader.ReadString())																		'Version 7 Edit
+                lblPredictedBJP.Text = NormalizeDecimalSeparator(reader.ReadString())																		'Version 7 Edit
 
                 ' The stage count comes from the file itself. Every stage uses nine Singles: eight
                 ' for Grid1 columns 0 to 7 and one for Grid2 column 0. Three stages consume 27
@@ -101,27 +101,27 @@ Partial Public Class MainForm
                 ' number makes CInt throw into the Catch.
                 For Table_Index As Integer = 1 To CInt(lblNumStages.Text)
                     For inloop As Integer = 0 To 7
-                        View = CStr(mingo.ReadSingle())
+                        View = CStr(reader.ReadSingle())
                         Grid1(Table_Index, inloop).Value = CSng(View)
                     Next
 
-                    View = CStr(mingo.ReadSingle())
+                    View = CStr(reader.ReadSingle())
                     Grid2(Table_Index, 0).Value = CSng(View)
                 Next
 
 
                 'Motor capacity
-                ExportUtils.ExitPressure = CSng(mingo.ReadSingle())																	'Version 7 Edit
-                ExportUtils.ExitTemperature = CSng(mingo.ReadSingle())																	'Version 7 Edit
-                ExportUtils.OutletArea = CSng(mingo.ReadSingle())																	'Version 7 Edit
-                ExportUtils.OutletDiameter = CSng(mingo.ReadSingle())																	'Version 7 Edit
-                ExportUtils.InletArea = CSng(mingo.ReadSingle())																	'Version 7 Edit
-                ExportUtils.InletDiameter = CSng(mingo.ReadSingle())																	'Version 7 Edit
+                ExportUtils.ExitPressure = reader.ReadSingle()																	'Version 7 Edit
+                ExportUtils.ExitTemperature = reader.ReadSingle()																	'Version 7 Edit
+                ExportUtils.OutletArea = reader.ReadSingle()																	'Version 7 Edit
+                ExportUtils.OutletDiameter = reader.ReadSingle()																	'Version 7 Edit
+                ExportUtils.InletArea = reader.ReadSingle()																	'Version 7 Edit
+                ExportUtils.InletDiameter = reader.ReadSingle()																	'Version 7 Edit
 
                 'Throttle Valve Settings
                 For Index As Integer = 0 To 31																										'version 7 
                     ' Exactly 32 spring rates, indices 0 to 31, four bytes each.
-                    ExportUtils.SpringRates(Index) = CSng(mingo.ReadSingle())																	'version 7 
+                    ExportUtils.SpringRates(Index) = reader.ReadSingle()																	'version 7 
                 Next
 
 
@@ -129,29 +129,29 @@ Partial Public Class MainForm
                 For Index As Integer = 1 To 21																										'version 7 
                     ' Exactly 21 coefficients, indices 1 to 21, read as eight-byte Doubles. Index
                     ' 0 is never filled from the file.
-                    ExportUtils.CoefficientList(Index) = CDbl(mingo.ReadDouble())																	'version 7 
+                    ExportUtils.CoefficientList(Index) = reader.ReadDouble()																	'version 7 
                 Next
 
 
                 'Configuration																															'version 8 
-                UnitConvert7.ActualText = NormalizeDecimalSeparator(mingo.ReadString())
+                UnitConvert7.ActualText = NormalizeDecimalSeparator(reader.ReadString())
 
 
                 'Values stored in the files.
                 With ExportUtils.CurrentSet
 
                     '====================================================================================================
-                    .PointA.Primary = CSng(mingo.ReadSingle())																	'version 7 
-                    .PointA.Secondary = CSng(mingo.ReadSingle())																	'version 7 
+                    .PointA.Primary = reader.ReadSingle()																	'version 7 
+                    .PointA.Secondary = reader.ReadSingle()																	'version 7 
 
-                    .PointB.Primary = CSng(mingo.ReadSingle())																	'version 7 
-                    .PointB.Secondary = CSng(mingo.ReadSingle())																	'version 7 
+                    .PointB.Primary = reader.ReadSingle()																	'version 7 
+                    .PointB.Secondary = reader.ReadSingle()																	'version 7 
 
-                    .PointC.Primary = CSng(mingo.ReadSingle())																	'version 7 
-                    .PointC.Secondary = CSng(mingo.ReadSingle())																	'version 7 
+                    .PointC.Primary = reader.ReadSingle()																	'version 7 
+                    .PointC.Secondary = reader.ReadSingle()																	'version 7 
 
-                    .PointD.Primary = CSng(mingo.ReadSingle())																	'version 7 
-                    .PointD.Secondary = CSng(mingo.ReadSingle())																	'version 7 
+                    .PointD.Primary = reader.ReadSingle()																	'version 7 
+                    .PointD.Secondary = reader.ReadSingle()																	'version 7 
                     '====================================================================================================
 
                     '====================================================================================================
@@ -159,20 +159,20 @@ Partial Public Class MainForm
                         ' The six entries are read as segment X, segment Y, width and height, 24
                         ' Singles in all. With the eight point coordinates above and the rating
                         ' below, the geometry block is 33 Singles.
-                        .Segments(i).Primary = CSng(mingo.ReadSingle())																	'version 7 
-                        .Segments(i).Secondary = CSng(mingo.ReadSingle())																	'version 7 
-                        .Widths(i) = CSng(mingo.ReadSingle())																							'version 7 
-                        .Heights(i) = CSng(mingo.ReadSingle())																							'version 7 
+                        .Segments(i).Primary = reader.ReadSingle()																	'version 7 
+                        .Segments(i).Secondary = reader.ReadSingle()																	'version 7 
+                        .Widths(i) = reader.ReadSingle()																							'version 7 
+                        .Heights(i) = reader.ReadSingle()																							'version 7 
                     Next
-                    .Rating = CSng(mingo.ReadSingle())
+                    .Rating = reader.ReadSingle()
                     '====================================================================================================
                 End With
 
                 'Automatic Update.
-                chkAutoUpdate.Checked = CBool(mingo.ReadBoolean())																							'version 7
+                chkAutoUpdate.Checked = CBool(reader.ReadBoolean())																							'version 7
 
                 'Dead air cylinders
-                chkDACylinders.Checked = CBool(mingo.ReadBoolean())																							'version 7
+                chkDACylinders.Checked = CBool(reader.ReadBoolean())																							'version 7
 
             End Using
 
@@ -354,10 +354,10 @@ Partial Public Class MainForm
             ' One value per line, in the same order as the binary format. Everything after the
             ' stage tables is optional. The Peek tests below let older, shorter files load section
             ' by section.
-            Using mingo As New System.IO.StreamReader(File.Open(ExportUtils.ProjectName, FileMode.Open, FileAccess.Read))
+            Using reader As New System.IO.StreamReader(File.Open(ExportUtils.ProjectName, FileMode.Open, FileAccess.Read))
 
                 'Loads combo1 selection
-                View = mingo.ReadLine
+                View = reader.ReadLine
                 View = NormalizeDecimalSeparator(View)
 
                 ' TryParse writes into the property through VB's copy-back of a ByRef argument, so
@@ -374,7 +374,7 @@ Partial Public Class MainForm
                 End If
 
                 'Loads unit convert box values.
-                View = mingo.ReadLine
+                View = reader.ReadLine
                 View = NormalizeDecimalSeparator(View)
                 ' Each of the six unit values is one line. Text that does not parse gives 0
                 ' instead of failing the load.
@@ -382,31 +382,31 @@ Partial Public Class MainForm
                     UnitConvert1.DisplayValue = 0
                 End If
 
-                View = mingo.ReadLine
+                View = reader.ReadLine
                 View = NormalizeDecimalSeparator(View)
                 If Not Single.TryParse(View, UnitConvert2.DisplayValue) Then
                     UnitConvert2.DisplayValue = 0
                 End If
 
-                View = mingo.ReadLine
+                View = reader.ReadLine
                 View = NormalizeDecimalSeparator(View)
                 If Not Single.TryParse(View, UnitConvert3.DisplayValue) Then
                     UnitConvert3.DisplayValue = 0
                 End If
 
-                View = mingo.ReadLine
+                View = reader.ReadLine
                 View = NormalizeDecimalSeparator(View)
                 If Not Single.TryParse(View, UnitConvert4.DisplayValue) Then
                     UnitConvert4.DisplayValue = 0
                 End If
 
-                View = mingo.ReadLine
+                View = reader.ReadLine
                 View = NormalizeDecimalSeparator(View)
                 If Not Single.TryParse(View, UnitConvert5.DisplayValue) Then
                     UnitConvert5.DisplayValue = 0
                 End If
 
-                View = mingo.ReadLine
+                View = reader.ReadLine
                 View = NormalizeDecimalSeparator(View)
                 If Not Single.TryParse(View, UnitConvert6.DisplayValue) Then
                     UnitConvert6.DisplayValue = 0
@@ -414,10 +414,10 @@ Partial Public Class MainForm
 
                 ' Unlike the lines around it, this one has no fallback. Text that is not a whole
                 ' number throws into the Catch.
-                Combo3.SelectedIndex = NormalizeDecimalSeparator(mingo.ReadLine())
+                Combo3.SelectedIndex = NormalizeDecimalSeparator(reader.ReadLine())
 
                 'Select read results, show in labels only if CFM is good
-                View = NormalizeDecimalSeparator(mingo.ReadLine())
+                View = NormalizeDecimalSeparator(reader.ReadLine())
                 ' The line is read in both modes so later lines stay matched to their fields.
                 If ExportUtils.ActingMode = 1 Then
                     Label22.Text = View
@@ -426,7 +426,7 @@ Partial Public Class MainForm
                     Label22.Text = "0"
                 End If
 
-                View = NormalizeDecimalSeparator(mingo.ReadLine())
+                View = NormalizeDecimalSeparator(reader.ReadLine())
                 If ExportUtils.ActingMode = 1 Then
                     Label23.Text = View
 
@@ -434,7 +434,7 @@ Partial Public Class MainForm
                     Label23.Text = "0"
                 End If
 
-                View = NormalizeDecimalSeparator(mingo.ReadLine())
+                View = NormalizeDecimalSeparator(reader.ReadLine())
                 If ExportUtils.ActingMode = 1 Then
                     Label24.Text = View
 
@@ -442,7 +442,7 @@ Partial Public Class MainForm
                     Label24.Text = "0"
                 End If
 
-                View = NormalizeDecimalSeparator(mingo.ReadLine())
+                View = NormalizeDecimalSeparator(reader.ReadLine())
                 If ExportUtils.ActingMode = 1 Then
                     Label25.Text = View
 
@@ -451,26 +451,26 @@ Partial Public Class MainForm
                 End If
 
                 'Combos and Labels
-                Combo2.Text = NormalizeDecimalSeparator(mingo.ReadLine())
-                Combo4.Text = NormalizeDecimalSeparator(mingo.ReadLine())
+                Combo2.Text = NormalizeDecimalSeparator(reader.ReadLine())
+                Combo4.Text = NormalizeDecimalSeparator(reader.ReadLine())
 
                 'Load table grids
-                lblNumStages.Text = NormalizeDecimalSeparator(mingo.ReadLine())
-                lblLoadRequired.Text = NormalizeDecimalSeparator(mingo.ReadLine())
-                lblPredictedBJP.Text = NormalizeDecimalSeparator(mingo.ReadLine())
+                lblNumStages.Text = NormalizeDecimalSeparator(reader.ReadLine())
+                lblLoadRequired.Text = NormalizeDecimalSeparator(reader.ReadLine())
+                lblPredictedBJP.Text = NormalizeDecimalSeparator(reader.ReadLine())
 
                 ' Nine lines per stage, as in the binary format. A stage count that is not a whole
                 ' number throws into the Catch.
                 For table_Index As Integer = 1 To CInt(lblNumStages.Text)
                     For inloop As Integer = 0 To 7
-                        View = NormalizeDecimalSeparator(mingo.ReadLine())
+                        View = NormalizeDecimalSeparator(reader.ReadLine())
                         If Not Single.TryParse(View, Grid1(table_Index, inloop).Value) Then
                             Grid1(table_Index, inloop).Value = 0
                         End If
 
                     Next
 
-                    View = NormalizeDecimalSeparator(mingo.ReadLine())
+                    View = NormalizeDecimalSeparator(reader.ReadLine())
                     If Not Single.TryParse(View, Grid2(table_Index, 0).Value) Then
                         Grid2(table_Index, 0).Value = 0
                     End If
@@ -478,45 +478,45 @@ Partial Public Class MainForm
                 Next
 
                 'First things first -- don't attempt to load these values if no additional lines of text to read
-                If mingo.Peek <> -1 Then
+                If reader.Peek <> -1 Then
 
                     'Motor capacity
 
-                    View = NormalizeDecimalSeparator(mingo.ReadLine())
+                    View = NormalizeDecimalSeparator(reader.ReadLine())
                     ' Reached only when lines remain after the stage tables. Otherwise the Else at
                     ' the end of this block supplies defaults.
                     If Not Single.TryParse(View, ExportUtils.ExitPressure) Then
                         ExportUtils.ExitPressure = 0
                     End If
 
-                    View = NormalizeDecimalSeparator(mingo.ReadLine())
+                    View = NormalizeDecimalSeparator(reader.ReadLine())
                     If Not Single.TryParse(View, ExportUtils.ExitTemperature) Then
                         ExportUtils.ExitTemperature = 0
                     End If
 
-                    View = NormalizeDecimalSeparator(mingo.ReadLine())
+                    View = NormalizeDecimalSeparator(reader.ReadLine())
                     If Not Single.TryParse(View, ExportUtils.OutletArea) Then
                         ExportUtils.OutletArea = 0
                     End If
 
-                    View = NormalizeDecimalSeparator(mingo.ReadLine())
+                    View = NormalizeDecimalSeparator(reader.ReadLine())
                     If Not Single.TryParse(View, ExportUtils.OutletDiameter) Then
                         ExportUtils.OutletDiameter = 0
                     End If
 
-                    View = NormalizeDecimalSeparator(mingo.ReadLine())
+                    View = NormalizeDecimalSeparator(reader.ReadLine())
                     If Not Single.TryParse(View, ExportUtils.InletArea) Then
                         ExportUtils.InletArea = 0
                     End If
 
-                    View = NormalizeDecimalSeparator(mingo.ReadLine())
+                    View = NormalizeDecimalSeparator(reader.ReadLine())
                     If Not Single.TryParse(View, ExportUtils.InletDiameter) Then
                         ExportUtils.InletDiameter = 0
                     End If
 
                     'Throttle Valve Settings
                     For Index As Integer = 0 To 31
-                        View = NormalizeDecimalSeparator(mingo.ReadLine())
+                        View = NormalizeDecimalSeparator(reader.ReadLine())
                         If Not Single.TryParse(View, ExportUtils.SpringRates(Index)) Then
                             ExportUtils.SpringRates(Index) = 0
                         End If
@@ -525,93 +525,93 @@ Partial Public Class MainForm
                     ' Each further section is tested at its boundary. A file may end at any of
                     ' them, and the fields after that point keep what ResetForm left, apart from
                     ' the Else branches.
-                    If mingo.Peek <> -1 Then
+                    If reader.Peek <> -1 Then
 
                         'Temperature Limit Warnings
                         For Index As Integer = 1 To 21
-                            View = NormalizeDecimalSeparator(mingo.ReadLine())
+                            View = NormalizeDecimalSeparator(reader.ReadLine())
                             ' Indices 1 to 21, parsed as Double; index 0 is not read.
                             If Not Double.TryParse(View, ExportUtils.CoefficientList(Index)) Then
                                 ExportUtils.CoefficientList(Index) = 0
                             End If
                         Next
 
-                        If mingo.Peek <> -1 Then
+                        If reader.Peek <> -1 Then
                             'Configuration
-                            View = NormalizeDecimalSeparator(mingo.ReadLine())
+                            View = NormalizeDecimalSeparator(reader.ReadLine())
                             ' The configuration number comes this late in the text format, so the
                             ' caller applies the units only after the whole file has been read.
                             If Not Integer.TryParse(View, _configVersion) Then
                                 _configVersion = 0
                             End If
 
-                            If mingo.Peek <> -1 Then
-                                UnitConvert7.ActualText = NormalizeDecimalSeparator(mingo.ReadLine())
+                            If reader.Peek <> -1 Then
+                                UnitConvert7.ActualText = NormalizeDecimalSeparator(reader.ReadLine())
 
-                                If mingo.Peek <> -1 Then
+                                If reader.Peek <> -1 Then
                                     With ExportUtils.CurrentSet
-                                        View = NormalizeDecimalSeparator(mingo.ReadLine())
+                                        View = NormalizeDecimalSeparator(reader.ReadLine())
                                         If Not Single.TryParse(View, .PointA.Primary) Then
                                             .PointA.Primary = 0
                                         End If
-                                        View = NormalizeDecimalSeparator(mingo.ReadLine())
+                                        View = NormalizeDecimalSeparator(reader.ReadLine())
                                         If Not Single.TryParse(View, .PointA.Secondary) Then
                                             .PointA.Secondary = 0
                                         End If
 
-                                        View = NormalizeDecimalSeparator(mingo.ReadLine())
+                                        View = NormalizeDecimalSeparator(reader.ReadLine())
                                         If Not Single.TryParse(View, .PointB.Primary) Then
                                             .PointB.Primary = 0
                                         End If
 
-                                        View = NormalizeDecimalSeparator(mingo.ReadLine())
+                                        View = NormalizeDecimalSeparator(reader.ReadLine())
                                         If Not Single.TryParse(View, .PointB.Secondary) Then
                                             .PointB.Secondary = 0
                                         End If
 
-                                        View = NormalizeDecimalSeparator(mingo.ReadLine())
+                                        View = NormalizeDecimalSeparator(reader.ReadLine())
                                         If Not Single.TryParse(View, .PointC.Primary) Then
                                             .PointC.Primary = 0
                                         End If
 
-                                        View = NormalizeDecimalSeparator(mingo.ReadLine())
+                                        View = NormalizeDecimalSeparator(reader.ReadLine())
                                         If Not Single.TryParse(View, .PointC.Secondary) Then
                                             .PointC.Secondary = 0
                                         End If
 
-                                        View = NormalizeDecimalSeparator(mingo.ReadLine())
+                                        View = NormalizeDecimalSeparator(reader.ReadLine())
                                         If Not Single.TryParse(View, .PointD.Primary) Then
                                             .PointD.Primary = 0
                                         End If
 
-                                        View = NormalizeDecimalSeparator(mingo.ReadLine())
+                                        View = NormalizeDecimalSeparator(reader.ReadLine())
                                         If Not Single.TryParse(View, .PointD.Secondary) Then
                                             .PointD.Secondary = 0
                                         End If
 
                                         For i As Integer = 1 To 6
-                                            View = NormalizeDecimalSeparator(mingo.ReadLine())
+                                            View = NormalizeDecimalSeparator(reader.ReadLine())
                                             If Not Single.TryParse(View, .Segments(i).Primary) Then
                                                 .Segments(i).Primary = 0
                                             End If
 
-                                            View = NormalizeDecimalSeparator(mingo.ReadLine())
+                                            View = NormalizeDecimalSeparator(reader.ReadLine())
                                             If Not Single.TryParse(View, .Segments(i).Secondary) Then
                                                 .Segments(i).Secondary = 0
                                             End If
 
-                                            View = NormalizeDecimalSeparator(mingo.ReadLine())
+                                            View = NormalizeDecimalSeparator(reader.ReadLine())
                                             If Not Single.TryParse(View, .Widths(i)) Then
                                                 .Widths(i) = 0
                                             End If
 
-                                            View = NormalizeDecimalSeparator(mingo.ReadLine())
+                                            View = NormalizeDecimalSeparator(reader.ReadLine())
                                             If Not Single.TryParse(View, .Heights(i)) Then
                                                 .Heights(i) = 0
                                             End If
                                         Next
 
-                                        View = NormalizeDecimalSeparator(mingo.ReadLine())
+                                        View = NormalizeDecimalSeparator(reader.ReadLine())
                                         If Not Single.TryParse(View, .Rating) Then
                                             .Rating = 0
                                         End If
@@ -619,10 +619,10 @@ Partial Public Class MainForm
                                         ' Both check-box lines are read under one test. CBool
                                         ' accepts "True", "False" or a number. Any other text
                                         ' throws into the Catch, which resets the whole form.
-                                        If mingo.Peek <> -1 Then
+                                        If reader.Peek <> -1 Then
                                             'Automatic Update.
-                                            chkAutoUpdate.Checked = CBool(NormalizeDecimalSeparator(mingo.ReadLine()))
-                                            chkDACylinders.Checked = CBool(NormalizeDecimalSeparator(mingo.ReadLine()))
+                                            chkAutoUpdate.Checked = CBool(NormalizeDecimalSeparator(reader.ReadLine()))
+                                            chkDACylinders.Checked = CBool(NormalizeDecimalSeparator(reader.ReadLine()))
                                         End If
                                     End With
                                 End If
