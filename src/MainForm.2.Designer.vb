@@ -37,7 +37,7 @@ Partial Class MainForm
 	Friend WithEvents chkDACylinders As System.Windows.Forms.CheckBox
 	Friend WithEvents chkAutoUpdate As System.Windows.Forms.CheckBox
 	Friend WithEvents lblBadZs As System.Windows.Forms.Label
-	Friend WithEvents HighVelocityLabel As System.Windows.Forms.Label
+	Friend WithEvents lblHighFPM As System.Windows.Forms.Label
 	Friend WithEvents Label30 As System.Windows.Forms.Label
 	Friend WithEvents Combo4 As System.Windows.Forms.ComboBox
 	Friend WithEvents Label29 As System.Windows.Forms.Label

@@ -84,7 +84,7 @@ Partial Public Class MainForm
 
             _isInitializing = False
 
-            HighVelocityLabel.Text = HighVelocityLabel.Text.Replace("(fpm)", "(m/min)")
+            lblHighFPM.Text = lblHighFPM.Text.Replace("(fpm)", "(m/min)")
             Label12.Text = Label12.Text.Replace("MMscfd", "MMscmd")
 
             ' Grid1 must have at least 8 rows and Grid2 at least 4, each with a non-Nothing
@@ -239,7 +239,7 @@ Partial Public Class MainForm
 
             _isInitializing = False
 
-            HighVelocityLabel.Text = HighVelocityLabel.Text.Replace("(m/min)", "(fpm)")
+            lblHighFPM.Text = lblHighFPM.Text.Replace("(m/min)", "(fpm)")
             Label12.Text = Label12.Text.Replace("MMscmd", "MMscfd")
 
             StringResult = Grid1.Rows(2).Cells(0).Value.ToString
@@ -397,7 +397,7 @@ Partial Public Class MainForm
     ''' Every change of selection recalculates, and options 1 and 2 open their input dialog each
     ''' time.
     ''' </summary>
-    Private Sub OnRecalculateClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Combo1.SelectedIndexChanged
+    Private Sub OnGasDefinitionChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Combo1.SelectedIndexChanged
 
         UpdateResults()
 

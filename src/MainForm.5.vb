@@ -14,7 +14,7 @@ Partial Public Class MainForm
         ' not stale figures.
         lblPredictedBJP.Text = "0"
         lblBadZs.Visible = False
-        doubleActing = CBool(chkDACylinders.Checked)
+        doubleActing = chkDACylinders.Checked
         For stage = 1 To ExportUtils.StageTotal
             Grid2(stage, 0).Value = Nothing
         Next

@@ -22,7 +22,7 @@ Partial Public Class MainForm
         End If
     End Function
 
-    Private Sub OnResourcesButtonClick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnuCompRes.Click
+    Private Sub OnCompressorResourcesClick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnuCompRes.Click
         ' Setting TopMost on and then off brings the open window to the front without leaving it
         ' pinned above other windows.
         If _compressorResourcesForm.Visible = True Then
@@ -41,11 +41,11 @@ Partial Public Class MainForm
 
     End Sub
 
-    Private Sub OnInputValueChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles chkAutoUpdate.CheckedChanged
+    Private Sub OnAutoSelectChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles chkAutoUpdate.CheckedChanged
         If Not _isInitializing Then Call Recalculate()
     End Sub
 
-    Private Sub OnOutputValueChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles chkDACylinders.CheckedChanged
+    Private Sub OnSingleActingChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles chkDACylinders.CheckedChanged
         If Not _isInitializing Then Call Recalculate()
     End Sub
 
@@ -136,7 +136,7 @@ Partial Public Class MainForm
         Grid1.Columns(6).Visible = False
         Grid2.Columns(5).Visible = False
         Grid2.Columns(6).Visible = False
-        HighVelocityLabel.Visible = False
+        lblHighFPM.Visible = False
 
         chkAutoUpdate.Checked = True
         My.Forms.OptionsForm.optVol1.Checked = True
@@ -153,13 +153,13 @@ Partial Public Class MainForm
 
     End Sub
 
-    Private Sub CalculateSizing(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnueRCM.Click
+    Private Sub ExportToViewer(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnueRCM.Click
         Dim sTemp, sOutStr As String
         Dim iTemp As Integer
         Dim fTemp As Single
         Dim i_a, i_b As Integer
         Dim mbMsgBoxResult As NORLETEC_Message_Box.NORLETECMsgBox = New NORLETEC_Message_Box.NORLETECMsgBox
-        Dim BoreSize As Single
+        Dim fValue As Single
 
         If ExportUtils.ExportEnabled Then
             ' Any answer other than Yes cancels the export before units are switched.
@@ -172,28 +172,28 @@ Partial Public Class MainForm
 
             'SET ROD LOADS TO ZERO
             For i_b = 1 To ExportUtils.StageTotal
-                Grid1(i_b, 0).Value = CInt(0)
+                Grid1(i_b, 0).Value = 0
             Next i_b
 
-            ' BoreSize first holds the size entry for conversion and is then reused for the
-            ' predicted value.
-            If Single.TryParse(Combo4.Text, BoreSize) = False Then
-                BoreSize = 0
+            ' fValue first holds the stroke entry for conversion and is then reused for the
+            ' predicted power.
+            If Single.TryParse(Combo4.Text, fValue) = False Then
+                fValue = 0
             End If
-            Combo4.Text = ConvertUnit(BoreSize, "MM", "IN")
+            Combo4.Text = ConvertUnit(fValue, "MM", "IN")
             UnitConvert1.Focus()
 
         End If
 
         Randomize(DateAndTime.Timer)
 
-        If Single.TryParse(lblPredictedBJP.Text, BoreSize) = False Then
-            BoreSize = 0
+        If Single.TryParse(lblPredictedBJP.Text, fValue) = False Then
+            fValue = 0
         End If
 
         ' A predicted value of zero or less, including unparsable text, stops the export with an
         ' error.
-        If BoreSize <= 0 Then
+        If fValue <= 0 Then
             mbMsgBoxResult = New NORLETEC_Message_Box.NORLETECMsgBox
             mbMsgBoxResult.Display(_resources.GetString("sError01"), MsgBoxStyle.OkOnly, _resources.GetString("sMsgBoxTitle"), "", _resources.GetString("sOk"), "", Nothing, Nothing)
 
@@ -384,7 +384,7 @@ Partial Public Class MainForm
 
     End Sub
 
-    Private Sub OnFirstFieldKeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles Combo1.KeyPress
+    Private Sub OnGasDefinitionKeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles Combo1.KeyPress
 
         ' Clearing KeyChar swallows the Enter key, so no character or beep follows the focus move.
         If eventArgs.KeyChar = Chr(13) Then
@@ -394,23 +394,23 @@ Partial Public Class MainForm
 
     End Sub
 
-    Private Sub OnFlowRateEnter(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Combo2.Enter
+    Private Sub OnSpeedEnter(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Combo2.Enter
 
         Call Combo2.SelectAll()
 
     End Sub
 
-    Private Sub OnFlowRateLeave(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Combo2.SelectedIndexChanged
+    Private Sub OnSpeedChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Combo2.SelectedIndexChanged
 
-        RecalculateSizeSteps()
+        SelectStrokeForSpeed()
 
     End Sub
 
-    Private Sub RecalculateSizeSteps()
+    Private Sub SelectStrokeForSpeed()
         If _isInitializing Then Exit Sub
 
         Dim fSpeed As Single
-        Dim fBore As Single
+        Dim fStroke As Single
 
 
         If Single.TryParse(Combo2.Text, fSpeed) = False Then
@@ -421,58 +421,58 @@ Partial Public Class MainForm
 
         ' For a speed of 1000 this gives about 5.65. Flooring to a quarter makes it 5.5, and the
         ' result is capped at 20.
-        fBore = CSng(3160.2 * (fSpeed ^ -0.916))
-        fBore = Int(fBore * 4) / 4
-        If fBore > 20 Then fBore = 20
+        fStroke = CSng(3160.2 * (fSpeed ^ -0.916))
+        fStroke = Int(fStroke * 4) / 4
+        If fStroke > 20 Then fStroke = 20
 
         If ExportUtils.ExportEnabled Then
-            fBore = ConvertUnit(fBore, "IN", "MM")
+            fStroke = ConvertUnit(fStroke, "IN", "MM")
 
-            ' The text already holds this value, so assigning it would raise no change. The size
+            ' The text already holds this value, so assigning it would raise no change. The stroke
             ' is processed directly instead.
-            If Combo4.Text = Format(fBore, "##0.00") Then
-                ProcessSizeEntry()
+            If Combo4.Text = Format(fStroke, "##0.00") Then
+                ProcessStrokeEntry()
             Else
-                Combo4.Text = Format(fBore, "##0.00")
+                Combo4.Text = Format(fStroke, "##0.00")
             End If      'This will indirectly do a recalculation
 
-            fBore = 0
-            ' Recalculates until an estimated flow appears, up to about eleven passes. fBore
+            fStroke = 0
+            ' Recalculates until an estimated flow appears, up to about eleven passes. fStroke
             ' serves only as the pass counter from here on.
             Do
                 Recalculate()
-                fBore = fBore + 25.4
-            Loop Until fBore > 254 Or CSng(lblEstimatedFlow.Text) > 0
+                fStroke = fStroke + 25.4
+            Loop Until fStroke > 254 Or CSng(lblEstimatedFlow.Text) > 0
 
         Else
-            If Combo4.Text = Format(fBore, "#0.00") Then
-                ProcessSizeEntry()
+            If Combo4.Text = Format(fStroke, "#0.00") Then
+                ProcessStrokeEntry()
             Else
-                Combo4.Text = Format(fBore, "#0.00")
+                Combo4.Text = Format(fStroke, "#0.00")
             End If      'This will indirectly do a recalculation
 
-            fBore = 0
+            fStroke = 0
             Do
 
                 Recalculate()
 
-                fBore = fBore + 1
+                fStroke = fStroke + 1
 
-            Loop Until fBore > 10 Or CSng(lblEstimatedFlow.Text) > 0
+            Loop Until fStroke > 10 Or CSng(lblEstimatedFlow.Text) > 0
 
         End If
 
     End Sub
 
-    Private Sub OnSizeLeave(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Combo4.SelectedIndexChanged
+    Private Sub OnStrokeChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Combo4.SelectedIndexChanged
 
-        ProcessSizeEntry()
+        ProcessStrokeEntry()
 
     End Sub
 
-    Private Sub ProcessSizeEntry()
+    Private Sub ProcessStrokeEntry()
 
-        Dim fBore As Single
+        Dim fStroke As Single
         Dim fSpeed As Single
         Dim fTemp As Single
         Dim sTemp As String
@@ -489,28 +489,28 @@ Partial Public Class MainForm
             Combo4.Text = s2(0)
         End If
 
-        If Single.TryParse(Combo4.Text, fBore) = False Then
-            fBore = 0
+        If Single.TryParse(Combo4.Text, fStroke) = False Then
+            fStroke = 0
         End If
 
-        If ExportUtils.ExportEnabled Then fBore = ConvertUnit(fBore, "MM", "IN")
+        If ExportUtils.ExportEnabled Then fStroke = ConvertUnit(fStroke, "MM", "IN")
 
-        If fBore <= 0 Then Exit Sub
+        If fStroke <= 0 Then Exit Sub
 
 
         If Single.TryParse(Combo2.Text, fSpeed) = False Then
             fSpeed = 0
         End If
 
-        ' In metric mode the size was converted to inches above, so the limit of 1200 is always
+        ' In metric mode the stroke was converted to inches above, so the limit of 1200 is always
         ' compared in the same units. For example, 900 × 2 × 9 / 12 = 1350 shows the warning.
-        fTemp = fSpeed * 2.0F * fBore / 12.0F
+        fTemp = fSpeed * 2.0F * fStroke / 12.0F
 
         If fTemp <= 0 Then Exit Sub
         If fTemp > 1200 Then
-            HighVelocityLabel.Visible = True
+            lblHighFPM.Visible = True
         Else
-            HighVelocityLabel.Visible = False
+            lblHighFPM.Visible = False
         End If
 
         fTemp = 0
@@ -532,7 +532,7 @@ Partial Public Class MainForm
 
     End Sub
 
-    Private Sub OnFlowRateKeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles Combo2.KeyPress
+    Private Sub OnSpeedKeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles Combo2.KeyPress
 
         ' Only digits, dot, comma, backspace and Enter get through; all other keys are discarded.
         If eventArgs.KeyChar <> Chr(13) Then
@@ -545,12 +545,12 @@ Partial Public Class MainForm
 
     End Sub
 
-    Private Sub OnFlowRateChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Combo3.SelectedIndexChanged
+    Private Sub OnMaxRatioChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Combo3.SelectedIndexChanged
         If _isInitializing Then Exit Sub
         RecalculateStages()
     End Sub
 
-    Private Sub OnSizeKeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles Combo4.KeyPress
+    Private Sub OnStrokeKeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles Combo4.KeyPress
 
         If eventArgs.KeyChar <> Chr(13) Then
             If Not (eventArgs.KeyChar = Chr(8) Or eventArgs.KeyChar = "."c) Then
@@ -562,7 +562,7 @@ Partial Public Class MainForm
 
     End Sub
 
-    Private Sub OnSizeEnterKeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles Combo3.KeyPress
+    Private Sub OnMaxRatioKeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles Combo3.KeyPress
 
         If eventArgs.KeyChar = Chr(13) Then
             eventArgs.KeyChar = Chr(0)
@@ -571,11 +571,11 @@ Partial Public Class MainForm
 
     End Sub
 
-    Private Sub OnSizeEnter(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Combo4.Enter
+    Private Sub OnStrokeEnter(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Combo4.Enter
         Call Combo4.SelectAll()
     End Sub
 
-    Private Sub OnSettingsClick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnuPressureDrops.Click
+    Private Sub OnPressureDropsClick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnuPressureDrops.Click
         ' Stages are recalculated after the dialog closes, whichever way it was closed.
         My.Forms.PressureDropForm.ShowDialog(Me)
         RecalculateStages()

@@ -16,7 +16,6 @@ Partial Public Class MainForm
             Dim MyMsgBox As New NORLETEC_Message_Box.NORLETECMsgBox
 
             If e.CloseReason = CloseReason.TaskManagerClosing Or e.CloseReason = CloseReason.WindowsShutDown Then
-                Dim DELLIST3 As String = System.IO.Path.GetTempPath & "eSF_*.rvf"
                 For Each delfile As String In Directory.GetFiles(System.IO.Path.GetTempPath, "eSF_*.rvf")
                     File.Delete(delfile)
                 Next
@@ -33,7 +32,6 @@ Partial Public Class MainForm
                     ' Answering No keeps the application open and leaves the temp files in place.
                     e.Cancel = True
                 Else
-                    Dim DELLIST3 As String = System.IO.Path.GetTempPath & "eSF_*.rvf"
                     For Each delfile As String In Directory.GetFiles(System.IO.Path.GetTempPath, "eSF_*.rvf")
                         File.Delete(delfile)
                     Next
@@ -70,7 +68,7 @@ Partial Public Class MainForm
     ''' <summary>
     ''' While _isInitializing is set, values can be loaded without a recalculation for every field.
     ''' </summary>
-    Private Sub HandleShown(ByVal sender As System.Object) Handles UnitConvert1.TextAltered, UnitConvert2.TextAltered, UnitConvert3.TextAltered, UnitConvert4.TextAltered, UnitConvert5.TextAltered, UnitConvert6.TextAltered, UnitConvert7.TextAltered
+    Private Sub OnUnitTextAltered(ByVal sender As System.Object) Handles UnitConvert1.TextAltered, UnitConvert2.TextAltered, UnitConvert3.TextAltered, UnitConvert4.TextAltered, UnitConvert5.TextAltered, UnitConvert6.TextAltered, UnitConvert7.TextAltered
         If _isInitializing = False Then RecalculateStages()
     End Sub
 
@@ -108,7 +106,7 @@ Partial Public Class MainForm
     ''' held in psia and feet, so metric input is converted before clamping and converted back for
     ''' display.
     ''' </summary>
-    Private Sub UnitDisplayChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles UnitConvert1.Leave, UnitConvert2.Leave, UnitConvert3.Leave, UnitConvert4.Leave, UnitConvert5.Leave, UnitConvert6.Leave, UnitConvert7.Leave
+    Private Sub OnUnitFieldLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles UnitConvert1.Leave, UnitConvert2.Leave, UnitConvert3.Leave, UnitConvert4.Leave, UnitConvert5.Leave, UnitConvert6.Leave, UnitConvert7.Leave
         Dim ctl As UnitConversion.UnitConvert
         Dim sCtl As String
         ctl = DirectCast(sender, UnitConversion.UnitConvert)
@@ -197,7 +195,7 @@ Partial Public Class MainForm
         End If
     End Sub
 
-    Private Sub GridCellClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles Grid1.CellEndEdit
+    Private Sub OnGridCellEndEdit(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles Grid1.CellEndEdit
         Recalculate()
     End Sub
 
@@ -323,26 +321,24 @@ Partial Public Class MainForm
 
     End Sub
 
-    Private Sub ReloadData(ByVal sender As Object, ByVal e As System.EventArgs) Handles Combo4.Leave
-        ProcessSizeEntry()
+    Private Sub OnStrokeLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles Combo4.Leave
+        ProcessStrokeEntry()
     End Sub
 
-    Private Sub CalculateResults(ByVal sender As Object, ByVal e As System.EventArgs) Handles Combo2.Leave
-        RecalculateSizeSteps()
+    Private Sub OnSpeedLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles Combo2.Leave
+        SelectStrokeForSpeed()
     End Sub
 
-    Private Sub ResetLanguage(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuChangeLanguage.Click
+    Private Sub ChangeLanguage(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuChangeLanguage.Click
         Dim mymsg As New NORLETEC_Message_Box.NORLETECMsgBox
         Dim result As MsgBoxResult
 
         Dim files() As String
         Dim delFile As String
         '*** Delete all of the temp images ***
-        Dim DELLIST As String
         result = mymsg.Display(_resources.GetString("sWarning"), MsgBoxStyle.YesNo, _resources.GetString("sMsgBoxTitle"), _resources.GetString("sYes"), _resources.GetString("sNo"))
         If result = MsgBoxResult.No Then
         Else
-            DELLIST = ExportUtils.ReportLabel & "eSF_*.rvf"
             files = Directory.GetFiles(ExportUtils.ReportLabel, "eSF_*.rvf")
             For Each delFile In files
                 File.Delete(delFile)
@@ -355,7 +351,7 @@ Partial Public Class MainForm
 
     End Sub
 
-    Private Sub ShowResultsPanel(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuNew.Click
+    Private Sub OnNewClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuNew.Click
         ResetForm(True)
     End Sub
 

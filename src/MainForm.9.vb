@@ -11,11 +11,11 @@ Partial Public Class MainForm
     Dim _pendingFileName As String
     Public _savedFilePath As String
 
-    Private Sub OnAboutClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox3.Click
+    Private Sub OnCompressorTypesClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox3.Click
         My.Forms.CompressorTypesForm.ShowDialog(Me)
     End Sub
 
-    Private Sub OnStageKeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Combo2.KeyDown
+    Private Sub OnSpeedKeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Combo2.KeyDown
         If e.KeyCode = Keys.Enter Then
             ' Suppressing the key press keeps Enter from reaching the combo box after focus moves.
             e.SuppressKeyPress = True
@@ -23,7 +23,7 @@ Partial Public Class MainForm
         End If
     End Sub
 
-    Private Sub OnAutoUpdateKeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Combo4.KeyDown
+    Private Sub OnStrokeKeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Combo4.KeyDown
         If e.KeyCode = Keys.Enter Then
             e.SuppressKeyPress = True
             chkAutoUpdate.Focus()
@@ -48,7 +48,7 @@ Partial Public Class MainForm
     End Sub
 
     'Show a license dialog after clicking the license button on the menu
-    Private Sub OnMessageShown(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuLicense.Click
+    Private Sub OnLicenseClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuLicense.Click
 
         With My.Forms.LicenseDialog
             ' The licence dialog is reused as a read-only view: Reject is hidden and Accept
@@ -61,7 +61,7 @@ Partial Public Class MainForm
 
     End Sub
 
-    Private Sub SaveStateToFile(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuSaveAs.Click
+    Private Sub SaveFileAs(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuSaveAs.Click
         Dim myStream As Stream
         Dim K, L As Integer
         Dim LoadArray(,) As Single

@@ -94,7 +94,7 @@ Partial Class MainForm
         Me.chkDACylinders = New System.Windows.Forms.CheckBox()
         Me.chkAutoUpdate = New System.Windows.Forms.CheckBox()
         Me.lblBadZs = New System.Windows.Forms.Label()
-        Me.HighVelocityLabel = New System.Windows.Forms.Label()
+        Me.lblHighFPM = New System.Windows.Forms.Label()
         Me.Label30 = New System.Windows.Forms.Label()
         Me.Combo4 = New System.Windows.Forms.ComboBox()
         Me.Label29 = New System.Windows.Forms.Label()
@@ -334,7 +334,7 @@ Partial Class MainForm
         Me.GroupBox2.Controls.Add(Me.chkDACylinders)
         Me.GroupBox2.Controls.Add(Me.chkAutoUpdate)
         Me.GroupBox2.Controls.Add(Me.lblBadZs)
-        Me.GroupBox2.Controls.Add(Me.HighVelocityLabel)
+        Me.GroupBox2.Controls.Add(Me.lblHighFPM)
         Me.GroupBox2.Controls.Add(Me.Label30)
         Me.GroupBox2.Controls.Add(Me.Combo4)
         Me.GroupBox2.Controls.Add(Me.Label29)
@@ -613,12 +613,12 @@ Partial Class MainForm
         Me.lblBadZs.ForeColor = System.Drawing.Color.White
         Me.lblBadZs.Name = "lblBadZs"
         '
-        'HighVelocityLabel
+        'lblHighFPM
         '
-        Me.HighVelocityLabel.BackColor = System.Drawing.Color.Firebrick
-        resources.ApplyResources(Me.HighVelocityLabel, "lblHighFPM")
-        Me.HighVelocityLabel.ForeColor = System.Drawing.Color.White
-        Me.HighVelocityLabel.Name = "lblHighFPM"
+        Me.lblHighFPM.BackColor = System.Drawing.Color.Firebrick
+        resources.ApplyResources(Me.lblHighFPM, "lblHighFPM")
+        Me.lblHighFPM.ForeColor = System.Drawing.Color.White
+        Me.lblHighFPM.Name = "lblHighFPM"
         '
         'Label30
         '

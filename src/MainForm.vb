@@ -194,8 +194,7 @@ Partial Public Class MainForm
     Private Function TrimArgument(ByVal argument As String) As String
         Dim result As String
 
-        result = argument
-        result = result.Trim
+        result = argument.Trim
 
         ' An empty or all-blank argument makes Substring throw here; the caller's Catch reports
         ' it.
@@ -315,10 +314,8 @@ Partial Public Class MainForm
     Public Function ShortenPath(ByVal path As String, ByVal maxLength As Long) As String
         Dim parts() As String
         Dim i As Integer
-        Dim result As String
         If Len(path) <= maxLength Then
-            result = path
-            Return result
+            Return path
         End If
         ' A long path with fewer than three parts skips the loop and is returned as it is.
         Dim shortened As String = path
@@ -337,8 +334,7 @@ Partial Public Class MainForm
             shortened = Join(parts, separator)
             If Len(shortened) <= maxLength Then Exit For
         Next i
-        result = shortened
-        Return result
+        Return shortened
     End Function
 
 End Class
