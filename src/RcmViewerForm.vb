@@ -402,37 +402,31 @@ Public Class RcmViewerForm
     Private Sub cmdProceed_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdProceed.Click
         '   - - - Save to State IO Units  - - -
         Dim i As Integer
-        ' This reuses one reference per slot. No control is created or disposed here.
-        Dim unit As UnitConversion.UnitConvert
 
         With ExportUtils.CurrentSet
             'Pressure
-            .PointA.Primary = CType(Me.UnitConvert0.DisplayValue, Single)
-            .PointA.Secondary = CType(Me.UnitConvert1.DisplayValue, Single)
-            .PointB.Primary = CType(Me.UnitConvert2.DisplayValue, Single)
-            .PointB.Secondary = CType(Me.UnitConvert3.DisplayValue, Single)
+            .PointA.Primary = Me.UnitConvert0.DisplayValue
+            .PointA.Secondary = Me.UnitConvert1.DisplayValue
+            .PointB.Primary = Me.UnitConvert2.DisplayValue
+            .PointB.Secondary = Me.UnitConvert3.DisplayValue
             'Speed
-            .PointC.Primary = CType(Me.UnitConvert4.DisplayValue, Single)
-            .PointC.Secondary = CType(Me.UnitConvert5.DisplayValue, Single)
+            .PointC.Primary = Me.UnitConvert4.DisplayValue
+            .PointC.Secondary = Me.UnitConvert5.DisplayValue
             'Load Rating
-            .PointD.Primary = CType(Me.UnitConvert6.DisplayValue / 100, Single)
-            .PointD.Secondary = CType(Me.UnitConvert7.DisplayValue / 100, Single)
+            .PointD.Primary = Me.UnitConvert6.DisplayValue / 100
+            .PointD.Secondary = Me.UnitConvert7.DisplayValue / 100
             For i = 1 To 6
                 ' This uses the same slot mapping as InitUserObject, so the two loops must change
                 ' together. Locked stages are written back too, holding whatever value was loaded
                 ' for them.
-                unit = Me.unitArray(6 + 2 * i)
-                .Segments(i).Primary = CType(unit.DisplayValue, Single)
-                unit = Me.unitArray(7 + 2 * i)
-                .Segments(i).Secondary = CType(unit.DisplayValue, Single)
-                unit = Me.unitArray(18 + 2 * i)
-                .Widths(i) = CType(unit.DisplayValue, Single)
-                unit = Me.unitArray(19 + 2 * i)
-                .Heights(i) = CType(unit.DisplayValue, Single)
+                .Segments(i).Primary = Me.unitArray(6 + 2 * i).DisplayValue
+                .Segments(i).Secondary = Me.unitArray(7 + 2 * i).DisplayValue
+                .Widths(i) = Me.unitArray(18 + 2 * i).DisplayValue
+                .Heights(i) = Me.unitArray(19 + 2 * i).DisplayValue
             Next i
 
             'Actual Horsepower
-            .Rating = CType(Me.UnitConvert32.DisplayValue, Single)
+            .Rating = Me.UnitConvert32.DisplayValue
 
             ' Hide, not Close, keeps this instance and its CancelRequested flag readable by the
             ' caller after the window goes away.
