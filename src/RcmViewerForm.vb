@@ -301,8 +301,8 @@ Public Class RcmViewerForm
         '   This sub routine initalizes the value witin the UnitConvert Controls 
         '   for display.
         Dim i As Integer
-        ' idx is twice the stage number and is the offset added to each stage's base slot.
-        Dim idx As Integer
+        ' stageOffset is twice the stage number and is the offset added to each stage's base slot.
+        Dim stageOffset As Integer
 
         ' Segments, Widths and Heights are indexed 1 to 6 here, so each needs an upper bound of at
         ' least 6.
@@ -323,59 +323,59 @@ Public Class RcmViewerForm
             ' 19, 30 and 31. That is why unitArray must keep each control at the index equal to
             ' its number.
             For i = 1 To 6
-                idx = 2 * i
-                Me.unitArray(6 + idx).DisplayValue = CSng(Format(.Segments(i).Primary, "##0.0"))
-                Me.unitArray(7 + idx).DisplayValue = CSng(Format(.Segments(i).Secondary, "##0.0"))
+                stageOffset = 2 * i
+                Me.unitArray(6 + stageOffset).DisplayValue = CSng(Format(.Segments(i).Primary, "##0.0"))
+                Me.unitArray(7 + stageOffset).DisplayValue = CSng(Format(.Segments(i).Secondary, "##0.0"))
                 ' Widths and Heights are rounded to whole numbers for display, and that rounding
                 ' is kept on save.
-                Me.unitArray(18 + idx).DisplayValue = CSng(Format(.Widths(i), "#####0"))
-                Me.unitArray(19 + idx).DisplayValue = CSng(Format(.Heights(i), "#####0"))
+                Me.unitArray(18 + stageOffset).DisplayValue = CSng(Format(.Widths(i), "#####0"))
+                Me.unitArray(19 + stageOffset).DisplayValue = CSng(Format(.Heights(i), "#####0"))
                 ' Stages numbered above StageTotal are locked and painted black, text and units
                 ' alike, so their fields cannot be read or edited. If StageTotal is 0, all six
                 ' stages are blacked out; if it is 6 or more, none are.
                 If (i > ExportUtils.StageTotal) Then
-                    Me.unitArray(6 + idx).LockText = True
-                    Me.unitArray(7 + idx).LockText = True
-                    Me.unitArray(18 + idx).LockText = True
-                    Me.unitArray(19 + idx).LockText = True
-                    With Me.unitArray(6 + idx)
+                    Me.unitArray(6 + stageOffset).LockText = True
+                    Me.unitArray(7 + stageOffset).LockText = True
+                    Me.unitArray(18 + stageOffset).LockText = True
+                    Me.unitArray(19 + stageOffset).LockText = True
+                    With Me.unitArray(6 + stageOffset)
                         .TextBackColor = Color.Black
                         .UnitsBackColor = Color.Black
                         .UnitsForeColor = Color.Black
                     End With
-                    With Me.unitArray(7 + idx)
+                    With Me.unitArray(7 + stageOffset)
                         .TextBackColor = Color.Black
                         .UnitsBackColor = Color.Black
                         .UnitsForeColor = Color.Black
                     End With
-                    With Me.unitArray(18 + idx)
+                    With Me.unitArray(18 + stageOffset)
                         .TextBackColor = Color.Black
                         .UnitsBackColor = Color.Black
                         .UnitsForeColor = Color.Black
                     End With
-                    With Me.unitArray(19 + idx)
+                    With Me.unitArray(19 + stageOffset)
                         .TextBackColor = Color.Black
                         .UnitsBackColor = Color.Black
                         .UnitsForeColor = Color.Black
                     End With
                 Else
-                    Me.unitArray(6 + idx).LockText = False
-                    Me.unitArray(7 + idx).LockText = False
-                    Me.unitArray(18 + idx).LockText = False
-                    Me.unitArray(19 + idx).LockText = False
-                    With Me.unitArray(6 + idx)
+                    Me.unitArray(6 + stageOffset).LockText = False
+                    Me.unitArray(7 + stageOffset).LockText = False
+                    Me.unitArray(18 + stageOffset).LockText = False
+                    Me.unitArray(19 + stageOffset).LockText = False
+                    With Me.unitArray(6 + stageOffset)
                         .TextBackColor = Color.White
                         .UnitsBackColor = Color.PeachPuff
                     End With
-                    With Me.unitArray(7 + idx)
+                    With Me.unitArray(7 + stageOffset)
                         .TextBackColor = Color.White
                         .UnitsBackColor = Color.PeachPuff
                     End With
-                    With Me.unitArray(18 + idx)
+                    With Me.unitArray(18 + stageOffset)
                         .TextBackColor = Color.White
                         .UnitsBackColor = Color.PeachPuff
                     End With
-                    With Me.unitArray(19 + idx)
+                    With Me.unitArray(19 + stageOffset)
                         .TextBackColor = Color.White
                         .UnitsBackColor = Color.PeachPuff
                     End With
