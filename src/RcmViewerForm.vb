@@ -4,8 +4,8 @@ Public Class RcmViewerForm
     Private unitArray(31) As UnitConversion.UnitConvert     'Array of unit converters for display of eRCM values
 
     ''' <summary>
-    ''' Reset to False only in InitializeUnits, which runs once per instance from Load. A cancel
-    ''' stays recorded on a reused, hidden instance.
+    ''' Reset to False in InitializeUnits, which runs once per instance from Load, and by the caller
+    ''' before each ShowDialog. A cancel stays recorded on a reused, hidden instance until then.
     ''' </summary>
     Public CancelRequested As Boolean
     ''' <summary>
@@ -253,7 +253,7 @@ Public Class RcmViewerForm
         '   extra care when manipulating the display and setting data.
         '   - - - Pressure - - -
         Me.unitArray(0) = Me.UnitConvert0
-        ' Slots 0 to 3 are read by name elsewhere, but the stage loops count from slot 8.
+        ' Slots 0 to 7 are read by name elsewhere, but the stage loops count from slot 8.
         ' Inserting a control before slot 8 would shift every stage field.
         Me.unitArray(1) = Me.UnitConvert1
         Me.unitArray(2) = Me.UnitConvert2
