@@ -41,9 +41,9 @@ Module GasCalculator
     Private virialTerms(18) As Double
 
     Public Function SolveIterativeFactor(ByVal criticalTemperature As Single, ByVal criticalPressure As Single, ByVal pressure As Single, ByVal temperature As Single) As Single
-        Dim estimate, ratio, previous As Single
+        Dim estimate, covolumeRatio, previous As Single
         Dim iterations As Long
-        Dim coefficientH, coefficientA As Single
+        Dim coefficientB, coefficientAOverB As Single
 
         Dim reducedTemperature As Single = temperature / criticalTemperature
         Dim reducedPressure As Single = pressure / criticalPressure
@@ -55,10 +55,10 @@ Module GasCalculator
             Exit Function
         End If
 
-        ' Example: Tr 1.5 and Pr 1 give coefficientH of about 0.0578, coefficientA of about 2.686,
+        ' Example: Tr 1.5 and Pr 1 give coefficientB of about 0.0578, coefficientAOverB of about 2.686,
         ' and a first estimate of about 0.915.
-        coefficientH = 0.0867 * reducedPressure / reducedTemperature
-        coefficientA = 4.934 / reducedTemperature ^ 1.5
+        coefficientB = 0.0867 * reducedPressure / reducedTemperature
+        coefficientAOverB = 4.934 / reducedTemperature ^ 1.5
         estimate = 1
         iterations = 1
         ' previous starts at 0, so the loop always runs at least once. At most 30 estimates are
@@ -66,8 +66,8 @@ Module GasCalculator
         ' 0.001.
         While Math.Abs(estimate - previous) > OneThousandth
             previous = estimate
-            ratio = coefficientH / previous
-            estimate = 1 / (1 - ratio) - coefficientA * ratio / (1 + ratio)
+            covolumeRatio = coefficientB / previous
+            estimate = 1 / (1 - covolumeRatio) - coefficientAOverB * covolumeRatio / (1 + covolumeRatio)
             iterations = iterations + 1
             If iterations > 30 Then ' Failure: too many iterations
                 Exit While
