@@ -18,23 +18,23 @@ Module GasCalculator
     Private iterationLimit As Double
     Private virialB As Double
     Private mixtureSize As Double
-    Private mixtureWeightedEnergy As Double
+    Private mixtureMolarMass As Double
     Private mixtureEnergy As Double
     Private quadrupoleSquared As Double
     Private mixtureOrientation As Double
     Private highTempFactor As Double
-    Private compEnergy() As Double
+    Private compMolarMass() As Double
     Private compSize() As Double
-    Private compShape() As Double
-    Private compPolar() As Double
-    Private compWeight() As Double
-    Private compSpecial() As Double
-    Private compMass() As Double
-    Private compScale() As Double
+    Private compEnergy() As Double
+    Private compOrientation() As Double
+    Private compQuadrupole() As Double
+    Private compHighTemperature() As Double
+    Private compDipole() As Double
+    Private compAssociation() As Double
     Private pairEnergy(,) As Double
     Private pairSize(,) As Double
-    Private pairVolume(,) As Double
-    Private pairShape(,) As Double
+    Private pairConformalEnergy(,) As Double
+    Private pairOrientation(,) As Double
     Private calculatedZ As Double
     Private calculatedDensity As Double
     Private termCoefficients(58) As Double
@@ -437,7 +437,7 @@ Module GasCalculator
         Dim i, j As Long
         Dim total As Double = 0
         Dim sizeInteraction, sizeSum, shapeInteraction, shapeSum, weightSum, pairFraction As Double
-        Dim pairEnergyValue, pairOrientation, energyRoot, energy2, energy3, energy35, energy45, energy6, energy75, energy95, energy12, energy125, energy11, pairProduct As Double
+        Dim pairEnergyValue, pairOrientationValue, energyRoot, energy2, energy3, energy35, energy45, energy6, energy75, energy95, energy12, energy125, energy11, pairProduct As Double
         Dim baseTemperature, basePressure As Double
 
         For j = 1 To componentCount
@@ -461,12 +461,12 @@ Module GasCalculator
         mixtureOrientation = 0#
         weightSum = 0#
         highTempFactor = 0#
-        mixtureWeightedEnergy = 0#
+        mixtureMolarMass = 0#
 
         For j = 1 To componentCount
-            mixtureWeightedEnergy = mixtureWeightedEnergy _
+            mixtureMolarMass = mixtureMolarMass _
                                   + fractions(j) _
-                                  * compEnergy(j)
+                                  * compMolarMass(j)
         Next
 
         For i = 1 To componentCount
@@ -475,19 +475,19 @@ Module GasCalculator
                     * Math.Pow(compSize(i), 2.5)
             shapeSum = shapeSum _
                      + fractions(i) _
-                     * Math.Pow(compShape(i), 2.5)
+                     * Math.Pow(compEnergy(i), 2.5)
             mixtureOrientation = mixtureOrientation _
                                + fractions(i) _
-                               * compPolar(i)
+                               * compOrientation(i)
             weightSum = weightSum _
                       + fractions(i) _
-                      * compWeight(i)
-            ' compSpecial is nonzero only for table component 8. So highTempFactor is x8^2 times
+                      * compQuadrupole(i)
+            ' compHighTemperature is nonzero only for table component 8. So highTempFactor is x8^2 times
             ' that factor, and it is zero when component 8 is absent.
             highTempFactor = highTempFactor _
                            + fractions(i) _
                            * fractions(i) _
-                           * compSpecial(i)
+                           * compHighTemperature(i)
 
             ' Only pairs with j >= i are visited, and off-diagonal pairs are counted twice. For
             ' fractions 0.9 and 0.1 the weights are 0.81, 0.01 and 2*0.09 = 0.18, which sum to 1.
@@ -505,29 +505,29 @@ Module GasCalculator
                         * Math.Pow(compSize(j), 2.5)
                 End If
 
-                If Not pairVolume(i, j) = 1 Then
+                If Not pairConformalEnergy(i, j) = 1 Then
                     shapeInteraction = shapeInteraction _
                         + pairFraction _
-                        * (Math.Pow(pairVolume(i, j), 5.0) - 1.0) _
-                        * Math.Pow(compShape(i), 2.5) _
-                        * Math.Pow(compShape(j), 2.5)
+                        * (Math.Pow(pairConformalEnergy(i, j), 5.0) - 1.0) _
+                        * Math.Pow(compEnergy(i), 2.5) _
+                        * Math.Pow(compEnergy(j), 2.5)
                 End If
 
-                If Not pairShape(i, j) = 1 Then
+                If Not pairOrientation(i, j) = 1 Then
                     mixtureOrientation = mixtureOrientation _
                         + pairFraction _
-                        * (pairShape(i, j) - 1) _
-                        * (compPolar(i) + compPolar(j)) / 2
+                        * (pairOrientation(i, j) - 1) _
+                        * (compOrientation(i) + compOrientation(j)) / 2
                 End If
 
                 pairEnergyValue = pairEnergy(i, j) _
-                  * Math.Sqrt(compShape(i) _
-                  * compShape(j))
+                  * Math.Sqrt(compEnergy(i) _
+                  * compEnergy(j))
 
-                pairOrientation = _
-                    pairShape(i, j) _
-                  * (compPolar(i) _
-                  + compPolar(j)) / 2
+                pairOrientationValue = _
+                    pairOrientation(i, j) _
+                  * (compOrientation(i) _
+                  + compOrientation(j)) / 2
 
                 energyRoot = Math.Sqrt(pairEnergyValue)
                 energy2 = pairEnergyValue * pairEnergyValue
@@ -553,43 +553,43 @@ Module GasCalculator
                 virialTerms(4) = virialTerms(4) _
                     + pairProduct * energy35
                 virialTerms(5) = virialTerms(5) _
-                    + pairProduct * pairOrientation / energyRoot
+                    + pairProduct * pairOrientationValue / energyRoot
                 virialTerms(6) = virialTerms(6) _
-                    + pairProduct * pairOrientation * energy45
+                    + pairProduct * pairOrientationValue * energy45
                 virialTerms(7) = virialTerms(7) _
-                    + pairProduct * compWeight(i) _
-                      * compWeight(j) _
+                    + pairProduct * compQuadrupole(i) _
+                      * compQuadrupole(j) _
                       * energyRoot
                 virialTerms(8) = virialTerms(8) _
-                    + pairProduct * compMass(i) _
-                      * compMass(j) _
+                    + pairProduct * compDipole(i) _
+                      * compDipole(j) _
                       * energy75
                 virialTerms(9) = virialTerms(9) _
-                    + pairProduct * compMass(i) _
-                      * compMass(j) _
+                    + pairProduct * compDipole(i) _
+                      * compDipole(j) _
                       * energy95
                 virialTerms(10) = virialTerms(10) _
-                    + pairProduct * compScale(i) _
-                      * compScale(j) _
+                    + pairProduct * compAssociation(i) _
+                      * compAssociation(j) _
                       * energy6
                 virialTerms(11) = virialTerms(11) _
-                    + pairProduct * compScale(i) _
-                      * compScale(j) _
+                    + pairProduct * compAssociation(i) _
+                      * compAssociation(j) _
                       * energy12
                 virialTerms(12) = virialTerms(12) _
-                    + pairProduct * compScale(i) _
-                      * compScale(j) _
+                    + pairProduct * compAssociation(i) _
+                      * compAssociation(j) _
                       * energy125
                 virialTerms(13) = virialTerms(13) _
-                    + pairProduct * compSpecial(i) _
-                      * compSpecial(j) / energy6
+                    + pairProduct * compHighTemperature(i) _
+                      * compHighTemperature(j) / energy6
                 virialTerms(14) = virialTerms(14) _
                     + pairProduct * energy2
                 virialTerms(15) = virialTerms(15) _
                     + pairProduct * energy3
                 virialTerms(16) = virialTerms(16) _
-                    + pairProduct * compWeight(i) _
-                      * compWeight(j) _
+                    + pairProduct * compQuadrupole(i) _
+                      * compQuadrupole(j) _
                       * energy2
                 virialTerms(17) = virialTerms(17) _
                     + pairProduct * energy2
@@ -607,7 +607,7 @@ Module GasCalculator
         Next
 
         ' For a single component whose self pair factors are 1, the interaction sums are 0. Then
-        ' mixtureSize = ((K^2.5)^2)^0.6 = K^3, and mixtureEnergy equals its compShape. Both must
+        ' mixtureSize = ((K^2.5)^2)^0.6 = K^3, and mixtureEnergy equals its compEnergy. Both must
         ' be set before SolveByBrent, because every pressure evaluation reads them.
         mixtureSize = Math.Pow(sizeInteraction + sizeSum * sizeSum, 0.6)
         mixtureEnergy = Math.Pow(shapeInteraction + shapeSum * shapeSum, 0.2)
@@ -623,18 +623,18 @@ Module GasCalculator
 
     Public Sub LoadComponentData(ByRef componentCount As Integer, ByRef componentIds() As Integer)
         ' Indicies in arrays begin at 1 to coincide better with the page numbers in the Reference MAnual and thus make it easier to check errors
-        ReDim compEnergy(componentCount)
+        ReDim compMolarMass(componentCount)
         ReDim compSize(componentCount)
-        ReDim compShape(componentCount)
-        ReDim compPolar(componentCount)
-        ReDim compWeight(componentCount)
-        ReDim compSpecial(componentCount)
-        ReDim compMass(componentCount)
-        ReDim compScale(componentCount)
+        ReDim compEnergy(componentCount)
+        ReDim compOrientation(componentCount)
+        ReDim compQuadrupole(componentCount)
+        ReDim compHighTemperature(componentCount)
+        ReDim compDipole(componentCount)
+        ReDim compAssociation(componentCount)
         ReDim pairEnergy(componentCount, componentCount)
         ReDim pairSize(componentCount, componentCount)
-        ReDim pairVolume(componentCount, componentCount)
-        ReDim pairShape(componentCount, componentCount)
+        ReDim pairConformalEnergy(componentCount, componentCount)
+        ReDim pairOrientation(componentCount, componentCount)
         lastTemperature = 0.0#
         ' gasConstant must be set before any pressure evaluation or bracket search.
         gasConstant = 0.00831451
@@ -644,27 +644,27 @@ Module GasCalculator
         temperatureLimit = 275.0#
         iterationLimit = 12.0#
 
-        mixtureWeightedEnergy = 0.0#
+        mixtureMolarMass = 0.0#
 
         Dim i, componentId, otherId, j As Long
 
         For i = 1 To componentCount
             componentId = componentIds(i)
-            compEnergy(i) = Tables.EnergyFactors(componentId)
-            compSize(i) = Tables.SizeFactors(componentId)
-            compShape(i) = Tables.ShapeFactors(componentId)
-            compPolar(i) = Tables.PolarFactors(componentId)
-            compWeight(i) = Tables.WeightFactors(componentId)
+            compMolarMass(i) = Tables.MolarMasses(componentId)
+            compSize(i) = Tables.SizeParameters(componentId)
+            compEnergy(i) = Tables.EnergyParameters(componentId)
+            compOrientation(i) = Tables.OrientationParameters(componentId)
+            compQuadrupole(i) = Tables.QuadrupoleParameters(componentId)
 
-            ' compSpecial is kept only for table component 8 and always comes from table slot 8.
+            ' compHighTemperature is kept only for table component 8 and always comes from table slot 8.
             If componentId = 8 Then
-                compSpecial(i) = Tables.SpecialFactors(8)
+                compHighTemperature(i) = Tables.HighTemperatureParameters(8)
             Else
-                compSpecial(i) = 0.0#
+                compHighTemperature(i) = 0.0#
             End If
 
-            compMass(i) = Tables.MassFactors(componentId)
-            compScale(i) = Tables.ScaleFactors(componentId)
+            compDipole(i) = Tables.DipoleParameters(componentId)
+            compAssociation(i) = Tables.AssociationParameters(componentId)
         Next
 
         For i = 1 To componentCount
@@ -676,8 +676,8 @@ Module GasCalculator
                 otherId = componentIds(j)
                 pairEnergy(i, j) = Tables.InteractionEnergies(componentId, otherId)
                 pairSize(i, j) = Tables.InteractionSizes(componentId, otherId)
-                pairShape(i, j) = Tables.InteractionShapes(componentId, otherId)
-                pairVolume(i, j) = Tables.InteractionVolumes(componentId, otherId)
+                pairOrientation(i, j) = Tables.InteractionOrientations(componentId, otherId)
+                pairConformalEnergy(i, j) = Tables.InteractionConformalEnergies(componentId, otherId)
             Next
         Next
     End Sub
@@ -789,22 +789,23 @@ Module GasCalculator
             ReDim Tables.CoefficientValues(58)
             ReDim Tables.InteractionEnergies(21, 21)
             ReDim Tables.InteractionSizes(21, 21)
-            ReDim Tables.InteractionVolumes(21, 21)
-            ReDim Tables.InteractionShapes(21, 21)
-            ReDim Tables.EnergyFactors(21)
-            ReDim Tables.ScaleFactors(21)
-            ReDim Tables.ShapeFactors(21)
-            ReDim Tables.SpecialFactors(21)
-            ReDim Tables.MassFactors(21)
-            ReDim Tables.WeightFactors(21)
-            ReDim Tables.SizeFactors(21)
-            ReDim Tables.ScaleFactors(21)
-            ReDim Tables.PolarFactors(21)
+            ReDim Tables.InteractionConformalEnergies(21, 21)
+            ReDim Tables.InteractionOrientations(21, 21)
+            ReDim Tables.MolarMasses(21)
+            ReDim Tables.AssociationParameters(21)
+            ReDim Tables.EnergyParameters(21)
+            ReDim Tables.HighTemperatureParameters(21)
+            ReDim Tables.DipoleParameters(21)
+            ReDim Tables.QuadrupoleParameters(21)
+            ReDim Tables.SizeParameters(21)
+            ReDim Tables.AssociationParameters(21)
+            ReDim Tables.OrientationParameters(21)
             Dim fileName As String = ExportUtils.ReportLabel & "AGAConstantsX.DAT"
             Dim dataStream As New System.IO.FileStream(fileName, IO.FileMode.Open, IO.FileAccess.Read)
             ' The reads must follow the file layout exactly. First come 59 coefficients, then
-            ' eight 22-value vectors (scale, weight, special, size, shape, polar, energy, mass),
-            ' then four 22x22 matrices (volumes, sizes, energies, shapes). That is 59 + 176 + 1936
+            ' eight 22-value vectors (association, quadrupole, high-temperature, size, energy,
+            ' orientation, molar mass, dipole), then four 22x22 binary interaction matrices
+            ' (conformal energies, sizes, energies, orientations). That is 59 + 176 + 1936
             ' = 2171 doubles, or 17368 bytes. A shorter file ends in an EndOfStreamException.
             Using reader As New System.IO.BinaryReader(dataStream)
 
@@ -812,44 +813,44 @@ Module GasCalculator
                     Tables.CoefficientValues(valueIndex) = reader.ReadDouble
                 Next
 
-                For scaleIndex = 0 To 21
-                    Tables.ScaleFactors(scaleIndex) = reader.ReadDouble
+                For associationIndex = 0 To 21
+                    Tables.AssociationParameters(associationIndex) = reader.ReadDouble
                 Next
 
-                For weightIndex = 0 To 21
-                    Tables.WeightFactors(weightIndex) = reader.ReadDouble
+                For quadrupoleIndex = 0 To 21
+                    Tables.QuadrupoleParameters(quadrupoleIndex) = reader.ReadDouble
                 Next
 
-                For specialIndex = 0 To 21
-                    Tables.SpecialFactors(specialIndex) = reader.ReadDouble
+                For highTemperatureIndex = 0 To 21
+                    Tables.HighTemperatureParameters(highTemperatureIndex) = reader.ReadDouble
                 Next
 
                 For sizeIndex = 0 To 21
-                    Tables.SizeFactors(sizeIndex) = reader.ReadDouble
-                Next
-
-                For shapeIndex = 0 To 21
-                    Tables.ShapeFactors(shapeIndex) = reader.ReadDouble
-                Next
-
-                For polarIndex = 0 To 21
-                    Tables.PolarFactors(polarIndex) = reader.ReadDouble
+                    Tables.SizeParameters(sizeIndex) = reader.ReadDouble
                 Next
 
                 For energyIndex = 0 To 21
-                    Tables.EnergyFactors(energyIndex) = reader.ReadDouble
+                    Tables.EnergyParameters(energyIndex) = reader.ReadDouble
                 Next
 
-                For massIndex = 0 To 21
-                    Tables.MassFactors(massIndex) = reader.ReadDouble
+                For orientationIndex = 0 To 21
+                    Tables.OrientationParameters(orientationIndex) = reader.ReadDouble
                 Next
 
-                Dim volumeRow As Integer
+                For molarMassIndex = 0 To 21
+                    Tables.MolarMasses(molarMassIndex) = reader.ReadDouble
+                Next
+
+                For dipoleIndex = 0 To 21
+                    Tables.DipoleParameters(dipoleIndex) = reader.ReadDouble
+                Next
+
+                Dim conformalEnergyRow As Integer
                 ' The column is the outer loop, so each stored block of 22 values is one column.
                 ' Swapping the loops would transpose every matrix.
-                For volumeColumn = 0 To 21
-                    For volumeRow = 0 To 21
-                        Tables.InteractionVolumes(volumeRow, volumeColumn) = reader.ReadDouble
+                For conformalEnergyColumn = 0 To 21
+                    For conformalEnergyRow = 0 To 21
+                        Tables.InteractionConformalEnergies(conformalEnergyRow, conformalEnergyColumn) = reader.ReadDouble
                     Next
                 Next
                 For sizeColumn = 0 To 21
@@ -862,9 +863,9 @@ Module GasCalculator
                         Tables.InteractionEnergies(energyRow, energyColumn) = reader.ReadDouble
                     Next
                 Next
-                For shapeColumn = 0 To 21
-                    For shapeRow = 0 To 21
-                        Tables.InteractionShapes(shapeRow, shapeColumn) = reader.ReadDouble
+                For orientationColumn = 0 To 21
+                    For orientationRow = 0 To 21
+                        Tables.InteractionOrientations(orientationRow, orientationColumn) = reader.ReadDouble
                     Next
                 Next
             End Using
@@ -904,18 +905,18 @@ Module GasCalculator
     ''' </summary>
     Private Structure CoefficientTables
         Public CoefficientValues() As Double
-        Public ScaleFactors() As Double
-        Public WeightFactors() As Double
-        Public SpecialFactors() As Double
-        Public SizeFactors() As Double
-        Public ShapeFactors() As Double
-        Public PolarFactors() As Double
-        Public EnergyFactors() As Double
-        Public MassFactors() As Double
-        Public InteractionVolumes(,) As Double
+        Public AssociationParameters() As Double
+        Public QuadrupoleParameters() As Double
+        Public HighTemperatureParameters() As Double
+        Public SizeParameters() As Double
+        Public EnergyParameters() As Double
+        Public OrientationParameters() As Double
+        Public MolarMasses() As Double
+        Public DipoleParameters() As Double
+        Public InteractionConformalEnergies(,) As Double
         Public InteractionSizes(,) As Double
         Public InteractionEnergies(,) As Double
-        Public InteractionShapes(,) As Double
+        Public InteractionOrientations(,) As Double
     End Structure
 
 End Module
