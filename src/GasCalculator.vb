@@ -436,7 +436,7 @@ Module GasCalculator
         lastTemperature = 0
         Dim i, j As Long
         Dim total As Double = 0
-        Dim sizeInteraction, sizeSum, shapeInteraction, shapeSum, weightSum, pairFraction As Double
+        Dim sizeInteraction, sizeSum, energyInteraction, energySum, quadrupoleSum, pairFraction As Double
         Dim pairEnergyValue, pairOrientationValue, energyRoot, energy2, energy3, energy35, energy45, energy6, energy75, energy95, energy12, energy125, energy11, pairProduct As Double
         Dim baseTemperature, basePressure As Double
 
@@ -456,10 +456,10 @@ Module GasCalculator
 
         sizeInteraction = 0#
         sizeSum = 0#
-        shapeInteraction = 0#
-        shapeSum = 0#
+        energyInteraction = 0#
+        energySum = 0#
         mixtureOrientation = 0#
-        weightSum = 0#
+        quadrupoleSum = 0#
         highTempFactor = 0#
         mixtureMolarMass = 0#
 
@@ -473,13 +473,13 @@ Module GasCalculator
             sizeSum = sizeSum _
                     + fractions(i) _
                     * Math.Pow(compSize(i), 2.5)
-            shapeSum = shapeSum _
+            energySum = energySum _
                      + fractions(i) _
                      * Math.Pow(compEnergy(i), 2.5)
             mixtureOrientation = mixtureOrientation _
                                + fractions(i) _
                                * compOrientation(i)
-            weightSum = weightSum _
+            quadrupoleSum = quadrupoleSum _
                       + fractions(i) _
                       * compQuadrupole(i)
             ' compHighTemperature is nonzero only for table component 8. So highTempFactor is x8^2 times
@@ -506,7 +506,7 @@ Module GasCalculator
                 End If
 
                 If Not pairConformalEnergy(i, j) = 1 Then
-                    shapeInteraction = shapeInteraction _
+                    energyInteraction = energyInteraction _
                         + pairFraction _
                         * (Math.Pow(pairConformalEnergy(i, j), 5.0) - 1.0) _
                         * Math.Pow(compEnergy(i), 2.5) _
@@ -610,8 +610,8 @@ Module GasCalculator
         ' mixtureSize = ((K^2.5)^2)^0.6 = K^3, and mixtureEnergy equals its compEnergy. Both must
         ' be set before SolveByBrent, because every pressure evaluation reads them.
         mixtureSize = Math.Pow(sizeInteraction + sizeSum * sizeSum, 0.6)
-        mixtureEnergy = Math.Pow(shapeInteraction + shapeSum * shapeSum, 0.2)
-        quadrupoleSquared = weightSum * weightSum
+        mixtureEnergy = Math.Pow(energyInteraction + energySum * energySum, 0.2)
+        quadrupoleSquared = quadrupoleSum * quadrupoleSum
         ' These are fixed base temperature and pressure, so the result depends only on the
         ' mixture.
         baseTemperature = 288.70555555555563
