@@ -77,7 +77,7 @@ Module GasCalculator
 
     End Function
 
-    Public Function SolveByBrent(ByRef pressure As Double, ByRef temperature As Double, Optional ByRef phaseOption As Integer = 0) As Double
+    Public Function SolveByBrent(ByRef pressure As Double, ByRef temperature As Double, Optional ByRef failureMode As Integer = 0) As Double
         ' Returns density for a given pressure and temperature
         Dim bracketDensity, lowDensity, highDensity, lowPressure, highPressure As Double
         Dim maxIterations As Long = 150
@@ -88,7 +88,7 @@ Module GasCalculator
 
         status = 0
 
-        FindDensityBracket(status, temperature, pressure, bracketDensity, lowDensity, highDensity, lowPressure, highPressure, phaseOption)
+        FindDensityBracket(status, temperature, pressure, bracketDensity, lowDensity, highDensity, lowPressure, highPressure, failureMode)
 
         ' With no bracket, the density from the search is returned as is, without refinement.
         If status = 1 Or status = 3 Then
@@ -325,7 +325,7 @@ Module GasCalculator
 
     End Sub
 
-    Private Sub FindDensityBracket(ByRef status As Integer, ByRef temperature As Double, ByRef pressure As Double, ByRef densityEstimate As Double, ByRef lowDensity As Double, ByRef highDensity As Double, ByRef lowPressure As Double, ByRef highPressure As Double, Optional ByRef phaseOption As Integer = 0)
+    Private Sub FindDensityBracket(ByRef status As Integer, ByRef temperature As Double, ByRef pressure As Double, ByRef densityEstimate As Double, ByRef lowDensity As Double, ByRef highDensity As Double, ByRef lowPressure As Double, ByRef highPressure As Double, Optional ByRef failureMode As Integer = 0)
         ' Find density intervals that bound solutions
         ' Source:  AGA Report 8 2nd Ed Nov 8, 2003
         Dim resultsDialog As New NORLETEC_Message_Box.NORLETECMsgBox
@@ -399,7 +399,7 @@ Module GasCalculator
                     lowPressure = lastPressure
                     highDensity = trialDensity
                     highPressure = trialPressure
-                    phaseOption = 0
+                    failureMode = 0
                     Exit Sub
                 ElseIf ((trialPressure > lastPressure) And (status = 2)) Then
                     lastDensity = trialDensity
@@ -418,15 +418,15 @@ Module GasCalculator
         End While
 
         ' Status 1 returns the last density at which pressure still rose, which is not a root.
-        ' With phaseOption 0 the bad-Z label is shown on the main form; any other value becomes -1
+        ' With failureMode 0 the bad-Z label is shown on the main form; any other value becomes -1
         ' for the caller to test.
         status = 1
         densityEstimate = lastDensity
 
-        If phaseOption = 0 Then
+        If failureMode = 0 Then
             My.Forms.MainForm.lblBadZs.Visible = True
         Else
-            phaseOption = -1
+            failureMode = -1
         End If
     End Sub
 
