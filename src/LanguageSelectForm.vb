@@ -6,11 +6,11 @@ Imports Microsoft.Win32
 Public Class LanguageSelectForm
 
     ''' <summary>
-    ''' Counts timer ticks, not clicks.
+    ''' Counts Timer1 ticks while the chooser waits for a pick.
     ''' </summary>
-    Dim clickcounter As Integer
+    Dim tickCount As Integer
 
-    Dim IsThere As Boolean
+    Dim hasSavedLanguage As Boolean
 
     Private Sub PictureBox2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox2.Click, Label2.Click
         'español - es-ES
@@ -63,7 +63,7 @@ Public Class LanguageSelectForm
 
                 ' Read by the Shown handler, which hides this form once a saved language has been
                 ' applied.
-                IsThere = True
+                hasSavedLanguage = True
                 Dim MyLanguage As String = CStr(LKey.GetValue("Language"))
                 LKey.Close()
                 ' The culture must be set before MainForm is created so its resources load in the
@@ -160,11 +160,11 @@ Public Class LanguageSelectForm
 
 
     Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
-        clickcounter = clickcounter + 1
+        tickCount = tickCount + 1
 
         ' Timer1 ticks every 1000 ms, so the system language is saved on the ninth tick, about
         ' nine seconds after the chooser appears.
-        If clickcounter > 8 Then
+        If tickCount > 8 Then
             Timer1.Enabled = False
             Dim LKey As RegistryKey = Registry.CurrentUser
             Dim NORLETECKey As RegistryKey = LKey.OpenSubKey("Software\NORLETEC's MiniSizing App", True)
@@ -178,7 +178,7 @@ Public Class LanguageSelectForm
     End Sub
 
     Private Sub LanguageSelectForm_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
-        If IsThere = True Then
+        If hasSavedLanguage = True Then
             Me.Hide()
         End If
     End Sub
