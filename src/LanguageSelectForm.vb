@@ -14,10 +14,9 @@ Public Class LanguageSelectForm
 
     Private Sub PictureBox2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox2.Click, Label2.Click
         'español - es-ES
-        Dim LKey As RegistryKey = Registry.CurrentUser
         ' Load creates this key before the chooser becomes visible, so it exists when any flag is
         ' clicked.
-        Dim NORLETECKey As RegistryKey = LKey.OpenSubKey("Software\NORLETEC's MiniSizing App", True)
+        Dim NORLETECKey As RegistryKey = Registry.CurrentUser.OpenSubKey("Software\NORLETEC's MiniSizing App", True)
         NORLETECKey.SetValue("Language", "es-ES")
         NORLETECKey.Close()
 
@@ -77,8 +76,7 @@ Public Class LanguageSelectForm
 
     Private Sub PictureBox1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox1.Click, Label1.Click
         'English - en-US
-        Dim LKey As RegistryKey = Registry.CurrentUser
-        Dim NORLETECKey As RegistryKey = LKey.OpenSubKey("Software\NORLETEC's MiniSizing App", True)
+        Dim NORLETECKey As RegistryKey = Registry.CurrentUser.OpenSubKey("Software\NORLETEC's MiniSizing App", True)
         NORLETECKey.SetValue("Language", "en-US")
         NORLETECKey.Close()
 
@@ -90,8 +88,7 @@ Public Class LanguageSelectForm
 
 
     Private Sub PictureBox3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox3.Click, Label3.Click
-        Dim LKey As RegistryKey = Registry.CurrentUser
-        Dim NORLETECKey As RegistryKey = LKey.OpenSubKey("Software\NORLETEC's MiniSizing App", True)
+        Dim NORLETECKey As RegistryKey = Registry.CurrentUser.OpenSubKey("Software\NORLETEC's MiniSizing App", True)
         NORLETECKey.SetValue("Language", "fr-FR")
         NORLETECKey.Close()
 
@@ -101,8 +98,7 @@ Public Class LanguageSelectForm
     End Sub
 
     Private Sub PictureBox4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox4.Click, Label4.Click
-        Dim LKey As RegistryKey = Registry.CurrentUser
-        Dim NORLETECKey As RegistryKey = LKey.OpenSubKey("Software\NORLETEC's MiniSizing App", True)
+        Dim NORLETECKey As RegistryKey = Registry.CurrentUser.OpenSubKey("Software\NORLETEC's MiniSizing App", True)
         NORLETECKey.SetValue("Language", "it-IT")
         NORLETECKey.Close()
 
@@ -112,8 +108,7 @@ Public Class LanguageSelectForm
     End Sub
 
     Private Sub PictureBox5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox5.Click, Label5.Click
-        Dim LKey As RegistryKey = Registry.CurrentUser
-        Dim NORLETECKey As RegistryKey = LKey.OpenSubKey("Software\NORLETEC's MiniSizing App", True)
+        Dim NORLETECKey As RegistryKey = Registry.CurrentUser.OpenSubKey("Software\NORLETEC's MiniSizing App", True)
         NORLETECKey.SetValue("Language", "pt-BR")
         NORLETECKey.Close()
 
@@ -123,8 +118,7 @@ Public Class LanguageSelectForm
     End Sub
 
     Private Sub PictureBox6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox6.Click, Label6.Click
-        Dim LKey As RegistryKey = Registry.CurrentUser
-        Dim NORLETECKey As RegistryKey = LKey.OpenSubKey("Software\NORLETEC's MiniSizing App", True)
+        Dim NORLETECKey As RegistryKey = Registry.CurrentUser.OpenSubKey("Software\NORLETEC's MiniSizing App", True)
         NORLETECKey.SetValue("Language", "ru-RU")
         NORLETECKey.Close()
 
@@ -134,8 +128,7 @@ Public Class LanguageSelectForm
     End Sub
 
     Private Sub PictureBox7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox7.Click, Label7.Click
-        Dim LKey As RegistryKey = Registry.CurrentUser
-        Dim NORLETECKey As RegistryKey = LKey.OpenSubKey("Software\NORLETEC's MiniSizing App", True)
+        Dim NORLETECKey As RegistryKey = Registry.CurrentUser.OpenSubKey("Software\NORLETEC's MiniSizing App", True)
         NORLETECKey.SetValue("Language", "zh-Hans")
 
         NORLETECKey.Close()
@@ -149,8 +142,7 @@ Public Class LanguageSelectForm
         'DE-DE
         'German
         Timer1.Enabled = False
-        Dim LKey As RegistryKey = Registry.CurrentUser
-        Dim NORLETECKey As RegistryKey = LKey.OpenSubKey("Software\NORLETEC's MiniSizing App", True)
+        Dim NORLETECKey As RegistryKey = Registry.CurrentUser.OpenSubKey("Software\NORLETEC's MiniSizing App", True)
         NORLETECKey.SetValue("Language", "de-DE")
         NORLETECKey.Close()
 
@@ -166,8 +158,7 @@ Public Class LanguageSelectForm
         ' nine seconds after the chooser appears.
         If tickCount > 8 Then
             Timer1.Enabled = False
-            Dim LKey As RegistryKey = Registry.CurrentUser
-            Dim NORLETECKey As RegistryKey = LKey.OpenSubKey("Software\NORLETEC's MiniSizing App", True)
+            Dim NORLETECKey As RegistryKey = Registry.CurrentUser.OpenSubKey("Software\NORLETEC's MiniSizing App", True)
             ' No saved language has been applied yet, so this is the system UI culture name, such
             ' as "en-US".
             NORLETECKey.SetValue("Language", Threading.Thread.CurrentThread.CurrentUICulture.Name)
