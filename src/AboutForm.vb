@@ -21,7 +21,7 @@ Public Class AboutForm
         Me.Close()
     End Sub
 
-    Private Sub ItemWithToolTip_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub AboutForm_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         Me.Close()
     End Sub
 End Class
