@@ -41,32 +41,32 @@ Public Class EmbeddedAssemblyLoader
 
         ' This code only runs if we were unable to load the embedded resource DLL file
         ' directly from memory above.
-        Dim wroteNewFile As Boolean = False
+        Dim tempFileIsCurrent As Boolean = False
         Dim path As String = ""
         ' create SHA1 for checksums
         Using sha1 As SHA1CryptoServiceProvider = New SHA1CryptoServiceProvider()
             ' A 20-byte SHA1 hash becomes 40 hex characters once BitConverter's dashes are
             ' removed.
-            Dim hash1 = BitConverter.ToString(sha1.ComputeHash(bytes)).Replace("-", String.Empty)
+            Dim embeddedHash = BitConverter.ToString(sha1.ComputeHash(bytes)).Replace("-", String.Empty)
 
             ' GetTempPath ends with a directory separator, so plain concatenation builds a valid
             ' path.
             path = System.IO.Path.GetTempPath & tempFilename
-            ' Write the assembly To the temp directory If there Is no existing file with the same checksum
+            ' Write the assembly to the temp directory if there is no existing file with the same checksum
             If IO.File.Exists(path) Then
-                Dim bytes2 As Byte() = System.IO.File.ReadAllBytes(path)
-                Dim hash2 = BitConverter.ToString(sha1.ComputeHash(bytes2)).Replace("-", String.Empty)
+                Dim tempFileBytes As Byte() = System.IO.File.ReadAllBytes(path)
+                Dim tempFileHash = BitConverter.ToString(sha1.ComputeHash(tempFileBytes)).Replace("-", String.Empty)
                 ' A matching checksum means the existing temp file is reused and not rewritten.
-                If hash1 = hash2 Then
-                    wroteNewFile = True
+                If embeddedHash = tempFileHash Then
+                    tempFileIsCurrent = True
                 Else
-                    wroteNewFile = False
+                    tempFileIsCurrent = False
                 End If
             Else
-                wroteNewFile = False
+                tempFileIsCurrent = False
             End If
         End Using
-        If (wroteNewFile = False) Then
+        If (tempFileIsCurrent = False) Then
             System.IO.File.WriteAllBytes(path, bytes)
         End If
         dll = System.Reflection.Assembly.LoadFile(path)
