@@ -16,11 +16,11 @@ Namespace NORLETEC_Message_Box
             f.ControlBox = False
             f.ShowInTaskbar = False
 
-            Dim text As New Label
-            text.Text = prompt
-            text.Location = New Point(12, 12)
-            text.Size = TextRenderer.MeasureText(prompt, text.Font, New Size(400, 0), TextFormatFlags.WordBreak)
-            f.Controls.Add(text)
+            Dim promptLabel As New Label
+            promptLabel.Text = prompt
+            promptLabel.Location = New Point(12, 12)
+            promptLabel.Size = TextRenderer.MeasureText(prompt, promptLabel.Font, New Size(400, 0), TextFormatFlags.WordBreak)
+            f.Controls.Add(promptLabel)
 
             Dim buttons As New List(Of Button)
             Select Case style And 7
@@ -37,7 +37,7 @@ Namespace NORLETEC_Message_Box
             f.CancelButton = buttons(buttons.Count - 1)
 
             ' The buttons sit in a row under the prompt, at its right.
-            Dim size As Size = text.Size
+            Dim size As Size = promptLabel.Size
             Dim width As Integer = Math.Max(size.Width, buttons.Count * 87 - 7)
             For i As Integer = 0 To buttons.Count - 1
                 buttons(i).Location = New Point(12 + width - (buttons.Count - i) * 87 + 7, size.Height + 24)
