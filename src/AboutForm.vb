@@ -2,8 +2,8 @@ Imports System.IO
 Public Class AboutForm
 
     ''' <summary>
-    ''' Summary of AboutForm_Load.
-    ''' This will attempt to read the version information from the AssemblyInfo.vb file and display it in the "About" form.
+    ''' Shows the version and copyright from the assembly information (the project's Version and
+    ''' Copyright), and the publish date, in the "About" form.
     ''' </summary>
     Private Sub AboutForm_Load(sender As Object, e As System.EventArgs) Handles MyBase.Load
         ' The publish date is the last write time of the running executable file, so copying or
