@@ -26,48 +26,48 @@ Module ExportUtils
 
     Public Const PiSingle As Single = 3.14159265358979
     Public Const HalfPiSingle As Single = 1.5707963267949
-    Public Const RatioDouble As Double = 0.5555555555555556
-    Public Const KpaPerPsi As Double = 0.006894757
+    Public Const KelvinPerRankine As Double = 0.5555555555555556
+    Public Const MpaPerPsi As Double = 0.006894757
     Public Const UnitIndex As Integer = 1
-    Public Bore1 As Single
-    Public Bore2 As Single
-    Public RodDiameter As Single
-    Public StrokeLength As Single
+    Public SuctionPsia As Single
+    Public DischargePsia As Single
+    Public SuctionRankine As Single
+    Public InterstageRankine As Single
     Public Bore3 As Single
-    Public PressureLow As Single
+    Public PressureRatio As Single
     Public PressureHigh As Single
     Public TempLow As Single
-    Public TempHigh As Single
-    Public Efficiency As Single
-    Public Load As Single
-    Public Weight As Single
-    Public Ratio As Single
-    Public Speed As Single
-    Public Travel As Single
+    Public SpecificHeatRatio As Single
+    Public SpecificGravity As Single
+    Public CriticalPressure As Single
+    Public CriticalTemperature As Single
+    Public MaxStageRatio As Single
+    Public AtmosphericPressure As Single
+    Public FlowMMscfd As Single
     Public Clearance As Single
     Public StageTotal As Integer
-    Public Pitch As Single
+    Public RequiredPower As Single
     Public ProjectName As String
     ''' <summary>
     ''' Byte key read by GetKeyByte. It must hold an array before ExportSizingFile runs. Its values
     ''' are used only through the index arithmetic there.
     ''' </summary>
-    Public DynamicValues As Object
-    Public ExitPressure As Single
-    Public ExitTemperature As Single
-    Public OutletArea As Single
-    Public OutletDiameter As Single
-    Public InletArea As Single
-    Public InletDiameter As Single
+    Public XorKey As Object
+    Public SuctionDropPsi As Single
+    Public SuctionDropFraction As Single
+    Public InterstageDropPsi As Single
+    Public InterstageDropFraction As Single
+    Public DischargeDropPsi As Single
+    Public DischargeDropFraction As Single
     Public CurrentSet As SizingData
-    Public ReportLabel As String
-    Public ActingMode As Integer
-    Public ExportEnabled As Boolean
+    Public AppFolder As String
+    Public ZMethod As Integer
+    Public MetricUnits As Boolean
     Public Const MinOrdinal As Long = &H1
     Public ConversionTable(31, 3) As Single
     Public SpringRates(31) As Single
     Public CurveTable(20, 3) As Single
-    Public CoefficientList(21) As Double
+    Public MoleFractions(21) As Double
     Public BatchCount As Integer
     Public LineCount As Integer
     Public PageCount As Integer
@@ -129,7 +129,7 @@ Module ExportUtils
 
     ''' <summary>
     ''' XORs each byte with a key byte chosen by its position. Applying it twice with the same
-    ''' DynamicValues restores the original bytes. The whole file is held in memory, so sourcePath
+    ''' XorKey restores the original bytes. The whole file is held in memory, so sourcePath
     ''' and destinationPath may be the same file.
     ''' </summary>
     Public Sub XorCopyFile(ByVal sourcePath As String, ByVal destinationPath As String)
@@ -175,7 +175,7 @@ Module ExportUtils
     ''' divide by zero.
     ''' </summary>
     Private Function GetKeyByte(ByVal position As Long) As Byte
-        GetKeyByte = DynamicValues(position Mod UBound(DynamicValues))
+        GetKeyByte = XorKey(position Mod UBound(XorKey))
     End Function
 
     ''' <summary>
@@ -222,7 +222,7 @@ Module ExportUtils
                 writer.WriteLine(totalCylinders)
                 writer.WriteLine(" " & totalCylinders & " ")
                 writer.WriteLine(" " & 1 & " ")
-                writer.WriteLine(" " & ActingMode & " ")
+                writer.WriteLine(" " & ZMethod & " ")
                 writer.WriteLine(" " & 0 & " ")
                 writer.WriteLine(" " & 1 & " ")
                 text = FormatDecimal(CurrentSet.Rating)
@@ -470,18 +470,18 @@ Module ExportUtils
                 writer.WriteLine(" " & 0 & " ")
                 writer.WriteLine(" " & 0 & " ")
                 writer.WriteLine(False)
-                text = FormatDecimal(ExitPressure)
+                text = FormatDecimal(SuctionDropPsi)
                 writer.WriteLine(" " & text & " ")
                 If stageCount = 1 Then
-                    text = FormatDecimal(InletArea)
+                    text = FormatDecimal(DischargeDropPsi)
                     writer.WriteLine(" " & text & " ")
                 Else
                     writer.WriteLine(" " & 0 & " ")
                 End If
-                text = FormatDecimal(ExitTemperature)
+                text = FormatDecimal(SuctionDropFraction)
                 writer.WriteLine(" " & text & " ")
                 If stageCount = 1 Then
-                    text = FormatDecimal(InletDiameter)
+                    text = FormatDecimal(DischargeDropFraction)
                     writer.WriteLine(" " & text & " ")
                 Else
                     writer.WriteLine(" " & 0 & " ")
@@ -513,10 +513,10 @@ Module ExportUtils
                     writer.WriteLine(" " & 0 & " ")
                     writer.WriteLine(" " & 0 & " ")
                     writer.WriteLine(False)
-                    text = FormatDecimal(OutletArea)
+                    text = FormatDecimal(InterstageDropPsi)
                     writer.WriteLine(" " & text & " ")
                     writer.WriteLine(" " & 0 & " ")
-                    text = FormatDecimal(OutletDiameter)
+                    text = FormatDecimal(InterstageDropFraction)
                     writer.WriteLine(" " & text & " ")
                     writer.WriteLine(" " & 0 & " ")
                 Next
@@ -547,13 +547,13 @@ Module ExportUtils
                     writer.WriteLine(" " & 0 & " ")
                     writer.WriteLine(" " & 0 & " ")
                     writer.WriteLine(False)
-                    text = FormatDecimal(OutletArea)
+                    text = FormatDecimal(InterstageDropPsi)
                     writer.WriteLine(" " & text & " ")
-                    text = FormatDecimal(InletArea)
+                    text = FormatDecimal(DischargeDropPsi)
                     writer.WriteLine(" " & text & " ")
-                    text = FormatDecimal(OutletDiameter)
+                    text = FormatDecimal(InterstageDropFraction)
                     writer.WriteLine(" " & text & " ")
-                    text = FormatDecimal(InletDiameter)
+                    text = FormatDecimal(DischargeDropFraction)
                     writer.WriteLine(" " & text & " ")
                 End If
                 '
@@ -621,7 +621,7 @@ Module ExportUtils
                 Next
                 ' The same block is written three times in a row.
                 For index = 1 To 3
-                    If ActingMode = 1 Then
+                    If ZMethod = 1 Then
                         ' Writes SpringRates(0) through SpringRates(30). The last element, 31,
                         ' follows after the two label values.
                         For cylinder = 1 To 31
@@ -641,9 +641,9 @@ Module ExportUtils
                         writer.WriteLine(" " & 0 & " ")
                         writer.WriteLine(" " & 0 & " ")
                     Else
-                        ' Starts at 1, so CoefficientList(0) is never written.
+                        ' Starts at 1, so MoleFractions(0) is never written.
                         For cylinder = 1 To 21
-                            text = FormatDecimal(CoefficientList(cylinder))
+                            text = FormatDecimal(MoleFractions(cylinder))
                             writer.WriteLine(" " & text & " ")
                         Next
                         writer.WriteLine(" " & 0 & " ")

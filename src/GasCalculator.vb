@@ -800,7 +800,7 @@ Module GasCalculator
             ReDim Tables.SizeParameters(21)
             ReDim Tables.AssociationParameters(21)
             ReDim Tables.OrientationParameters(21)
-            Dim fileName As String = ExportUtils.ReportLabel & "AGAConstantsX.DAT"
+            Dim fileName As String = ExportUtils.AppFolder & "AGAConstantsX.DAT"
             Dim dataStream As New System.IO.FileStream(fileName, IO.FileMode.Open, IO.FileAccess.Read)
             ' The reads must follow the file layout exactly. First come 59 coefficients, then
             ' eight 22-value vectors (association, quadrupole, high-temperature, size, energy,
@@ -885,7 +885,7 @@ Module GasCalculator
         ' Zero fractions are dropped and the rest are packed into slots 1..componentCount.
         ' componentIds keeps each one's table index 1..21 for LoadComponentData.
         For componentIndex = 1 To 21
-            fraction = ExportUtils.CoefficientList(componentIndex)
+            fraction = ExportUtils.MoleFractions(componentIndex)
             If fraction <> 0 Then
                 componentCount = componentCount + 1
                 componentIds(componentCount) = componentIndex

@@ -93,12 +93,12 @@ Partial Public Class MainForm
         UnitConvert6.DisplayValue = 0
         UnitConvert7.DisplayValue = 0
 
-        ExportUtils.ExitPressure = 0
-        ExportUtils.ExitTemperature = 0.02F
-        ExportUtils.OutletArea = 0
-        ExportUtils.OutletDiameter = 0.02F
-        ExportUtils.InletArea = 0
-        ExportUtils.InletDiameter = 0.02F
+        ExportUtils.SuctionDropPsi = 0
+        ExportUtils.SuctionDropFraction = 0.02F
+        ExportUtils.InterstageDropPsi = 0
+        ExportUtils.InterstageDropFraction = 0.02F
+        ExportUtils.DischargeDropPsi = 0
+        ExportUtils.DischargeDropFraction = 0.02F
 
         Combo3.SelectedIndex = 3
         Combo2.Text = "0"
@@ -161,7 +161,7 @@ Partial Public Class MainForm
         Dim mbMsgBoxResult As NORLETEC_Message_Box.NORLETECMsgBox = New NORLETEC_Message_Box.NORLETECMsgBox
         Dim fValue As Single
 
-        If ExportUtils.ExportEnabled Then
+        If ExportUtils.MetricUnits Then
             ' Any answer other than Yes cancels the export before units are switched.
             If mbMsgBoxResult.Display(_resources.GetString("sConversionWarning"), MsgBoxStyle.YesNo, _resources.GetString("sMsgBoxTitle"), _resources.GetString("sYes"), _resources.GetString("sNo"), "", Nothing, Nothing) <> MsgBoxResult.Yes Then Exit Sub
 
@@ -425,7 +425,7 @@ Partial Public Class MainForm
         fStroke = Int(fStroke * 4) / 4
         If fStroke > 20 Then fStroke = 20
 
-        If ExportUtils.ExportEnabled Then
+        If ExportUtils.MetricUnits Then
             fStroke = ConvertUnit(fStroke, "IN", "MM")
 
             ' The text already holds this value, so assigning it would raise no change. The stroke
@@ -493,7 +493,7 @@ Partial Public Class MainForm
             fStroke = 0
         End If
 
-        If ExportUtils.ExportEnabled Then fStroke = ConvertUnit(fStroke, "MM", "IN")
+        If ExportUtils.MetricUnits Then fStroke = ConvertUnit(fStroke, "MM", "IN")
 
         If fStroke <= 0 Then Exit Sub
 
@@ -514,7 +514,7 @@ Partial Public Class MainForm
         End If
 
         fTemp = 0
-        If ExportUtils.ExportEnabled Then
+        If ExportUtils.MetricUnits Then
             Do
                 Recalculate()
                 fTemp = fTemp + 25.4

@@ -35,9 +35,9 @@ Partial Public Class MainForm
 
                 ' Only index 2 selects mode 2; every other index selects mode 1.
                 If Combo1.SelectedIndex = 2 Then
-                    ExportUtils.ActingMode = 2
+                    ExportUtils.ZMethod = 2
                 Else
-                    ExportUtils.ActingMode = 1
+                    ExportUtils.ZMethod = 1
                 End If
 
 
@@ -57,28 +57,28 @@ Partial Public Class MainForm
                 ' The string is read even in mode 2, where the label shows "0", so every later
                 ' read stays at its right position in the stream. The same holds for the three
                 ' labels below.
-                If ExportUtils.ActingMode = 1 Then
+                If ExportUtils.ZMethod = 1 Then
                     Label22.Text = View
                 Else
                     Label22.Text = "0"
                 End If
 
                 View = NormalizeDecimalSeparator(reader.ReadString())
-                If ExportUtils.ActingMode = 1 Then
+                If ExportUtils.ZMethod = 1 Then
                     Label23.Text = View
                 Else
                     Label23.Text = "0"
                 End If
 
                 View = NormalizeDecimalSeparator(reader.ReadString())
-                If ExportUtils.ActingMode = 1 Then
+                If ExportUtils.ZMethod = 1 Then
                     Label24.Text = View
                 Else
                     Label24.Text = "0"
                 End If
 
                 View = NormalizeDecimalSeparator(reader.ReadString())
-                If ExportUtils.ActingMode = 1 Then
+                If ExportUtils.ZMethod = 1 Then
                     Label25.Text = View
                 Else
                     Label25.Text = "0"
@@ -111,12 +111,12 @@ Partial Public Class MainForm
 
 
                 'Motor capacity
-                ExportUtils.ExitPressure = reader.ReadSingle()																	'Version 7 Edit
-                ExportUtils.ExitTemperature = reader.ReadSingle()																	'Version 7 Edit
-                ExportUtils.OutletArea = reader.ReadSingle()																	'Version 7 Edit
-                ExportUtils.OutletDiameter = reader.ReadSingle()																	'Version 7 Edit
-                ExportUtils.InletArea = reader.ReadSingle()																	'Version 7 Edit
-                ExportUtils.InletDiameter = reader.ReadSingle()																	'Version 7 Edit
+                ExportUtils.SuctionDropPsi = reader.ReadSingle()																	'Version 7 Edit
+                ExportUtils.SuctionDropFraction = reader.ReadSingle()																	'Version 7 Edit
+                ExportUtils.InterstageDropPsi = reader.ReadSingle()																	'Version 7 Edit
+                ExportUtils.InterstageDropFraction = reader.ReadSingle()																	'Version 7 Edit
+                ExportUtils.DischargeDropPsi = reader.ReadSingle()																	'Version 7 Edit
+                ExportUtils.DischargeDropFraction = reader.ReadSingle()																	'Version 7 Edit
 
                 'Throttle Valve Settings
                 For Index As Integer = 0 To 31																										'version 7 
@@ -129,7 +129,7 @@ Partial Public Class MainForm
                 For Index As Integer = 1 To 21																										'version 7 
                     ' Exactly 21 coefficients, indices 1 to 21, read as eight-byte Doubles. Index
                     ' 0 is never filled from the file.
-                    ExportUtils.CoefficientList(Index) = reader.ReadDouble()																	'version 7 
+                    ExportUtils.MoleFractions(Index) = reader.ReadDouble()																	'version 7 
                 Next
 
 
@@ -232,7 +232,7 @@ Partial Public Class MainForm
             _isInitializing = False
 
             ''CoolProp setup
-            If ExportUtils.ActingMode = 2 Then
+            If ExportUtils.ZMethod = 2 Then
                 GasCalculator.RunMixtureCalculation()
             End If
 
@@ -312,7 +312,7 @@ Partial Public Class MainForm
             _isInitializing = False
 
             ' Setup the CoolProp.
-            If ExportUtils.ActingMode = 2 Then
+            If ExportUtils.ZMethod = 2 Then
                 GasCalculator.RunMixtureCalculation()
             End If
 
@@ -368,9 +368,9 @@ Partial Public Class MainForm
                 End If
 
                 If Combo1.SelectedIndex = 2 Then
-                    ExportUtils.ActingMode = 2
+                    ExportUtils.ZMethod = 2
                 Else
-                    ExportUtils.ActingMode = 1
+                    ExportUtils.ZMethod = 1
                 End If
 
                 'Loads unit convert box values.
@@ -419,7 +419,7 @@ Partial Public Class MainForm
                 'Select read results, show in labels only if CFM is good
                 View = NormalizeDecimalSeparator(reader.ReadLine())
                 ' The line is read in both modes so later lines stay matched to their fields.
-                If ExportUtils.ActingMode = 1 Then
+                If ExportUtils.ZMethod = 1 Then
                     Label22.Text = View
 
                 Else
@@ -427,7 +427,7 @@ Partial Public Class MainForm
                 End If
 
                 View = NormalizeDecimalSeparator(reader.ReadLine())
-                If ExportUtils.ActingMode = 1 Then
+                If ExportUtils.ZMethod = 1 Then
                     Label23.Text = View
 
                 Else
@@ -435,7 +435,7 @@ Partial Public Class MainForm
                 End If
 
                 View = NormalizeDecimalSeparator(reader.ReadLine())
-                If ExportUtils.ActingMode = 1 Then
+                If ExportUtils.ZMethod = 1 Then
                     Label24.Text = View
 
                 Else
@@ -443,7 +443,7 @@ Partial Public Class MainForm
                 End If
 
                 View = NormalizeDecimalSeparator(reader.ReadLine())
-                If ExportUtils.ActingMode = 1 Then
+                If ExportUtils.ZMethod = 1 Then
                     Label25.Text = View
 
                 Else
@@ -485,33 +485,33 @@ Partial Public Class MainForm
                     View = NormalizeDecimalSeparator(reader.ReadLine())
                     ' Reached only when lines remain after the stage tables. Otherwise the Else at
                     ' the end of this block supplies defaults.
-                    If Not Single.TryParse(View, ExportUtils.ExitPressure) Then
-                        ExportUtils.ExitPressure = 0
+                    If Not Single.TryParse(View, ExportUtils.SuctionDropPsi) Then
+                        ExportUtils.SuctionDropPsi = 0
                     End If
 
                     View = NormalizeDecimalSeparator(reader.ReadLine())
-                    If Not Single.TryParse(View, ExportUtils.ExitTemperature) Then
-                        ExportUtils.ExitTemperature = 0
+                    If Not Single.TryParse(View, ExportUtils.SuctionDropFraction) Then
+                        ExportUtils.SuctionDropFraction = 0
                     End If
 
                     View = NormalizeDecimalSeparator(reader.ReadLine())
-                    If Not Single.TryParse(View, ExportUtils.OutletArea) Then
-                        ExportUtils.OutletArea = 0
+                    If Not Single.TryParse(View, ExportUtils.InterstageDropPsi) Then
+                        ExportUtils.InterstageDropPsi = 0
                     End If
 
                     View = NormalizeDecimalSeparator(reader.ReadLine())
-                    If Not Single.TryParse(View, ExportUtils.OutletDiameter) Then
-                        ExportUtils.OutletDiameter = 0
+                    If Not Single.TryParse(View, ExportUtils.InterstageDropFraction) Then
+                        ExportUtils.InterstageDropFraction = 0
                     End If
 
                     View = NormalizeDecimalSeparator(reader.ReadLine())
-                    If Not Single.TryParse(View, ExportUtils.InletArea) Then
-                        ExportUtils.InletArea = 0
+                    If Not Single.TryParse(View, ExportUtils.DischargeDropPsi) Then
+                        ExportUtils.DischargeDropPsi = 0
                     End If
 
                     View = NormalizeDecimalSeparator(reader.ReadLine())
-                    If Not Single.TryParse(View, ExportUtils.InletDiameter) Then
-                        ExportUtils.InletDiameter = 0
+                    If Not Single.TryParse(View, ExportUtils.DischargeDropFraction) Then
+                        ExportUtils.DischargeDropFraction = 0
                     End If
 
                     'Throttle Valve Settings
@@ -531,8 +531,8 @@ Partial Public Class MainForm
                         For Index As Integer = 1 To 21
                             View = NormalizeDecimalSeparator(reader.ReadLine())
                             ' Indices 1 to 21, parsed as Double; index 0 is not read.
-                            If Not Double.TryParse(View, ExportUtils.CoefficientList(Index)) Then
-                                ExportUtils.CoefficientList(Index) = 0
+                            If Not Double.TryParse(View, ExportUtils.MoleFractions(Index)) Then
+                                ExportUtils.MoleFractions(Index) = 0
                             End If
                         Next
 
@@ -638,12 +638,12 @@ Partial Public Class MainForm
                     ' A file that ends right after the stage tables gets these fixed values. Exit
                     ' temperature and both diameters become 0.02; the other three values and all
                     ' 32 spring rates become zero.
-                    ExportUtils.ExitPressure = 0
-                    ExportUtils.ExitTemperature = 0.02                                    'version 7.34
-                    ExportUtils.OutletArea = 0
-                    ExportUtils.OutletDiameter = 0.02                                    'version 7.34
-                    ExportUtils.InletArea = 0
-                    ExportUtils.InletDiameter = 0.02                                    'version 7.34
+                    ExportUtils.SuctionDropPsi = 0
+                    ExportUtils.SuctionDropFraction = 0.02                                    'version 7.34
+                    ExportUtils.InterstageDropPsi = 0
+                    ExportUtils.InterstageDropFraction = 0.02                                    'version 7.34
+                    ExportUtils.DischargeDropPsi = 0
+                    ExportUtils.DischargeDropFraction = 0.02                                    'version 7.34
 
                     For indexa As Integer = 0 To 31
 

@@ -118,36 +118,36 @@ Partial Public Class MainForm
         If sCtl.Trim = "" Then Exit Sub
         If Single.TryParse(sCtl, _solverOutput) = False Then _solverOutput = 0
         If sender.Equals(UnitConvert5) Then  'Discharge Pressure
-            If ExportUtils.ExportEnabled = True Then
+            If ExportUtils.MetricUnits = True Then
                 _solverOutput = ConvertUnit(_solverOutput, "bar", "psia")
             End If
             ' Pressure is clamped to 7..20 psia; text that does not parse counts as 0 and so
             ' becomes 7.
             If _solverOutput < 7 Then _solverOutput = 7
             If _solverOutput > 20 Then _solverOutput = 20 'Don't allow entering values higher then full settling
-            If ExportUtils.ExportEnabled = True Then
+            If ExportUtils.MetricUnits = True Then
                 UnitConvert5.DisplayValue = Format(ConvertUnit(_solverOutput, "psia", "bar"), "######0.000")
             End If
 
             _solverOutput = ExportUtils.ToAltitudeScale(_solverOutput)
 
-            If ExportUtils.ExportEnabled = True Then
+            If ExportUtils.MetricUnits = True Then
                 _solverOutput = ConvertUnit(_solverOutput, "ft", "m")
             End If
             UnitConvert7.DisplayValue = Format(_solverOutput, "#0.0")
         ElseIf sender.Equals(UnitConvert7) Then 'altitude adjust
-            If ExportUtils.ExportEnabled = True Then
+            If ExportUtils.MetricUnits = True Then
                 _solverOutput = ConvertUnit(_solverOutput, "m", "ft")
             End If
             ' Altitude is clamped to -8400..20000 ft before the matching pressure is derived.
             If _solverOutput < -8400 Then _solverOutput = -8400 'Psat is 7-psia below...  Assuming sea level
             If _solverOutput > 20000 Then _solverOutput = 20000 'Don't allow entering values higher then full settling
-            If ExportUtils.ExportEnabled = True Then
+            If ExportUtils.MetricUnits = True Then
                 UnitConvert7.DisplayValue = Format(ConvertUnit(_solverOutput, "ft", "m"), "")
             End If
 
             _solverOutput = ExportUtils.FromAltitudeScale(_solverOutput)
-            If ExportUtils.ExportEnabled = True Then
+            If ExportUtils.MetricUnits = True Then
                 _solverOutput = ConvertUnit(_solverOutput, "psia", "bar")
             End If
             UnitConvert5.DisplayValue = Format(_solverOutput, "#######0.00")
@@ -224,7 +224,7 @@ Partial Public Class MainForm
             Using bw As New BinaryWriter(fstream)
                 Me.Text = _baseTitle + "  " + ShortenPath(_savedFilePath, 50)
                 'Save unit system.  1=English   2=Metric
-                If ExportUtils.ExportEnabled = True Then
+                If ExportUtils.MetricUnits = True Then
                     bw.Write(CInt(2))
                 Else
                     bw.Write(CInt(1))
@@ -270,19 +270,19 @@ Partial Public Class MainForm
                     bw.Write(BJP(i, 0))
                 Next
 
-                bw.Write(ExportUtils.ExitPressure)
-                bw.Write(ExportUtils.ExitTemperature)
-                bw.Write(ExportUtils.OutletArea)
-                bw.Write(ExportUtils.OutletDiameter)
-                bw.Write(ExportUtils.InletArea)
-                bw.Write(ExportUtils.InletDiameter)
+                bw.Write(ExportUtils.SuctionDropPsi)
+                bw.Write(ExportUtils.SuctionDropFraction)
+                bw.Write(ExportUtils.InterstageDropPsi)
+                bw.Write(ExportUtils.InterstageDropFraction)
+                bw.Write(ExportUtils.DischargeDropPsi)
+                bw.Write(ExportUtils.DischargeDropFraction)
 
 
                 For i = 0 To 31
                     bw.Write(ExportUtils.SpringRates(i))
                 Next
                 For i = 1 To 21
-                    bw.Write(ExportUtils.CoefficientList(i))
+                    bw.Write(ExportUtils.MoleFractions(i))
                 Next
 
                 ' The altitude text is written here, after the set data is grouped with the other
@@ -339,7 +339,7 @@ Partial Public Class MainForm
         result = mymsg.Display(_resources.GetString("sWarning"), MsgBoxStyle.YesNo, _resources.GetString("sMsgBoxTitle"), _resources.GetString("sYes"), _resources.GetString("sNo"))
         If result = MsgBoxResult.No Then
         Else
-            files = Directory.GetFiles(ExportUtils.ReportLabel, "eSF_*.rvf")
+            files = Directory.GetFiles(ExportUtils.AppFolder, "eSF_*.rvf")
             For Each delFile In files
                 File.Delete(delFile)
             Next

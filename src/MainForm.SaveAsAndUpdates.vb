@@ -101,7 +101,7 @@ Partial Public Class MainForm
                 Me.Text = _baseTitle & "  " & ShortenPath(_savedFilePath, 50)
 
                 'Write the file version
-                If ExportUtils.ExportEnabled Then
+                If ExportUtils.MetricUnits Then
                     ' The integer literal writes a 4-byte version number. The reader must branch
                     ' on 2 versus 1 using this value.
                     myStreamWriter.Write(2)
@@ -176,12 +176,12 @@ Partial Public Class MainForm
                 Next
 
                 'Write Gas Info
-                myStreamWriter.Write(ExportUtils.ExitPressure)
-                myStreamWriter.Write(ExportUtils.ExitTemperature)
-                myStreamWriter.Write(ExportUtils.OutletArea)
-                myStreamWriter.Write(ExportUtils.OutletDiameter)
-                myStreamWriter.Write(ExportUtils.InletArea)
-                myStreamWriter.Write(ExportUtils.InletDiameter)
+                myStreamWriter.Write(ExportUtils.SuctionDropPsi)
+                myStreamWriter.Write(ExportUtils.SuctionDropFraction)
+                myStreamWriter.Write(ExportUtils.InterstageDropPsi)
+                myStreamWriter.Write(ExportUtils.InterstageDropFraction)
+                myStreamWriter.Write(ExportUtils.DischargeDropPsi)
+                myStreamWriter.Write(ExportUtils.DischargeDropFraction)
 
                 ' The counts are fixed at 32 spring rates (indices 0 to 31) and 21 coefficients
                 ' (indices 1 to 21). The reader must use the same counts and order.
@@ -190,7 +190,7 @@ Partial Public Class MainForm
                 Next
 
                 For K = 1 To 21
-                    myStreamWriter.Write(ExportUtils.CoefficientList(K))
+                    myStreamWriter.Write(ExportUtils.MoleFractions(K))
                 Next
                 myStreamWriter.Write(UnitConvert7.ActualText)
 

@@ -18,16 +18,16 @@ Partial Public Class MainForm
         For stage = 1 To ExportUtils.StageTotal
             Grid2(stage, 0).Value = Nothing
         Next
-        ' The solver inputs for ActingMode 1 are range-checked. Anything out of range stops with
+        ' The solver inputs for ZMethod 1 are range-checked. Anything out of range stops with
         ' the outputs cleared.
-        If ExportUtils.ActingMode = 1 Then
-            If ExportUtils.TempHigh < 1.05 Or ExportUtils.TempHigh > 1.4 Then Exit Sub
-            If ExportUtils.Efficiency < 0.3 Or ExportUtils.Efficiency > 1 Then Exit Sub
-            If ExportUtils.Weight < 250 Or ExportUtils.Weight > 850 Then Exit Sub
-            If ExportUtils.Load < 400 Or ExportUtils.Load > 1100 Then Exit Sub
+        If ExportUtils.ZMethod = 1 Then
+            If ExportUtils.SpecificHeatRatio < 1.05 Or ExportUtils.SpecificHeatRatio > 1.4 Then Exit Sub
+            If ExportUtils.SpecificGravity < 0.3 Or ExportUtils.SpecificGravity > 1 Then Exit Sub
+            If ExportUtils.CriticalTemperature < 250 Or ExportUtils.CriticalTemperature > 850 Then Exit Sub
+            If ExportUtils.CriticalPressure < 400 Or ExportUtils.CriticalPressure > 1100 Then Exit Sub
         End If
         If Not Single.TryParse(Combo2.Text, rpm) Then rpm = 0
-        If ExportUtils.ExportEnabled Then
+        If ExportUtils.MetricUnits Then
             If Not Single.TryParse(Combo4.Text, parsedValue) Then parsedValue = 0
             ' Stroke is kept in inches internally, so the 20 limit below applies after conversion.
             stroke = ConvertUnit(parsedValue, "MM", "IN")
@@ -39,39 +39,39 @@ Partial Public Class MainForm
 
         flowConstant = 0.0508369
         powerFactor = 0.0045933016
-        ' PressureLow serves as the per-stage pressure ratio and TempHigh as the exponent.
+        ' PressureRatio serves as the per-stage pressure ratio and SpecificHeatRatio as the exponent.
         ' Example: ratio 3 and exponent 1.3 give tempRatio ≈ 1.289 and capacityRatio ≈ 2.328.
-        tempRatio = CSng(ExportUtils.PressureLow ^ (1 - 1 / ExportUtils.TempHigh))
-        capacityRatio = CSng(ExportUtils.PressureLow ^ (1 / ExportUtils.TempHigh))
-        If ExportUtils.ActingMode = 1 Then
-            zSuction = GasCalculator.SolveIterativeFactor(ExportUtils.Weight, ExportUtils.Load, ExportUtils.Bore1, ExportUtils.RodDiameter)
+        tempRatio = CSng(ExportUtils.PressureRatio ^ (1 - 1 / ExportUtils.SpecificHeatRatio))
+        capacityRatio = CSng(ExportUtils.PressureRatio ^ (1 / ExportUtils.SpecificHeatRatio))
+        If ExportUtils.ZMethod = 1 Then
+            zSuction = GasCalculator.SolveIterativeFactor(ExportUtils.CriticalTemperature, ExportUtils.CriticalPressure, ExportUtils.SuctionPsia, ExportUtils.SuctionRankine)
         Else
-            ' RodDiameter holds the stage-1 absolute suction temperature in °R, since 459.67 is
-            ' later subtracted to show °F. 5/9 turns it into kelvin, and 0.006894757 turns psi
+            ' SuctionRankine holds the stage-1 absolute suction temperature in °R, since 459.67 is
+            ' later subtracted to show °F. KelvinPerRankine turns it into kelvin, and MpaPerPsi turns psi
             ' into MPa.
-            _temperatureKelvin = ExportUtils.RodDiameter * 0.5555555555555556
+            _temperatureKelvin = ExportUtils.SuctionRankine * ExportUtils.KelvinPerRankine
             ' Coefficients are recomputed for each new temperature before SolveByBrent. Every Z
             ' evaluation in this method keeps that order.
             GasCalculator.ComputeDerivedCoefficients(_temperatureKelvin)
-            _pressureMpa = ExportUtils.Bore1 * 0.006894757
+            _pressureMpa = ExportUtils.SuctionPsia * ExportUtils.MpaPerPsi
             _solverOutput = GasCalculator.SolveByBrent(_pressureMpa, _temperatureKelvin, 0)
             zSuction = CSng(GasCalculator.ComputeCompressibilityFactor(_solverOutput, _temperatureKelvin))
         End If
-        dischargeTemp = ExportUtils.RodDiameter * tempRatio
+        dischargeTemp = ExportUtils.SuctionRankine * tempRatio
         If ExportUtils.StageTotal = 1 Then
-            dischargePressure = ExportUtils.Bore2
+            dischargePressure = ExportUtils.DischargePsia
         Else
-            ' Interstage discharge adds OutletDiameter as a fraction and OutletArea as a fixed
+            ' Interstage discharge adds InterstageDropFraction as a fraction and InterstageDropPsi as a fixed
             ' amount on top of the ratio. Example: 100·3·1.05 + 5 = 320. The stage suction
             ' pressures below use the bare ratio.
-            dischargePressure = ExportUtils.Bore1 * ExportUtils.PressureLow * (1 + ExportUtils.OutletDiameter) + ExportUtils.OutletArea
+            dischargePressure = ExportUtils.SuctionPsia * ExportUtils.PressureRatio * (1 + ExportUtils.InterstageDropFraction) + ExportUtils.InterstageDropPsi
         End If
-        If ExportUtils.ActingMode = 1 Then
-            zDischarge = GasCalculator.SolveIterativeFactor(ExportUtils.Weight, ExportUtils.Load, dischargePressure, dischargeTemp)
+        If ExportUtils.ZMethod = 1 Then
+            zDischarge = GasCalculator.SolveIterativeFactor(ExportUtils.CriticalTemperature, ExportUtils.CriticalPressure, dischargePressure, dischargeTemp)
         Else
-            _temperatureKelvin = dischargeTemp * 0.5555555555555556
+            _temperatureKelvin = dischargeTemp * ExportUtils.KelvinPerRankine
             GasCalculator.ComputeDerivedCoefficients(_temperatureKelvin)
-            _pressureMpa = dischargePressure * 0.006894757
+            _pressureMpa = dischargePressure * ExportUtils.MpaPerPsi
             _solverOutput = GasCalculator.SolveByBrent(_pressureMpa, _temperatureKelvin, 0)
             zDischarge = CSng(GasCalculator.ComputeCompressibilityFactor(_solverOutput, _temperatureKelvin))
         End If
@@ -81,18 +81,18 @@ Partial Public Class MainForm
             cylinderCount = 0
         End If
         If cylinderCount <= 0 Or cylinderCount > 12 Then Exit Sub
-        If ExportUtils.ExportEnabled Then
+        If ExportUtils.MetricUnits Then
             If Not Single.TryParse(CStr(UnitConvert5.DisplayValue), parsedValue) Then parsedValue = 0
-            ' Displayed pressures subtract the UnitConvert5 reading in bar, or Speed in imperial
+            ' Displayed pressures subtract the UnitConvert5 reading in bar, or AtmosphericPressure in imperial
             ' mode.
-            Grid2(1, 1).Value = Format(ConvertUnit(ExportUtils.Bore1, "PSIA", "BAR") - parsedValue, "###0.0")
+            Grid2(1, 1).Value = Format(ConvertUnit(ExportUtils.SuctionPsia, "PSIA", "BAR") - parsedValue, "###0.0")
             Grid2(1, 2).Value = Format(ConvertUnit(dischargePressure, "PSIA", "BAR") - parsedValue, "###0.0")
             Grid2(1, 3).Value = Format(ConvertUnit(CSng(dischargeTemp - 459.67), "F", "C"), "###0.0")
             If Not Single.TryParse(CStr(Grid1(1, 2).Value), parsedValue) Then parsedValue = 0
             rodDia = ConvertUnit(parsedValue, "MM", "IN")
         Else
-            Grid2(1, 1).Value = Format(ExportUtils.Bore1 - ExportUtils.Speed, "###0.0")
-            Grid2(1, 2).Value = Format(dischargePressure - ExportUtils.Speed, "###0.0")
+            Grid2(1, 1).Value = Format(ExportUtils.SuctionPsia - ExportUtils.AtmosphericPressure, "###0.0")
+            Grid2(1, 2).Value = Format(dischargePressure - ExportUtils.AtmosphericPressure, "###0.0")
             Grid2(1, 3).Value = Format(dischargeTemp - 459.67, "###0.0")
             If Not Single.TryParse(CStr(Grid1(1, 2).Value), rodDia) Then rodDia = 0
         End If
@@ -112,18 +112,18 @@ Partial Public Class MainForm
         ' A result of zero or less aborts the sizing.
         volEfficiency = 1 - clearance * (capacityRatio * zSuction / zDischarge - 1)
         If volEfficiency <= 0 Then Exit Sub
-        ' Travel plays the part of required flow, the inverse of the flow estimate further down,
+        ' FlowMMscfd plays the part of required flow, the inverse of the flow estimate further down,
         ' which uses the same flowConstant. The result is swept ft³ per revolution per cylinder.
-        work = ExportUtils.Travel * zSuction * ExportUtils.RodDiameter / (flowConstant * rpm * ExportUtils.Bore1 * volEfficiency * cylinderCount)
+        work = ExportUtils.FlowMMscfd * zSuction * ExportUtils.SuctionRankine / (flowConstant * rpm * ExportUtils.SuctionPsia * volEfficiency * cylinderCount)
         If doubleActing Then
             ' The 4·1728/(π·stroke) factor turns ft³ into a bore area in in². Example: 0.1 ft³
             ' with a 5 in stroke gives 691.2/15.708 ≈ 44.0 in², a 6.63 in bore.
-            work = work * 4 * 1728 / (3.1415927F * stroke)
+            work = work * 4 * 1728 / (ExportUtils.PiSingle * stroke)
             If work <= 0 Then Exit Sub
             boreDia = CSng(Sqrt(work))
         Else
             ' With the box unchecked, both faces sweep less one rod area, so D² = (A + d²)/2.
-            work = work * 4 * 1728 / (3.1415927F * stroke) + rodDia * rodDia
+            work = work * 4 * 1728 / (ExportUtils.PiSingle * stroke) + rodDia * rodDia
             If work <= 0 Then Exit Sub
             boreDia = CSng(Sqrt(work / 2))
         End If
@@ -135,7 +135,7 @@ Partial Public Class MainForm
             Recalculate()
             Exit Sub
         End If
-        If ExportUtils.ExportEnabled Then
+        If ExportUtils.MetricUnits Then
             Grid2(1, 0).Value = Format(ConvertUnit(boreDia, "IN", "MM"), "###0.0")
         Else
             Grid2(1, 0).Value = Format(boreDia, "##0.0")
@@ -155,7 +155,7 @@ Partial Public Class MainForm
                 Case 28 To 33 : Grid1(1, 3).Value = "5"
                 Case Else : Grid1(1, 3).Value = "6"
             End Select
-            If ExportUtils.ExportEnabled Then
+            If ExportUtils.MetricUnits Then
                 If Not Single.TryParse(CStr(Grid1(1, 7).Value), parsedValue) Then parsedValue = 0
                 work = ConvertUnit(parsedValue, "MM", "IN")
             Else
@@ -165,7 +165,7 @@ Partial Public Class MainForm
             ' Example: a 10 in bore gives 6.32, shown as 6.25.
             work = 0.000695 * work ^ 3 - 0.0430769 * work ^ 2 + 0.9867035 * work + 0.0658029
             work = Int(work * 4) / 4
-            If ExportUtils.ExportEnabled Then
+            If ExportUtils.MetricUnits Then
                 Grid1(1, 4).Value = Format(ConvertUnit(work, "IN", "MM"), "#0.0")
             Else
                 Grid1(1, 4).Value = Format(work, "#0.00")
@@ -173,35 +173,35 @@ Partial Public Class MainForm
         End If
         If ExportUtils.StageTotal > 1 Then
             For stage = 2 To ExportUtils.StageTotal
-                ' Stage suction is Bore1·ratio^(stage−1); for example, 100 with ratio 3 gives 900
-                ' at stage 3. StrokeLength holds the absolute suction temperature for these
+                ' Stage suction is SuctionPsia·ratio^(stage−1); for example, 100 with ratio 3 gives 900
+                ' at stage 3. InterstageRankine holds the absolute suction temperature for these
                 ' stages.
-                suctionPressure = ExportUtils.Bore1 * ExportUtils.PressureLow ^ (stage - 1)
-                If ExportUtils.ActingMode = 1 Then
-                    zSuctionStage = GasCalculator.SolveIterativeFactor(ExportUtils.Weight, ExportUtils.Load, suctionPressure, ExportUtils.StrokeLength)
+                suctionPressure = ExportUtils.SuctionPsia * ExportUtils.PressureRatio ^ (stage - 1)
+                If ExportUtils.ZMethod = 1 Then
+                    zSuctionStage = GasCalculator.SolveIterativeFactor(ExportUtils.CriticalTemperature, ExportUtils.CriticalPressure, suctionPressure, ExportUtils.InterstageRankine)
                 Else
-                    _temperatureKelvin = ExportUtils.StrokeLength * 0.5555555555555556
+                    _temperatureKelvin = ExportUtils.InterstageRankine * ExportUtils.KelvinPerRankine
                     GasCalculator.ComputeDerivedCoefficients(_temperatureKelvin)
-                    _pressureMpa = suctionPressure * 0.006894757
+                    _pressureMpa = suctionPressure * ExportUtils.MpaPerPsi
                     _solverOutput = GasCalculator.SolveByBrent(_pressureMpa, _temperatureKelvin, 0)
                     zSuctionStage = CSng(GasCalculator.ComputeCompressibilityFactor(_solverOutput, _temperatureKelvin))
                 End If
-                dischargeTemp = ExportUtils.StrokeLength * tempRatio
+                dischargeTemp = ExportUtils.InterstageRankine * tempRatio
                 If ExportUtils.StageTotal = stage Then
-                    dischargePressure = ExportUtils.Bore2
+                    dischargePressure = ExportUtils.DischargePsia
                 Else
-                    dischargePressure = suctionPressure * ExportUtils.PressureLow * (1 + ExportUtils.OutletDiameter) + ExportUtils.OutletArea
+                    dischargePressure = suctionPressure * ExportUtils.PressureRatio * (1 + ExportUtils.InterstageDropFraction) + ExportUtils.InterstageDropPsi
                 End If
-                If ExportUtils.ActingMode = 1 Then
-                    zDischargeStage = GasCalculator.SolveIterativeFactor(ExportUtils.Weight, ExportUtils.Load, dischargePressure, dischargeTemp)
+                If ExportUtils.ZMethod = 1 Then
+                    zDischargeStage = GasCalculator.SolveIterativeFactor(ExportUtils.CriticalTemperature, ExportUtils.CriticalPressure, dischargePressure, dischargeTemp)
                 Else
-                    _temperatureKelvin = dischargeTemp * 0.5555555555555556
+                    _temperatureKelvin = dischargeTemp * ExportUtils.KelvinPerRankine
                     GasCalculator.ComputeDerivedCoefficients(_temperatureKelvin)
-                    _pressureMpa = dischargePressure * 0.006894757
+                    _pressureMpa = dischargePressure * ExportUtils.MpaPerPsi
                     _solverOutput = GasCalculator.SolveByBrent(_pressureMpa, _temperatureKelvin, 0)
                     zDischargeStage = CSng(GasCalculator.ComputeCompressibilityFactor(_solverOutput, _temperatureKelvin))
                 End If
-                If ExportUtils.ExportEnabled Then
+                If ExportUtils.MetricUnits Then
                     If Not Single.TryParse(CStr(UnitConvert5.DisplayValue), parsedValue) Then parsedValue = 0
                     Grid2(stage, 1).Value = Format(ConvertUnit(suctionPressure, "PSIA", "BAR") - parsedValue, "###0.0")
                     Grid2(stage, 2).Value = Format(ConvertUnit(dischargePressure, "PSIA", "BAR") - parsedValue, "###0.0")
@@ -209,8 +209,8 @@ Partial Public Class MainForm
                     If Not Single.TryParse(CStr(Grid1(stage, 2).Value), parsedValue) Then parsedValue = 0
                     rodDia = ConvertUnit(parsedValue, "MM", "IN")
                 Else
-                    Grid2(stage, 1).Value = Format(suctionPressure - ExportUtils.Speed, "###0.0")
-                    Grid2(stage, 2).Value = Format(dischargePressure - ExportUtils.Speed, "###0.0")
+                    Grid2(stage, 1).Value = Format(suctionPressure - ExportUtils.AtmosphericPressure, "###0.0")
+                    Grid2(stage, 2).Value = Format(dischargePressure - ExportUtils.AtmosphericPressure, "###0.0")
                     Grid2(stage, 3).Value = Format(dischargeTemp - 459.67, "###0.0")
                     If Not Single.TryParse(CStr(Grid1(stage, 2).Value), rodDia) Then rodDia = 0
                 End If
@@ -229,13 +229,13 @@ Partial Public Class MainForm
                 End If
                 volEfficiency = 1 - clearance * (capacityRatio * zSuctionStage / zDischargeStage - 1)
                 If volEfficiency <= 0 Then Exit Sub
-                work = ExportUtils.Travel * zSuctionStage * ExportUtils.StrokeLength / (flowConstant * rpm * suctionPressure * volEfficiency * cylinderCount)
+                work = ExportUtils.FlowMMscfd * zSuctionStage * ExportUtils.InterstageRankine / (flowConstant * rpm * suctionPressure * volEfficiency * cylinderCount)
                 If doubleActing Then
-                    work = work * 4 * 1728 / (3.1415927F * stroke)
+                    work = work * 4 * 1728 / (ExportUtils.PiSingle * stroke)
                     If work <= 0 Then Exit Sub
                     boreDia = CSng(Sqrt(work))
                 Else
-                    work = work * 4 * 1728 / (3.1415927F * stroke) + rodDia * rodDia
+                    work = work * 4 * 1728 / (ExportUtils.PiSingle * stroke) + rodDia * rodDia
                     If work <= 0 Then Exit Sub
                     boreDia = CSng(Sqrt(work / 2))
                 End If
@@ -244,7 +244,7 @@ Partial Public Class MainForm
                     Recalculate()
                     Exit Sub
                 End If
-                If ExportUtils.ExportEnabled Then
+                If ExportUtils.MetricUnits Then
                     Grid2(stage, 0).Value = Format(ConvertUnit(boreDia, "IN", "MM"), "###0.0")
                 Else
                     Grid2(stage, 0).Value = Format(boreDia, "##0.0")
@@ -260,7 +260,7 @@ Partial Public Class MainForm
                         Case 28 To 33 : Grid1(stage, 3).Value = "5"
                         Case Else : Grid1(stage, 3).Value = "6"
                     End Select
-                    If ExportUtils.ExportEnabled Then
+                    If ExportUtils.MetricUnits Then
                         If Not Single.TryParse(CStr(Grid1(stage, 7).Value), parsedValue) Then parsedValue = 0
                         work = ConvertUnit(parsedValue, "MM", "IN")
                     Else
@@ -268,7 +268,7 @@ Partial Public Class MainForm
                     End If
                     work = 0.000695 * work ^ 3 - 0.0430769 * work ^ 2 + 0.9867035 * work + 0.0658029
                     work = Int(work * 4) / 4
-                    If ExportUtils.ExportEnabled Then
+                    If ExportUtils.MetricUnits Then
                         Grid1(stage, 4).Value = Format(ConvertUnit(work, "IN", "MM"), "##0.0")
                     Else
                         Grid1(stage, 4).Value = Format(work, "#0.00")
@@ -278,13 +278,13 @@ Partial Public Class MainForm
         End If
         totalPower = 0
         estimatedFlow = 999999
-        ' work now holds the valve-loss factor powerFactor·rpm³·Efficiency. It is computed before
+        ' work now holds the valve-loss factor powerFactor·rpm³·SpecificGravity. It is computed before
         ' powerFactor is rescaled on the next line, and that order matters.
-        work = powerFactor * rpm ^ 3 * ExportUtils.Efficiency
-        ' powerFactor is rescaled here to base·rpm·k/(k−1), with TempHigh as k, so the valve term
-        ' above must take its copy first. TempHigh must differ from 1; only ActingMode 1 checks
+        work = powerFactor * rpm ^ 3 * ExportUtils.SpecificGravity
+        ' powerFactor is rescaled here to base·rpm·k/(k−1), with SpecificHeatRatio as k, so the valve term
+        ' above must take its copy first. SpecificHeatRatio must differ from 1; only ZMethod 1 checks
         ' its range at the top.
-        powerFactor = powerFactor * rpm * ExportUtils.TempHigh / (ExportUtils.TempHigh - 1)
+        powerFactor = powerFactor * rpm * ExportUtils.SpecificHeatRatio / (ExportUtils.SpecificHeatRatio - 1)
         For stage = 1 To ExportUtils.StageTotal
             stagePower = 0
             ' The power pass reads everything back from the grid. The bore comes from column 7,
@@ -293,7 +293,7 @@ Partial Public Class MainForm
             If Not Single.TryParse(CStr(Grid1(stage, 1).Value), parsedValue) Then clearance = 0 Else clearance = parsedValue / 100
             If Not Single.TryParse(CStr(Grid1(stage, 3).Value), valveCount) Then valveCount = 0
             If Not Single.TryParse(CStr(Grid1(stage, 5).Value), valveLift) Then valveLift = 0
-            If ExportUtils.ExportEnabled Then
+            If ExportUtils.MetricUnits Then
                 If Not Single.TryParse(CStr(Grid1(stage, 7).Value), parsedValue) Then parsedValue = 0
                 boreDia = ConvertUnit(parsedValue, "MM", "IN")
                 If Not Single.TryParse(CStr(Grid1(stage, 2).Value), parsedValue) Then parsedValue = 0
@@ -308,84 +308,84 @@ Partial Public Class MainForm
 
             ' The factor 2 counts both suction and discharge valves. A zero count or size leaves
             ' power at "0" and the flow label as it was.
-            valveArea = 2 * valveCount * 3.1415927F * (valveDia / 2) ^ 2
+            valveArea = 2 * valveCount * ExportUtils.PiSingle * (valveDia / 2) ^ 2
             If valveArea <= 0 Then Exit Sub
             If doubleActing Then
                 ' 6912 is 4·1728, giving ft³ per stroke from in³. Which formula applies depends on
                 ' the checkbox, not on its caption.
-                displacement = 3.1415927F * stroke * (boreDia * boreDia) / 6912
+                displacement = ExportUtils.PiSingle * stroke * (boreDia * boreDia) / 6912
                 valveArea = valveArea / 2
             Else
-                displacement = 3.1415927F * stroke * (2 * boreDia * boreDia - rodDia * rodDia) / 6912
+                displacement = ExportUtils.PiSingle * stroke * (2 * boreDia * boreDia - rodDia * rodDia) / 6912
             End If
             If stage = 1 Then
-                If ExportUtils.ActingMode = 1 Then
-                    zSuction = GasCalculator.SolveIterativeFactor(ExportUtils.Weight, ExportUtils.Load, ExportUtils.Bore1, ExportUtils.RodDiameter)
+                If ExportUtils.ZMethod = 1 Then
+                    zSuction = GasCalculator.SolveIterativeFactor(ExportUtils.CriticalTemperature, ExportUtils.CriticalPressure, ExportUtils.SuctionPsia, ExportUtils.SuctionRankine)
                     If ExportUtils.StageTotal = 1 Then
-                        zDischarge = GasCalculator.SolveIterativeFactor(ExportUtils.Weight, ExportUtils.Load, ExportUtils.Bore2, ExportUtils.RodDiameter * tempRatio)
+                        zDischarge = GasCalculator.SolveIterativeFactor(ExportUtils.CriticalTemperature, ExportUtils.CriticalPressure, ExportUtils.DischargePsia, ExportUtils.SuctionRankine * tempRatio)
                     Else
-                        zDischarge = GasCalculator.SolveIterativeFactor(ExportUtils.Weight, ExportUtils.Load, ExportUtils.Bore1 * ExportUtils.PressureLow * (1 + ExportUtils.OutletDiameter) + ExportUtils.OutletArea, ExportUtils.RodDiameter * tempRatio)
+                        zDischarge = GasCalculator.SolveIterativeFactor(ExportUtils.CriticalTemperature, ExportUtils.CriticalPressure, ExportUtils.SuctionPsia * ExportUtils.PressureRatio * (1 + ExportUtils.InterstageDropFraction) + ExportUtils.InterstageDropPsi, ExportUtils.SuctionRankine * tempRatio)
                     End If
                 Else
-                    _temperatureKelvin = ExportUtils.RodDiameter * 0.5555555555555556
+                    _temperatureKelvin = ExportUtils.SuctionRankine * ExportUtils.KelvinPerRankine
                     GasCalculator.ComputeDerivedCoefficients(_temperatureKelvin)
-                    _pressureMpa = ExportUtils.Bore1 * 0.006894757
+                    _pressureMpa = ExportUtils.SuctionPsia * ExportUtils.MpaPerPsi
                     _solverOutput = GasCalculator.SolveByBrent(_pressureMpa, _temperatureKelvin, 0)
                     zSuction = CSng(GasCalculator.ComputeCompressibilityFactor(_solverOutput, _temperatureKelvin))
-                    _temperatureKelvin = ExportUtils.RodDiameter * tempRatio * 0.5555555555555556
+                    _temperatureKelvin = ExportUtils.SuctionRankine * tempRatio * ExportUtils.KelvinPerRankine
                     GasCalculator.ComputeDerivedCoefficients(_temperatureKelvin)
                     If ExportUtils.StageTotal = 1 Then
-                        _pressureMpa = ExportUtils.Bore2 * 0.006894757
+                        _pressureMpa = ExportUtils.DischargePsia * ExportUtils.MpaPerPsi
                         _solverOutput = GasCalculator.SolveByBrent(_pressureMpa, _temperatureKelvin, 0)
                         zDischarge = CSng(GasCalculator.ComputeCompressibilityFactor(_solverOutput, _temperatureKelvin))
                     Else
-                        _pressureMpa = (ExportUtils.Bore1 * ExportUtils.PressureLow * (1 + ExportUtils.OutletDiameter) + ExportUtils.OutletArea) * 0.006894757
+                        _pressureMpa = (ExportUtils.SuctionPsia * ExportUtils.PressureRatio * (1 + ExportUtils.InterstageDropFraction) + ExportUtils.InterstageDropPsi) * ExportUtils.MpaPerPsi
                         _solverOutput = GasCalculator.SolveByBrent(_pressureMpa, _temperatureKelvin, 0)
                         zDischarge = CSng(GasCalculator.ComputeCompressibilityFactor(_solverOutput, _temperatureKelvin))
                     End If
                 End If
                 volEfficiency = 1 - clearance * (capacityRatio * zSuction / zDischarge - 1)
-                stagePower = powerFactor * displacement * volEfficiency * ExportUtils.Bore1 * (tempRatio - 1) * (zSuction + zDischarge) / (2 * zSuction)
+                stagePower = powerFactor * displacement * volEfficiency * ExportUtils.SuctionPsia * (tempRatio - 1) * (zSuction + zDischarge) / (2 * zSuction)
                 ' The valve loss grows with displacement³ and falls with valveArea², so small
                 ' valves dominate the power quickly.
-                stagePower = stagePower + work * displacement ^ 3 * volEfficiency * ExportUtils.Bore1 * valveLift * 0.01268493608 / (ExportUtils.RodDiameter * valveArea * valveArea * zSuction) * 2
+                stagePower = stagePower + work * displacement ^ 3 * volEfficiency * ExportUtils.SuctionPsia * valveLift * 0.01268493608 / (ExportUtils.SuctionRankine * valveArea * valveArea * zSuction) * 2
                 ' Only stage 1 sets estimatedFlow; later stages are compared against it. The
                 ' 999999 start makes the first Min take the stage-1 value.
-                estimatedFlow = Min(estimatedFlow, flowConstant * rpm * displacement * ExportUtils.Bore1 * volEfficiency / (zSuction * ExportUtils.RodDiameter) * cylinderCount)
+                estimatedFlow = Min(estimatedFlow, flowConstant * rpm * displacement * ExportUtils.SuctionPsia * volEfficiency / (zSuction * ExportUtils.SuctionRankine) * cylinderCount)
                 ' The tooltip is rebuilt at stage 1, and each later stage appends its own text to
                 ' it.
-                ToolTip1.SetToolTip(lblBadFlowRate, "Based on a Stg-1 Pressure=" & Format(ExportUtils.Bore1, "#####0.00") & "  psiG and Flow=" & Format(estimatedFlow, "####0.00") & " MMscfd")
+                ToolTip1.SetToolTip(lblBadFlowRate, "Based on a Stg-1 Pressure=" & Format(ExportUtils.SuctionPsia, "#####0.00") & "  psiG and Flow=" & Format(estimatedFlow, "####0.00") & " MMscfd")
             Else
-                suctionPressure = ExportUtils.Bore1 * ExportUtils.PressureLow ^ (stage - 1)
-                If ExportUtils.ActingMode = 1 Then
-                    zSuctionStage = GasCalculator.SolveIterativeFactor(ExportUtils.Weight, ExportUtils.Load, suctionPressure, ExportUtils.StrokeLength)
+                suctionPressure = ExportUtils.SuctionPsia * ExportUtils.PressureRatio ^ (stage - 1)
+                If ExportUtils.ZMethod = 1 Then
+                    zSuctionStage = GasCalculator.SolveIterativeFactor(ExportUtils.CriticalTemperature, ExportUtils.CriticalPressure, suctionPressure, ExportUtils.InterstageRankine)
                     If stage = ExportUtils.StageTotal Then
-                        zDischargeStage = GasCalculator.SolveIterativeFactor(ExportUtils.Weight, ExportUtils.Load, ExportUtils.Bore2, ExportUtils.StrokeLength * tempRatio)
+                        zDischargeStage = GasCalculator.SolveIterativeFactor(ExportUtils.CriticalTemperature, ExportUtils.CriticalPressure, ExportUtils.DischargePsia, ExportUtils.InterstageRankine * tempRatio)
                     Else
-                        zDischargeStage = GasCalculator.SolveIterativeFactor(ExportUtils.Weight, ExportUtils.Load, suctionPressure * ExportUtils.PressureLow * (1 + ExportUtils.OutletDiameter) + ExportUtils.OutletArea, ExportUtils.StrokeLength * tempRatio)
+                        zDischargeStage = GasCalculator.SolveIterativeFactor(ExportUtils.CriticalTemperature, ExportUtils.CriticalPressure, suctionPressure * ExportUtils.PressureRatio * (1 + ExportUtils.InterstageDropFraction) + ExportUtils.InterstageDropPsi, ExportUtils.InterstageRankine * tempRatio)
                     End If
                 Else
-                    _temperatureKelvin = ExportUtils.StrokeLength * 0.5555555555555556
+                    _temperatureKelvin = ExportUtils.InterstageRankine * ExportUtils.KelvinPerRankine
                     GasCalculator.ComputeDerivedCoefficients(_temperatureKelvin)
-                    _pressureMpa = suctionPressure * 0.006894757
+                    _pressureMpa = suctionPressure * ExportUtils.MpaPerPsi
                     _solverOutput = GasCalculator.SolveByBrent(_pressureMpa, _temperatureKelvin, 0)
                     zSuctionStage = CSng(GasCalculator.ComputeCompressibilityFactor(_solverOutput, _temperatureKelvin))
-                    _temperatureKelvin = ExportUtils.StrokeLength * tempRatio * 0.5555555555555556
+                    _temperatureKelvin = ExportUtils.InterstageRankine * tempRatio * ExportUtils.KelvinPerRankine
                     GasCalculator.ComputeDerivedCoefficients(_temperatureKelvin)
                     If stage = ExportUtils.StageTotal Then
-                        _pressureMpa = ExportUtils.Bore2 * 0.006894757
+                        _pressureMpa = ExportUtils.DischargePsia * ExportUtils.MpaPerPsi
                         _solverOutput = GasCalculator.SolveByBrent(_pressureMpa, _temperatureKelvin, 0)
                         zDischargeStage = CSng(GasCalculator.ComputeCompressibilityFactor(_solverOutput, _temperatureKelvin))
                     Else
-                        _pressureMpa = (suctionPressure * ExportUtils.PressureLow * (1 + ExportUtils.OutletDiameter) + ExportUtils.OutletArea) * 0.006894757
+                        _pressureMpa = (suctionPressure * ExportUtils.PressureRatio * (1 + ExportUtils.InterstageDropFraction) + ExportUtils.InterstageDropPsi) * ExportUtils.MpaPerPsi
                         _solverOutput = GasCalculator.SolveByBrent(_pressureMpa, _temperatureKelvin, 0)
                         zDischargeStage = CSng(GasCalculator.ComputeCompressibilityFactor(_solverOutput, _temperatureKelvin))
                     End If
                 End If
                 volEfficiency = 1 - clearance * (capacityRatio * zSuctionStage / zDischargeStage - 1)
                 stagePower = powerFactor * displacement * volEfficiency * suctionPressure * (tempRatio - 1) * (zSuctionStage + zDischargeStage) / (2 * zSuctionStage)
-                stagePower = stagePower + work * displacement ^ 3 * volEfficiency * suctionPressure * valveLift * 0.01268493608 / (ExportUtils.StrokeLength * valveArea * valveArea * zSuctionStage) * 2
-                parsedValue = flowConstant * rpm * displacement * suctionPressure * volEfficiency / (zSuctionStage * ExportUtils.StrokeLength) * cylinderCount
+                stagePower = stagePower + work * displacement ^ 3 * volEfficiency * suctionPressure * valveLift * 0.01268493608 / (ExportUtils.InterstageRankine * valveArea * valveArea * zSuctionStage) * 2
+                parsedValue = flowConstant * rpm * displacement * suctionPressure * volEfficiency / (zSuctionStage * ExportUtils.InterstageRankine) * cylinderCount
                 ' A non-positive stage-1 flow skips the ratio, which would otherwise divide by
                 ' zero.
                 If estimatedFlow <= 0 Then
@@ -401,7 +401,7 @@ Partial Public Class MainForm
             ' stagePower is per cylinder.
             totalPower = totalPower + stagePower * cylinderCount
         Next
-        If ExportUtils.ExportEnabled Then
+        If ExportUtils.MetricUnits Then
             lblPredictedBJP.Text = Format(ConvertUnit(totalPower, "BHP", "KW"), "####0.0")
             ' A negative flow is shown as zero.
             If estimatedFlow < 0 Then estimatedFlow = 0

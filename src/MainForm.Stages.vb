@@ -36,55 +36,55 @@ Partial Public Class MainForm
         '* Validate inputs and do other local inits.
         '********************************************************************************
 
-        If Single.TryParse(UnitConvert5.ActualText, Speed) = False Then Speed = 0.0F
+        If Single.TryParse(UnitConvert5.ActualText, AtmosphericPressure) = False Then AtmosphericPressure = 0.0F
 
         Dim basePower, powerConstant, tempRatio, exhaustLoss, flowConstant As Single
         Dim i As Integer
         Dim factorSuction, factorDischarge, value As Single
         Dim dischargePressure As Single
 
-        If ExportEnabled = True Then
+        If MetricUnits = True Then
             If Single.TryParse(UnitConvert1.ActualText, value) = False Then value = 0.0F
-            ' In metric mode the Speed entry is added to each pressure before the bar-to-psia
-            ' conversion. Speed itself is converted below, so later checks always see psia.
-            Bore1 = ConvertUnit(value + Speed, "BAR", "PSIA")
+            ' In metric mode the AtmosphericPressure entry is added to each pressure before the bar-to-psia
+            ' conversion. AtmosphericPressure itself is converted below, so later checks always see psia.
+            SuctionPsia = ConvertUnit(value + AtmosphericPressure, "BAR", "PSIA")
             If Single.TryParse(UnitConvert2.ActualText, value) = False Then value = 0.0F
-            Bore2 = ConvertUnit(value + Speed, "BAR", "PSIA")
-            Bore1 = Bore1 * (1 - ExitTemperature) - ExitPressure
-            Bore2 = Bore2 * (1 + InletDiameter) + InletArea
-            Speed = ConvertUnit(Speed, "BAR", "PSIA")
+            DischargePsia = ConvertUnit(value + AtmosphericPressure, "BAR", "PSIA")
+            SuctionPsia = SuctionPsia * (1 - SuctionDropFraction) - SuctionDropPsi
+            DischargePsia = DischargePsia * (1 + DischargeDropFraction) + DischargeDropPsi
+            AtmosphericPressure = ConvertUnit(AtmosphericPressure, "BAR", "PSIA")
         Else
             If Single.TryParse(UnitConvert1.ActualText, value) = False Then
-                Bore1 = 0.0F + Speed
+                SuctionPsia = 0.0F + AtmosphericPressure
             Else
-                Bore1 = value + Speed
+                SuctionPsia = value + AtmosphericPressure
             End If
             If Single.TryParse(UnitConvert2.ActualText, value) = False Then
-                Bore2 = 0.0F + Speed
+                DischargePsia = 0.0F + AtmosphericPressure
             Else
-                Bore2 = value + Speed
+                DischargePsia = value + AtmosphericPressure
             End If
-            Bore1 = Bore1 * (1 - ExitTemperature) - ExitPressure
-            Bore2 = Bore2 * (1 + InletDiameter) + InletArea
+            SuctionPsia = SuctionPsia * (1 - SuctionDropFraction) - SuctionDropPsi
+            DischargePsia = DischargePsia * (1 + DischargeDropFraction) + DischargeDropPsi
         End If
 
-        If Single.TryParse(Combo3.Text, Ratio) = False Then Ratio = 0.0F
+        If Single.TryParse(Combo3.Text, MaxStageRatio) = False Then MaxStageRatio = 0.0F
 
-        ' Speed must fall between 10 and 16 psia in both unit modes. Discharge must not be below
+        ' AtmosphericPressure must fall between 10 and 16 psia in both unit modes. Discharge must not be below
         ' suction.
-        If Bore2 < Bore1 Or Speed < 10 Or Speed > 16 _
-                                     Or Bore1 <= 0 Or TempHigh <= 0 Then Exit Sub
+        If DischargePsia < SuctionPsia Or AtmosphericPressure < 10 Or AtmosphericPressure > 16 _
+                                     Or SuctionPsia <= 0 Or SpecificHeatRatio <= 0 Then Exit Sub
 
 
         '********************************************************************************
         '* Determine the number of stages for first pass.
         '********************************************************************************
 
-        PressureLow = Bore2 / Bore1
+        PressureRatio = DischargePsia / SuctionPsia
 
-        ' Int(x + 0.999999) rounds any fractional stage count up, e.g. overall ratio 20 with Ratio
+        ' Int(x + 0.999999) rounds any fractional stage count up, e.g. overall ratio 20 with MaxStageRatio
         ' 4 gives 2.16, so 3 stages.
-        StageTotal = Int(Math.Log(PressureLow) / Math.Log(Ratio) + 0.999999)
+        StageTotal = Int(Math.Log(PressureRatio) / Math.Log(MaxStageRatio) + 0.999999)
 
         ' Grid1 and Grid2 hold only six stage columns, so any count outside 1 to 6 stops here.
         If StageTotal < 1 Or StageTotal > 6 Then Exit Sub
@@ -96,23 +96,23 @@ Partial Public Class MainForm
         '* Get the inlet and cooling temperatures. Must be in absolute temperature units.
         '********************************************************************************
 
-        If ExportEnabled = True Then
+        If MetricUnits = True Then
             If Single.TryParse(UnitConvert3.ActualText, value) = False Then value = 0.0F
             ' Both temperatures are held in Rankine. An unparsable metric entry counts as 0 °C,
             ' but an imperial one counts as 0 °F.
-            RodDiameter = ConvertUnit(value, "° C", "F") + 459.67
+            SuctionRankine = ConvertUnit(value, "° C", "F") + 459.67
             If Single.TryParse(UnitConvert4.ActualText, value) = False Then value = 0.0F
-            StrokeLength = ConvertUnit(value, "° C", "F") + 459.67
+            InterstageRankine = ConvertUnit(value, "° C", "F") + 459.67
         Else
             If Single.TryParse(UnitConvert3.ActualText, value) = False Then
-                RodDiameter = 459.67
+                SuctionRankine = 459.67
             Else
-                RodDiameter = value + 459.67
+                SuctionRankine = value + 459.67
             End If
             If Single.TryParse(UnitConvert4.ActualText, value) = False Then
-                StrokeLength = 459.67
+                InterstageRankine = 459.67
             Else
-                StrokeLength = value + 459.67
+                InterstageRankine = value + 459.67
             End If
         End If
 
@@ -122,21 +122,21 @@ Partial Public Class MainForm
         '********************************************************************************
 
         If Single.TryParse(UnitConvert6.ActualText, value) = False Then value = 0.0F
-        Travel = ConvertUnit(value, UnitConvert6.DisplayUnit, "MMscfd")
+        FlowMMscfd = ConvertUnit(value, UnitConvert6.DisplayUnit, "MMscfd")
         ' Zero or negative flow stops here, before the flow is used in the power sum.
-        If Travel <= 0 Then Exit Sub
+        If FlowMMscfd <= 0 Then Exit Sub
 
 
         '********************************************************************************
         '* Verify inputs are within a reasonable boundary.
         '********************************************************************************
 
-        If ActingMode = 1 Then
+        If ZMethod = 1 Then
 
             lblPredictedBJP.Text = "0"
             lblEstimatedFlow.Text = "0"
 
-            If TempHigh < 1.05 Or TempHigh > 1.4 Or Efficiency < 0.3 Or Efficiency > 1 Or Weight < 250 Or Weight > 850 Or ExportUtils.Load < 400 Or ExportUtils.Load > 1100 Then Exit Sub
+            If SpecificHeatRatio < 1.05 Or SpecificHeatRatio > 1.4 Or SpecificGravity < 0.3 Or SpecificGravity > 1 Or CriticalTemperature < 250 Or CriticalTemperature > 850 Or ExportUtils.CriticalPressure < 400 Or ExportUtils.CriticalPressure > 1100 Then Exit Sub
 
         End If
 
@@ -144,60 +144,60 @@ Partial Public Class MainForm
         '* Adjust for temperature rise in subsequent stages.
         '********************************************************************************
 
-        Travel = Travel * (1.03 ^ (StageTotal - 1))
+        FlowMMscfd = FlowMMscfd * (1.03 ^ (StageTotal - 1))
 
 
         '********************************************************************************
         '* Calculate the minimum suggested compressor size.
         '********************************************************************************
 
-        PressureLow = PressureLow ^ (1 / StageTotal)
+        PressureRatio = PressureRatio ^ (1 / StageTotal)
 
-        basePower = 21 * PressureLow * Travel * 1.154
+        basePower = 21 * PressureRatio * FlowMMscfd * 1.154
         flowConstant = 0.0508369F
         powerConstant = 0.0045933016F
-        ' This is the per-stage ratio raised to (TempHigh - 1) / TempHigh, so it scales the
+        ' This is the per-stage ratio raised to (SpecificHeatRatio - 1) / SpecificHeatRatio, so it scales the
         ' absolute suction temperature up to the stage discharge temperature.
-        tempRatio = PressureLow ^ (1 - 1 / TempHigh)
+        tempRatio = PressureRatio ^ (1 - 1 / SpecificHeatRatio)
 
-        If ActingMode = 1 Then
-            factorSuction = GasCalculator.SolveIterativeFactor(Weight, ExportUtils.Load, Bore1, RodDiameter)
-            factorDischarge = GasCalculator.SolveIterativeFactor(Weight, ExportUtils.Load, Bore1 * PressureLow, RodDiameter * tempRatio)
+        If ZMethod = 1 Then
+            factorSuction = GasCalculator.SolveIterativeFactor(CriticalTemperature, ExportUtils.CriticalPressure, SuctionPsia, SuctionRankine)
+            factorDischarge = GasCalculator.SolveIterativeFactor(CriticalTemperature, ExportUtils.CriticalPressure, SuctionPsia * PressureRatio, SuctionRankine * tempRatio)
         Else
-            ' Rankine times 5/9 gives Kelvin, and psia times 0.006894757 gives MPa.
-            _temperatureKelvin = RodDiameter * 0.5555555555555556
+            ' Rankine times KelvinPerRankine (5/9) gives kelvin, and psia times MpaPerPsi gives MPa.
+            _temperatureKelvin = SuctionRankine * KelvinPerRankine
             ' The coefficients are refreshed for each new temperature before the solve and factor
             ' calls.
             GasCalculator.ComputeDerivedCoefficients(_temperatureKelvin)
-            _pressureMpa = Bore1 * 0.006894757
+            _pressureMpa = SuctionPsia * MpaPerPsi
             _solverOutput = GasCalculator.SolveByBrent(_pressureMpa, _temperatureKelvin, 0)
             factorSuction = GasCalculator.ComputeCompressibilityFactor(_solverOutput, _temperatureKelvin)
             ' The discharge state uses suction pressure times the per-stage ratio and the
             ' temperature raised by tempRatio.
-            _temperatureKelvin = RodDiameter * tempRatio * 0.5555555555555556
+            _temperatureKelvin = SuctionRankine * tempRatio * KelvinPerRankine
             GasCalculator.ComputeDerivedCoefficients(_temperatureKelvin)
-            _pressureMpa = Bore1 * PressureLow * 0.006894757
+            _pressureMpa = SuctionPsia * PressureRatio * MpaPerPsi
             _solverOutput = GasCalculator.SolveByBrent(_pressureMpa, _temperatureKelvin, 0)
             factorDischarge = GasCalculator.ComputeCompressibilityFactor(_solverOutput, _temperatureKelvin)
         End If
 
         'ADDED. Exhaust Losses
 
-        exhaustLoss = -0.058315 * (Efficiency ^ 3.0) + 0.220085 * (Efficiency ^ 2.0) - 0.28086 * (Efficiency) + 0.193067
+        exhaustLoss = -0.058315 * (SpecificGravity ^ 3.0) + 0.220085 * (SpecificGravity ^ 2.0) - 0.28086 * (SpecificGravity) + 0.193067
 
         ' This reuses exhaustLoss, which held the polynomial fraction until now. The "* 2" in the
         ' divisor averages the suction and discharge factors.
-        exhaustLoss = Travel / flowConstant * powerConstant * TempHigh * (tempRatio - 1) * (factorSuction + factorDischarge) * RodDiameter / ((TempHigh - 1) * 2) * (1 + exhaustLoss)
+        exhaustLoss = FlowMMscfd / flowConstant * powerConstant * SpecificHeatRatio * (tempRatio - 1) * (factorSuction + factorDischarge) * SuctionRankine / ((SpecificHeatRatio - 1) * 2) * (1 + exhaustLoss)
 
         ' By operator precedence this is ((basePower + exhaustLoss) / 2) times StageTotal, then a
         ' 2% margin.
-        Pitch = ((basePower + exhaustLoss) / 2 * StageTotal) * 1.02
+        RequiredPower = ((basePower + exhaustLoss) / 2 * StageTotal) * 1.02
 
-        If ExportEnabled = True Then
-            ' Pitch is in BHP, so metric mode shows kW.
-            lblLoadRequired.Text = Format(ConvertUnit(Pitch, "BHP", "KW"), "####0.0")
+        If MetricUnits = True Then
+            ' RequiredPower is in BHP, so metric mode shows kW.
+            lblLoadRequired.Text = Format(ConvertUnit(RequiredPower, "BHP", "KW"), "####0.0")
         Else
-            lblLoadRequired.Text = Format(Pitch, "####0.0")
+            lblLoadRequired.Text = Format(RequiredPower, "####0.0")
         End If
 
         '********************************************************************************
@@ -228,7 +228,7 @@ Partial Public Class MainForm
                         Grid1(i, 7).Value = Nothing
 
 
-                        If ExportEnabled = True Then
+                        If MetricUnits = True Then
                             ' The metric defaults are the imperial 2 in and 6 in, converted.
                             Grid1(i, 2).Value = ConvertUnit(2.0F, "IN", "MM")
                             Grid1(i, 4).Value = ConvertUnit(6.0F, "IN", "MM")
@@ -244,7 +244,7 @@ Partial Public Class MainForm
 
                     If _convertGridUnits = True Then
 
-                        If ExportEnabled = True Then
+                        If MetricUnits = True Then
 
                             Grid1(i, 2).Value = ConvertUnit(Grid1(i, 2).Value, "IN", "MM")
                             Grid1(i, 4).Value = ConvertUnit(Grid1(i, 4).Value, "IN", "MM")
@@ -262,17 +262,17 @@ Partial Public Class MainForm
                     '* Determine the suction pressures and discharge pressures.
                     '********************************************************************************
 
-                    dischargePressure = Bore1 * ((PressureLow) ^ i) * 1.25
+                    dischargePressure = SuctionPsia * ((PressureRatio) ^ i) * 1.25
 
-                    If ExportEnabled = True Then
-                        ' Speed is in psia by now, so the raw metric entry is read again to
+                    If MetricUnits = True Then
+                        ' AtmosphericPressure is in psia by now, so the raw metric entry is read again to
                         ' subtract it in bar.
                         If Single.TryParse(UnitConvert5.ActualText, value) = False Then value = 0.0F
                         Grid1(i, 6).Value = Format(ConvertUnit(dischargePressure, "PSIA", "BAR") - value, "####0.0")
                     Else
-                        ' Speed was added to the suction figure above and is taken back off here,
+                        ' AtmosphericPressure was added to the suction figure above and is taken back off here,
                         ' so the grid shows values on the same basis as the entries.
-                        Grid1(i, 6).Value = Format(dischargePressure - Speed, "####0")
+                        Grid1(i, 6).Value = Format(dischargePressure - AtmosphericPressure, "####0")
                     End If
 
                 Else

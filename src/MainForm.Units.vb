@@ -35,11 +35,11 @@ Partial Public Class MainForm
 
         Dim mMsgBox As New NORLETEC_Message_Box.NORLETECMsgBox
 
-        FormFilled = ExportUtils.ExportEnabled
+        FormFilled = ExportUtils.MetricUnits
 
         If iFlag = 0 Then
 
-            If ExportUtils.ExportEnabled Then response = MsgBoxStyle.DefaultButton2 Else response = 0
+            If ExportUtils.MetricUnits Then response = MsgBoxStyle.DefaultButton2 Else response = 0
 
             response = mMsgBox.Display(_resources.GetString("sEnglishVSMetric"), MsgBoxStyle.YesNo, _resources.GetString("sMsgBoxTitle"), _resources.GetString("sYes"), _resources.GetString("sNo"), "", Nothing, Nothing)
 
@@ -62,7 +62,7 @@ Partial Public Class MainForm
 
             'Imperial to Metric
 
-            ExportUtils.ExportEnabled = True
+            ExportUtils.MetricUnits = True
 
             ' While this is True, UpdateResults does nothing, so the seven DisplayUnit changes
             ' below run without recalculating.
@@ -220,7 +220,7 @@ Partial Public Class MainForm
 
             'Metric to Imperial
 
-            ExportUtils.ExportEnabled = False
+            ExportUtils.MetricUnits = False
 
             Label13.Text = Label13.Text.Replace("°C", "°F")
             Label14.Text = Label14.Text.Replace("bar", "psia")
@@ -421,20 +421,20 @@ Partial Public Class MainForm
             mOptionSelection = Combo1.SelectedIndex
 
             ' A SelectedIndex matching no case, such as -1, leaves every ExportUtils value and
-            ' ActingMode as they were, but the labels are still refreshed.
+            ' ZMethod as they were, but the labels are still refreshed.
             Select Case mOptionSelection
 
                 Case 0
 
-                    ExportUtils.TempHigh = 1.302F 'True Weight
+                    ExportUtils.SpecificHeatRatio = 1.302F
 
-                    ExportUtils.Efficiency = 0.583F 'MW
+                    ExportUtils.SpecificGravity = 0.583F
 
-                    ExportUtils.Weight = 348.9F 'Temp
+                    ExportUtils.CriticalTemperature = 348.9F '°R
 
-                    ExportUtils.Load = 668.6F 'Psia
+                    ExportUtils.CriticalPressure = 668.6F 'Psia
 
-                    ExportUtils.ActingMode = 1
+                    ExportUtils.ZMethod = 1
 
                 Case 1
 
@@ -446,51 +446,51 @@ Partial Public Class MainForm
                     If _convertGridUnits = False Then mConvForm1.ShowDialog(Me)
 
                     ' Text that fails to parse stores 0 rather than keeping the previous value.
-                    If Single.TryParse(mConvForm1.TextBox0.Text, ExportUtils.TempHigh) = False Then 'True weight
+                    If Single.TryParse(mConvForm1.TextBox0.Text, ExportUtils.SpecificHeatRatio) = False Then
 
-                        ExportUtils.TempHigh = 0
-
-                    End If
-
-                    If Single.TryParse(mConvForm1.TextBox1.Text, ExportUtils.Efficiency) = False Then 'MW
-
-                        ExportUtils.Efficiency = 0
+                        ExportUtils.SpecificHeatRatio = 0
 
                     End If
 
-                    If Single.TryParse(mConvForm1.TextBox3.Text, ExportUtils.Weight) = False Then 'Temp
+                    If Single.TryParse(mConvForm1.TextBox1.Text, ExportUtils.SpecificGravity) = False Then
 
-                        ExportUtils.Weight = 0
+                        ExportUtils.SpecificGravity = 0
 
                     End If
 
-                    If Single.TryParse(mConvForm1.TextBox2.Text, ExportUtils.Load) = False Then 'Pressure
+                    If Single.TryParse(mConvForm1.TextBox3.Text, ExportUtils.CriticalTemperature) = False Then '°R
 
-                        ExportUtils.Load = 0
+                        ExportUtils.CriticalTemperature = 0
+
+                    End If
+
+                    If Single.TryParse(mConvForm1.TextBox2.Text, ExportUtils.CriticalPressure) = False Then 'Psia
+
+                        ExportUtils.CriticalPressure = 0
 
                     End If
 
                     mConvForm1 = Nothing
 
-                    ExportUtils.ActingMode = 1
+                    ExportUtils.ZMethod = 1
 
                 Case 2
 
-                    ' Only two values are read here. Weight and Load keep their earlier values,
-                    ' and ActingMode 2 makes them show as N/A.
+                    ' Only two values are read here. CriticalTemperature and CriticalPressure keep their earlier values,
+                    ' and ZMethod 2 makes them show as N/A.
                     mConvForm2 = My.Forms.PressureInputDialog
 
                     If _convertGridUnits = False Then mConvForm2.ShowDialog(Me)
 
-                    If Single.TryParse(mConvForm2.TextBox00.Text, ExportUtils.TempHigh) = False Then 'True weight
+                    If Single.TryParse(mConvForm2.TextBox00.Text, ExportUtils.SpecificHeatRatio) = False Then
 
-                        ExportUtils.TempHigh = 0
+                        ExportUtils.SpecificHeatRatio = 0
 
                     End If
 
-                    If Single.TryParse(mConvForm2.TextBox01.Text, ExportUtils.Efficiency) = False Then 'MW
+                    If Single.TryParse(mConvForm2.TextBox01.Text, ExportUtils.SpecificGravity) = False Then
 
-                        ExportUtils.Efficiency = 0
+                        ExportUtils.SpecificGravity = 0
 
                     End If
 
@@ -500,30 +500,30 @@ Partial Public Class MainForm
                     ' entries.
                     GasCalculator.RunMixtureCalculation()
 
-                    ExportUtils.ActingMode = 2
+                    ExportUtils.ZMethod = 2
 
             End Select
 
             ' "0.000" gives three decimals, e.g. 1.302 → "1.302".
-            Label22.Text = Format(ExportUtils.TempHigh, "0.000")
+            Label22.Text = Format(ExportUtils.SpecificHeatRatio, "0.000")
 
-            Label23.Text = Format(ExportUtils.Efficiency, "0.000")
+            Label23.Text = Format(ExportUtils.SpecificGravity, "0.000")
 
-            If ExportUtils.ActingMode = 1 Then
+            If ExportUtils.ZMethod = 1 Then
 
-                If ExportUtils.ExportEnabled = True Then
+                If ExportUtils.MetricUnits = True Then
 
-                    ' Weight is converted from R to K and Load from PSIA to BAR, e.g. 348.9 R ×
+                    ' CriticalTemperature is converted from R to K and CriticalPressure from PSIA to BAR, e.g. 348.9 R ×
                     ' 5/9 ≈ 193.8 K and 668.6 psia ≈ 46.1 bar.
-                    Label24.Text = Format(ConvertUnit(ExportUtils.Weight, "R", "K"), "###0.0")
+                    Label24.Text = Format(ConvertUnit(ExportUtils.CriticalTemperature, "R", "K"), "###0.0")
 
-                    Label25.Text = Format(ConvertUnit(ExportUtils.Load, "PSIA", "BAR"), "###0.0")
+                    Label25.Text = Format(ConvertUnit(ExportUtils.CriticalPressure, "PSIA", "BAR"), "###0.0")
 
                 Else
 
-                    Label24.Text = Format(ExportUtils.Weight, "###0.0")
+                    Label24.Text = Format(ExportUtils.CriticalTemperature, "###0.0")
 
-                    Label25.Text = Format(ExportUtils.Load, "###0.0")
+                    Label25.Text = Format(ExportUtils.CriticalPressure, "###0.0")
 
                 End If
 

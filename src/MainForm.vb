@@ -50,11 +50,11 @@ Partial Public Class MainForm
             _baseTitle = Text
             PictureBox2.Size = ProjectResources.Sizes.Size
             PictureBox3.Size = ProjectResources.CompressorTypes.Size
-            ExportUtils.ReportLabel = My.Application.Info.DirectoryPath
+            ExportUtils.AppFolder = My.Application.Info.DirectoryPath
             ' A trailing backslash is ensured so file names can be appended directly to this
             ' folder path.
-            If Strings.Right(ExportUtils.ReportLabel, 1) <> "\" Then
-                ExportUtils.ReportLabel = ExportUtils.ReportLabel & "\"
+            If Strings.Right(ExportUtils.AppFolder, 1) <> "\" Then
+                ExportUtils.AppFolder = ExportUtils.AppFolder & "\"
             End If
             Combo1.SelectedIndex = 0
             Combo3.Items.Add(2.0#)
@@ -68,7 +68,7 @@ Partial Public Class MainForm
             Combo3.Items.Add(6.0#)
             ' Index 3 selects 3.5 from the list above.
             Combo3.SelectedIndex = 3
-            ExportUtils.DynamicValues = {3, 1, 4, 1, 5, 9, 2, 6, 5, 3, 5, 8, 9, 7, 9}
+            ExportUtils.XorKey = {3, 1, 4, 1, 5, 9, 2, 6, 5, 3, 5, 8, 9, 7, 9}
 
             ' New T(6) {} makes seven elements, indices 0 to 6; the (12) arrays below have
             ' thirteen.
@@ -77,9 +77,9 @@ Partial Public Class MainForm
             ExportUtils.CurrentSet.Heights = New Single(6) {}
             ExportUtils.CurrentSet.Widths = New Single(12) {}
             ExportUtils.CurrentSet.Ratios = New Single(12) {}
-            ExportUtils.ExitTemperature = 0.02F
-            ExportUtils.OutletDiameter = 0.02F
-            ExportUtils.InletDiameter = 0.02F
+            ExportUtils.SuctionDropFraction = 0.02F
+            ExportUtils.InterstageDropFraction = 0.02F
+            ExportUtils.DischargeDropFraction = 0.02F
 
             ' The licence dialog and sample copy run only while LicenseAccept does not read "1".
             If Not String.Equals(CStr(Registry.CurrentUser.OpenSubKey("Software\NORLETEC's MiniSizing App\", True).GetValue("LicenseAccept")), "1") Then 'Registration message will not appear again if completed!
@@ -159,7 +159,7 @@ Partial Public Class MainForm
                         LoadBinaryFile()
                         _isInitializing = False
                         KeepSuppressed = False
-                        If ExportUtils.ActingMode = 2 Then GasCalculator.RunMixtureCalculation()
+                        If ExportUtils.ZMethod = 2 Then GasCalculator.RunMixtureCalculation()
                         ' Combo4's text from the file is held across UpdateResults and restored
                         ' before RecalculateStages uses the results.
                         path = Combo4.Text

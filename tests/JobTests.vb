@@ -79,7 +79,7 @@ Public Class JobTests
                                                      f.cmdOK.PerformClick()
                                                  End Sub)
                 main.Combo1.SelectedIndex = 2
-                Assert.Equal(NistExample, ExportUtils.CoefficientList.Skip(1))
+                Assert.Equal(NistExample, ExportUtils.MoleFractions.Skip(1))
                 Dim t As Double = 400, p As Double = 50
                 GasCalculator.ComputeDerivedCoefficients(t)
                 Dim density = GasCalculator.SolveByBrent(p, t)
@@ -150,7 +150,7 @@ Public Class JobTests
                                                   f.cmdContinue.PerformClick()
                                               End Sub)
                 main.mnuPressureDrops.PerformClick()
-                Assert.Equal(0.1F, ExportUtils.ExitTemperature)
+                Assert.Equal(0.1F, ExportUtils.SuctionDropFraction)
                 Assert.Equal("43.5", main.Grid2(1, 1).Value)
                 ' In metric units a drop is entered in bar, and shown again in bar.
                 main.mnuMetricUnits.PerformClick()
@@ -217,7 +217,7 @@ Public Class JobTests
                 Press(DialogResult.No)
                 ChooseFile(file)
                 main.mnuOpenLegacy.PerformClick()
-                Assert.Equal(0.05F, ExportUtils.ExitTemperature)
+                Assert.Equal(0.05F, ExportUtils.SuctionDropFraction)
                 Assert.Equal({"50.000", "500"}, {main.UnitConvert1.ActualText, main.UnitConvert7.ActualText})
                 Assert.Equal("3", main.lblNumStages.Text)
                 Assert.Equal({"14.5", "9.4", "5.9", Nothing, Nothing, Nothing}, Cells(main.Grid1, 7))
@@ -226,7 +226,7 @@ Public Class JobTests
                 Press(DialogResult.No)
                 ChooseFile(file)
                 main.mnuOpenLegacy.PerformClick()
-                Assert.Equal(0.02F, ExportUtils.ExitTemperature)
+                Assert.Equal(0.02F, ExportUtils.SuctionDropFraction)
                 Assert.Equal("3", main.lblNumStages.Text)
             End Sub)
     End Sub

@@ -51,12 +51,12 @@ Public Class RuleTests
                 MainWindow()
                 ' A first read that fails leaves the tables to be read again.
                 GetType(GasCalculator).GetFields(BindingFlags.Static Or BindingFlags.NonPublic).Single(Function(f) f.Name.EndsWith("$loaded")).SetValue(Nothing, False)
-                Dim folder = ExportUtils.ReportLabel
-                ExportUtils.ReportLabel = Path.GetTempPath() & "minisizing-none/"
+                Dim folder = ExportUtils.AppFolder
+                ExportUtils.AppFolder = Path.GetTempPath() & "minisizing-none/"
                 Assert.ThrowsAny(Of IOException)(Sub() GasCalculator.LoadCoefficientFile())
-                ExportUtils.ReportLabel = folder
+                ExportUtils.AppFolder = folder
                 For i = 1 To 21
-                    ExportUtils.CoefficientList(i) = 2 * nist(i - 1)
+                    ExportUtils.MoleFractions(i) = 2 * nist(i - 1)
                 Next
                 GasCalculator.RunMixtureCalculation()
                 Dim t As Double = 400, p As Double = 50
