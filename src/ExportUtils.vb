@@ -16,11 +16,11 @@ Module ExportUtils
         Dim PointB As ExportUtils.Point2
         Dim PointC As ExportUtils.Point2
         Dim PointD As ExportUtils.Point2
-        Dim Segments() As ExportUtils.Point2
-        Dim Widths() As Single
-        Dim Heights() As Single
-        Dim Rating As Single
-        Dim Ratios() As Single
+        Dim StageTemperatures() As ExportUtils.Point2
+        Dim RodLoadCompression() As Single
+        Dim RodLoadTension() As Single
+        Dim Horsepower As Single
+        Dim CylinderVolumes() As Single
     End Structure
 
 
@@ -225,7 +225,7 @@ Module ExportUtils
                 writer.WriteLine(" " & ZMethod & " ")
                 writer.WriteLine(" " & 0 & " ")
                 writer.WriteLine(" " & 1 & " ")
-                text = FormatDecimal(CurrentSet.Rating)
+                text = FormatDecimal(CurrentSet.Horsepower)
                 writer.WriteLine(" " & text & " ")
                 writer.WriteLine(" " & 0 & " ")
                 writer.WriteLine(" " & 0 & " ")
@@ -241,7 +241,7 @@ Module ExportUtils
                 writer.WriteLine(" " & text & " ")
                 text = FormatDecimal(.Combo2.Text)
                 writer.WriteLine(" " & text & " ")
-                text = FormatDecimal(CurrentSet.Rating)
+                text = FormatDecimal(CurrentSet.Horsepower)
                 writer.WriteLine(" " & text & " ")
                 writer.WriteLine(" " & totalCylinders & " ")
                 writer.WriteLine(" " & 0 & " ")
@@ -326,9 +326,9 @@ Module ExportUtils
                         writer.WriteLine(" " & 0 & " ")
                         writer.WriteLine(" " & 0 & " ")
                         writer.WriteLine(" " & 0 & " ")
-                        writer.WriteLine(CurrentSet.Ratios(cylinderNumber) > 0)
+                        writer.WriteLine(CurrentSet.CylinderVolumes(cylinderNumber) > 0)
                         writer.WriteLine(" " & 10 & " ")
-                        text = FormatDecimal(CurrentSet.Ratios(cylinderNumber))
+                        text = FormatDecimal(CurrentSet.CylinderVolumes(cylinderNumber))
                         writer.WriteLine(" " & text & " ")
                         writer.WriteLine(" " & 0 & " ")
                         writer.WriteLine(" " & 0 & " ")
@@ -600,12 +600,12 @@ Module ExportUtils
                 For index = 1 To stageCount
                     count = CInt(CSng(.Grid1(index, 0).Value))
                     For cylinder = 1 To count
-                        ' Widths and Heights are indexed by stage. Both arrays must be allocated
+                        ' RodLoadCompression and RodLoadTension are indexed by stage. Both arrays must be allocated
                         ' with an upper bound of at least stageCount.
-                        text = FormatDecimal(CurrentSet.Widths(index))
+                        text = FormatDecimal(CurrentSet.RodLoadCompression(index))
                         writer.WriteLine(" " & text & " ")
                         '
-                        text = FormatDecimal(CurrentSet.Heights(index))
+                        text = FormatDecimal(CurrentSet.RodLoadTension(index))
                         writer.WriteLine(" " & text & " ")
                         writer.WriteLine(" " & 0 & " ")
                         writer.WriteLine(" " & 0 & " ")
@@ -667,12 +667,12 @@ Module ExportUtils
                 writer.WriteLine(" " & text & " ")
                 text = FormatDecimal(CurrentSet.PointA.Secondary)
                 writer.WriteLine(" " & text & " ")
-                ' Segments is indexed from 1 and must reach stageCount. It sits between PointA and
+                ' StageTemperatures is indexed from 1 and must reach stageCount. It sits between PointA and
                 ' PointD in the file.
                 For index = 1 To stageCount
-                    text = FormatDecimal(CurrentSet.Segments(index).Primary)
+                    text = FormatDecimal(CurrentSet.StageTemperatures(index).Primary)
                     writer.WriteLine(" " & text & " ")
-                    text = FormatDecimal(CurrentSet.Segments(index).Secondary)
+                    text = FormatDecimal(CurrentSet.StageTemperatures(index).Secondary)
                     writer.WriteLine(" " & text & " ")
                 Next
                 text = FormatDecimal(CurrentSet.PointD.Primary)

@@ -225,10 +225,10 @@ Partial Public Class MainForm
             ' Each limit is filled only while it is zero or negative, so values set earlier are
             ' not overwritten.
             If .PointA.Primary <= 0 Then .PointA.Primary = System.Math.Max(-10, CSng(UnitConvert1.DisplayValue) - fTemp)
-            'SUCTION VALVE LOSS (MMHg or InHg)
+            'MINIMUM SUCTION PRESSURE (PSI OR BAR)
             If .PointA.Secondary <= 0 Then .PointA.Secondary = CSng(UnitConvert1.DisplayValue) + fTemp
-            'DISCHARGE VALVE LOSS (mmHg OR inHg)
-            'VALVE LOSS TOLERANCE
+            'MAXIMUM SUCTION PRESSURE (PSI OR BAR)
+            'SUCTION PRESSURE TOLERANCE
 
             fTemp = System.Math.Min(100.0#, 0.25 * CSng(UnitConvert2.DisplayValue))
             If .PointB.Primary <= 0 Then .PointB.Primary = CSng(UnitConvert2.DisplayValue) - fTemp
@@ -246,45 +246,45 @@ Partial Public Class MainForm
             'RPM TOLERANCE
 
             If .PointD.Primary <= 0 Then .PointD.Primary = 0.6F
-            'PISTON SPEED TOLERANCE (LOWER)
+            'LOAD RATING (LOWER)
 
             If .PointD.Secondary <= 0 Then .PointD.Secondary = 1
-            'PISTON SPEED TOLERANCE (UPPER)
+            'LOAD RATING (UPPER)
 
-            fTemp = UnitConvert3.DisplayValue                           'STROKE (MMs)
-            If .Segments(1).Primary <= 0 Then .Segments(1).Primary = fTemp - 30
-            'STROKE LOWER TOLERANCE (MMs)
-            If .Segments(1).Secondary <= 0 Then .Segments(1).Secondary = fTemp + 30
-            'STROKE UPPER TOLERANCE (MMs)
+            fTemp = UnitConvert3.DisplayValue                           'SUCTION TEMPERATURE
+            If .StageTemperatures(1).Primary <= 0 Then .StageTemperatures(1).Primary = fTemp - 30
+            'STAGE 1 TEMPERATURE LOWER LIMIT
+            If .StageTemperatures(1).Secondary <= 0 Then .StageTemperatures(1).Secondary = fTemp + 30
+            'STAGE 1 TEMPERATURE UPPER LIMIT
 
-            fTemp = CSng(UnitConvert4.DisplayValue)                     'STAGE 1 BORE (MMs)
+            fTemp = CSng(UnitConvert4.DisplayValue)                     'INTERSTAGE COOLER OUTLET TEMPERATURE
             For i_b = 2 To 6
-                If .Segments(i_b).Primary <= 0 Then .Segments(i_b).Primary = fTemp - 30
-                'BORE LOWER TOLERANCE (MMs)
-                If .Segments(i_b).Secondary <= 0 Then .Segments(i_b).Secondary = fTemp + 30
-                'BORE UPPER TOLERANCE (MMs)
+                If .StageTemperatures(i_b).Primary <= 0 Then .StageTemperatures(i_b).Primary = fTemp - 30
+                'STAGE TEMPERATURE LOWER LIMIT
+                If .StageTemperatures(i_b).Secondary <= 0 Then .StageTemperatures(i_b).Secondary = fTemp + 30
+                'STAGE TEMPERATURE UPPER LIMIT
             Next i_b
 
             For i_b = 1 To 6
-                fTemp = CSng(Grid1(i_b, 2).Value)                 'SUCTION TEMPERATURE
-                fTemp = (((9848.1512 * fTemp) - 10788.88) * fTemp) + 4690                              'STAGE 1 SUCTION VOLUMETRIC EFFICIENCY (%)
-                ' Rounds to the nearest thousand. With a temperature of 0 the polynomial gives
+                fTemp = CSng(Grid1(i_b, 2).Value)                 'ROD DIAMETER
+                fTemp = (((9848.1512 * fTemp) - 10788.88) * fTemp) + 4690                              'ROD LOAD (LBF)
+                ' Rounds to the nearest thousand. With a rod diameter of 0 the polynomial gives
                 ' 4690, and Int(4.69 + 0.5) * 1000 = 5000.
                 fTemp = Int(fTemp / 1000 + 0.5) * 1000
 
                 If chkDACylinders.Checked Then fTemp = 2 * fTemp
                 'IF DBL ACTING CYL.
                 If i_b > ExportUtils.StageTotal Then fTemp = 0
-                ' Widths or heights already above 1 are kept. Only unset entries take the computed
+                ' Rod loads already above 1 are kept. Only unset entries take the computed
                 ' value, and stages beyond StageTotal get 0.
-                If .Widths(i_b) <= 1 Then .Widths(i_b) = fTemp
-                If .Heights(i_b) <= 1 Then .Heights(i_b) = fTemp
+                If .RodLoadCompression(i_b) <= 1 Then .RodLoadCompression(i_b) = fTemp
+                If .RodLoadTension(i_b) <= 1 Then .RodLoadTension(i_b) = fTemp
             Next i_b
 
-            ' Takes the larger of the load and the predicted value. Both labels must hold numbers,
+            ' Takes the larger of the required and the predicted power. Both labels must hold numbers,
             ' or CSng throws.
-            If .Rating <= 0 Then .Rating = Math.Max(CSng(lblLoadRequired.Text), CSng(lblPredictedBJP.Text))
-            'BRAKE JOULES (load in ft-lbs)
+            If .Horsepower <= 0 Then .Horsepower = Math.Max(CSng(lblLoadRequired.Text), CSng(lblPredictedBJP.Text))
+            'HORSEPOWER
         End With
         '--------------------------------------------------------------------------
         '--------------------------------------------------------------------------
@@ -309,14 +309,14 @@ Partial Public Class MainForm
                     For i_b = 1 To bRepeatStageSizeTemp
                         iTemp = iTemp + 1
                         If iTemp > 12 Then iTemp = 12
-                        ' iTemp is capped at 12 because Ratios is filled only through index 12.
+                        ' iTemp is capped at 12 because CylinderVolumes is filled only through index 12.
                         ' Any repeats past the twelfth keep overwriting slot 12.
-                        ExportUtils.CurrentSet.Ratios(iTemp) = 0.7853981852531433 * (CSng(Grid1(i_a, 7).Value) ^ 2) * If(Single.TryParse(Combo4.Text, fTemp), fTemp, 0)
+                        ExportUtils.CurrentSet.CylinderVolumes(iTemp) = 0.7853981852531433 * (CSng(Grid1(i_a, 7).Value) ^ 2) * If(Single.TryParse(Combo4.Text, fTemp), fTemp, 0)
                     Next i_b
                 Next i_a
             Else
                 For i_a = 1 To 12
-                    ExportUtils.CurrentSet.Ratios(i_a) = 0
+                    ExportUtils.CurrentSet.CylinderVolumes(i_a) = 0
                 Next i_a
             End If
 

@@ -159,12 +159,12 @@ Partial Public Class MainForm
                         ' The six entries are read as segment X, segment Y, width and height, 24
                         ' Singles in all. With the eight point coordinates above and the rating
                         ' below, the geometry block is 33 Singles.
-                        .Segments(i).Primary = reader.ReadSingle()																	'version 7 
-                        .Segments(i).Secondary = reader.ReadSingle()																	'version 7 
-                        .Widths(i) = reader.ReadSingle()																							'version 7 
-                        .Heights(i) = reader.ReadSingle()																							'version 7 
+                        .StageTemperatures(i).Primary = reader.ReadSingle()																	'version 7 
+                        .StageTemperatures(i).Secondary = reader.ReadSingle()																	'version 7 
+                        .RodLoadCompression(i) = reader.ReadSingle()																							'version 7 
+                        .RodLoadTension(i) = reader.ReadSingle()																							'version 7 
                     Next
-                    .Rating = reader.ReadSingle()
+                    .Horsepower = reader.ReadSingle()
                     '====================================================================================================
                 End With
 
@@ -591,29 +591,29 @@ Partial Public Class MainForm
 
                                         For i As Integer = 1 To 6
                                             View = NormalizeDecimalSeparator(reader.ReadLine())
-                                            If Not Single.TryParse(View, .Segments(i).Primary) Then
-                                                .Segments(i).Primary = 0
+                                            If Not Single.TryParse(View, .StageTemperatures(i).Primary) Then
+                                                .StageTemperatures(i).Primary = 0
                                             End If
 
                                             View = NormalizeDecimalSeparator(reader.ReadLine())
-                                            If Not Single.TryParse(View, .Segments(i).Secondary) Then
-                                                .Segments(i).Secondary = 0
+                                            If Not Single.TryParse(View, .StageTemperatures(i).Secondary) Then
+                                                .StageTemperatures(i).Secondary = 0
                                             End If
 
                                             View = NormalizeDecimalSeparator(reader.ReadLine())
-                                            If Not Single.TryParse(View, .Widths(i)) Then
-                                                .Widths(i) = 0
+                                            If Not Single.TryParse(View, .RodLoadCompression(i)) Then
+                                                .RodLoadCompression(i) = 0
                                             End If
 
                                             View = NormalizeDecimalSeparator(reader.ReadLine())
-                                            If Not Single.TryParse(View, .Heights(i)) Then
-                                                .Heights(i) = 0
+                                            If Not Single.TryParse(View, .RodLoadTension(i)) Then
+                                                .RodLoadTension(i) = 0
                                             End If
                                         Next
 
                                         View = NormalizeDecimalSeparator(reader.ReadLine())
-                                        If Not Single.TryParse(View, .Rating) Then
-                                            .Rating = 0
+                                        If Not Single.TryParse(View, .Horsepower) Then
+                                            .Horsepower = 0
                                         End If
 
                                         ' Both check-box lines are read under one test. CBool

@@ -302,13 +302,13 @@ Partial Public Class MainForm
                     bw.Write(.PointD.Secondary)
 
                     For i = 1 To 6
-                        bw.Write(.Segments(i).Primary)
-                        bw.Write(.Segments(i).Secondary)
-                        bw.Write(.Widths(i))
-                        bw.Write(.Heights(i))
+                        bw.Write(.StageTemperatures(i).Primary)
+                        bw.Write(.StageTemperatures(i).Secondary)
+                        bw.Write(.RodLoadCompression(i))
+                        bw.Write(.RodLoadTension(i))
                     Next
 
-                    bw.Write(.Rating)
+                    bw.Write(.Horsepower)
 
                 End With
 

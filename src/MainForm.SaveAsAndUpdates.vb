@@ -207,13 +207,13 @@ Partial Public Class MainForm
                     myStreamWriter.Write(.PointD.Secondary)
 
                     For K = 1 To 6
-                        myStreamWriter.Write(.Segments(K).Primary)
-                        myStreamWriter.Write(.Segments(K).Secondary)
-                        myStreamWriter.Write(.Widths(K))
-                        myStreamWriter.Write(.Heights(K))
+                        myStreamWriter.Write(.StageTemperatures(K).Primary)
+                        myStreamWriter.Write(.StageTemperatures(K).Secondary)
+                        myStreamWriter.Write(.RodLoadCompression(K))
+                        myStreamWriter.Write(.RodLoadTension(K))
                     Next
 
-                    myStreamWriter.Write(.Rating)
+                    myStreamWriter.Write(.Horsepower)
                 End With
 
                 ' Each Boolean is one byte. These two are the last fields in the file.

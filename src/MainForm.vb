@@ -72,11 +72,11 @@ Partial Public Class MainForm
 
             ' New T(6) {} makes seven elements, indices 0 to 6; the (12) arrays below have
             ' thirteen.
-            ExportUtils.CurrentSet.Segments = New ExportUtils.Point2(6) {}
-            ExportUtils.CurrentSet.Widths = New Single(6) {}
-            ExportUtils.CurrentSet.Heights = New Single(6) {}
-            ExportUtils.CurrentSet.Widths = New Single(12) {}
-            ExportUtils.CurrentSet.Ratios = New Single(12) {}
+            ExportUtils.CurrentSet.StageTemperatures = New ExportUtils.Point2(6) {}
+            ExportUtils.CurrentSet.RodLoadCompression = New Single(6) {}
+            ExportUtils.CurrentSet.RodLoadTension = New Single(6) {}
+            ExportUtils.CurrentSet.RodLoadCompression = New Single(12) {}
+            ExportUtils.CurrentSet.CylinderVolumes = New Single(12) {}
             ExportUtils.SuctionDropFraction = 0.02F
             ExportUtils.InterstageDropFraction = 0.02F
             ExportUtils.DischargeDropFraction = 0.02F

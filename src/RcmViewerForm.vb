@@ -304,7 +304,7 @@ Public Class RcmViewerForm
         ' stageOffset is twice the stage number and is the offset added to each stage's base slot.
         Dim stageOffset As Integer
 
-        ' Segments, Widths and Heights are indexed 1 to 6 here, so each needs an upper bound of at
+        ' StageTemperatures, RodLoadCompression and RodLoadTension are indexed 1 to 6 here, so each needs an upper bound of at
         ' least 6.
         With ExportUtils.CurrentSet
             '   - - - Pressures - - -
@@ -324,12 +324,12 @@ Public Class RcmViewerForm
             ' its number.
             For i = 1 To 6
                 stageOffset = 2 * i
-                Me.unitArray(6 + stageOffset).DisplayValue = CSng(Format(.Segments(i).Primary, "##0.0"))
-                Me.unitArray(7 + stageOffset).DisplayValue = CSng(Format(.Segments(i).Secondary, "##0.0"))
-                ' Widths and Heights are rounded to whole numbers for display, and that rounding
+                Me.unitArray(6 + stageOffset).DisplayValue = CSng(Format(.StageTemperatures(i).Primary, "##0.0"))
+                Me.unitArray(7 + stageOffset).DisplayValue = CSng(Format(.StageTemperatures(i).Secondary, "##0.0"))
+                ' RodLoadCompression and RodLoadTension are rounded to whole numbers for display, and that rounding
                 ' is kept on save.
-                Me.unitArray(18 + stageOffset).DisplayValue = CSng(Format(.Widths(i), "#####0"))
-                Me.unitArray(19 + stageOffset).DisplayValue = CSng(Format(.Heights(i), "#####0"))
+                Me.unitArray(18 + stageOffset).DisplayValue = CSng(Format(.RodLoadCompression(i), "#####0"))
+                Me.unitArray(19 + stageOffset).DisplayValue = CSng(Format(.RodLoadTension(i), "#####0"))
                 ' Stages numbered above StageTotal are locked and painted black, text and units
                 ' alike, so their fields cannot be read or edited. If StageTotal is 0, all six
                 ' stages are blacked out; if it is 6 or more, none are.
@@ -382,7 +382,7 @@ Public Class RcmViewerForm
                 End If
             Next i
             '   - - - Actual Horsepower - - -
-            Me.UnitConvert32.DisplayValue = .Rating
+            Me.UnitConvert32.DisplayValue = .Horsepower
         End With
     End Sub
 
@@ -419,14 +419,14 @@ Public Class RcmViewerForm
                 ' This uses the same slot mapping as InitUserObject, so the two loops must change
                 ' together. Locked stages are written back too, holding whatever value was loaded
                 ' for them.
-                .Segments(i).Primary = Me.unitArray(6 + 2 * i).DisplayValue
-                .Segments(i).Secondary = Me.unitArray(7 + 2 * i).DisplayValue
-                .Widths(i) = Me.unitArray(18 + 2 * i).DisplayValue
-                .Heights(i) = Me.unitArray(19 + 2 * i).DisplayValue
+                .StageTemperatures(i).Primary = Me.unitArray(6 + 2 * i).DisplayValue
+                .StageTemperatures(i).Secondary = Me.unitArray(7 + 2 * i).DisplayValue
+                .RodLoadCompression(i) = Me.unitArray(18 + 2 * i).DisplayValue
+                .RodLoadTension(i) = Me.unitArray(19 + 2 * i).DisplayValue
             Next i
 
             'Actual Horsepower
-            .Rating = Me.UnitConvert32.DisplayValue
+            .Horsepower = Me.UnitConvert32.DisplayValue
 
             ' Hide, not Close, keeps this instance and its CancelRequested flag readable by the
             ' caller after the window goes away.
