@@ -7,16 +7,16 @@ Imports System.IO
 ''' </summary>
 Module ExportUtils
 
-    Public Structure Point2
-        Dim Primary As Single
-        Dim Secondary As Single
+    Public Structure Limits
+        Dim Minimum As Single
+        Dim Maximum As Single
     End Structure
     Public Structure SizingData
-        Dim PointA As ExportUtils.Point2
-        Dim PointB As ExportUtils.Point2
-        Dim PointC As ExportUtils.Point2
-        Dim PointD As ExportUtils.Point2
-        Dim StageTemperatures() As ExportUtils.Point2
+        Dim SuctionPressure As ExportUtils.Limits
+        Dim DischargePressure As ExportUtils.Limits
+        Dim Speed As ExportUtils.Limits
+        Dim LoadRating As ExportUtils.Limits
+        Dim StageTemperatures() As ExportUtils.Limits
         Dim RodLoadCompression() As Single
         Dim RodLoadTension() As Single
         Dim Horsepower As Single
@@ -655,29 +655,29 @@ Module ExportUtils
                 writer.WriteLine(" " & 1 & " ")
                 writer.WriteLine(" " & 30 & " ")
                 writer.WriteLine(" " & 130 & " ")
-                text = FormatDecimal(CurrentSet.PointB.Primary)
+                text = FormatDecimal(CurrentSet.DischargePressure.Minimum)
                 writer.WriteLine(" " & text & " ")
-                text = FormatDecimal(CurrentSet.PointB.Secondary)
+                text = FormatDecimal(CurrentSet.DischargePressure.Maximum)
                 writer.WriteLine(" " & text & " ")
-                text = FormatDecimal(CurrentSet.PointC.Primary)
+                text = FormatDecimal(CurrentSet.Speed.Minimum)
                 writer.WriteLine(" " & text & " ")
-                text = FormatDecimal(CurrentSet.PointC.Secondary)
+                text = FormatDecimal(CurrentSet.Speed.Maximum)
                 writer.WriteLine(" " & text & " ")
-                text = FormatDecimal(CurrentSet.PointA.Primary)
+                text = FormatDecimal(CurrentSet.SuctionPressure.Minimum)
                 writer.WriteLine(" " & text & " ")
-                text = FormatDecimal(CurrentSet.PointA.Secondary)
+                text = FormatDecimal(CurrentSet.SuctionPressure.Maximum)
                 writer.WriteLine(" " & text & " ")
-                ' StageTemperatures is indexed from 1 and must reach stageCount. It sits between PointA and
-                ' PointD in the file.
+                ' StageTemperatures is indexed from 1 and must reach stageCount. It sits between SuctionPressure and
+                ' LoadRating in the file.
                 For index = 1 To stageCount
-                    text = FormatDecimal(CurrentSet.StageTemperatures(index).Primary)
+                    text = FormatDecimal(CurrentSet.StageTemperatures(index).Minimum)
                     writer.WriteLine(" " & text & " ")
-                    text = FormatDecimal(CurrentSet.StageTemperatures(index).Secondary)
+                    text = FormatDecimal(CurrentSet.StageTemperatures(index).Maximum)
                     writer.WriteLine(" " & text & " ")
                 Next
-                text = FormatDecimal(CurrentSet.PointD.Primary)
+                text = FormatDecimal(CurrentSet.LoadRating.Minimum)
                 writer.WriteLine(" " & text & " ")
-                text = FormatDecimal(CurrentSet.PointD.Secondary)
+                text = FormatDecimal(CurrentSet.LoadRating.Maximum)
                 writer.WriteLine(" " & text & " ")
             End With
             ' Still inside the Using block. The file is complete only after the per-stage lines

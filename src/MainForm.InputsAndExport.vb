@@ -224,44 +224,44 @@ Partial Public Class MainForm
             fTemp = System.Math.Max(25.0#, 0.25 * System.Math.Abs(CSng(UnitConvert1.DisplayValue)))
             ' Each limit is filled only while it is zero or negative, so values set earlier are
             ' not overwritten.
-            If .PointA.Primary <= 0 Then .PointA.Primary = System.Math.Max(-10, CSng(UnitConvert1.DisplayValue) - fTemp)
+            If .SuctionPressure.Minimum <= 0 Then .SuctionPressure.Minimum = System.Math.Max(-10, CSng(UnitConvert1.DisplayValue) - fTemp)
             'MINIMUM SUCTION PRESSURE (PSI OR BAR)
-            If .PointA.Secondary <= 0 Then .PointA.Secondary = CSng(UnitConvert1.DisplayValue) + fTemp
+            If .SuctionPressure.Maximum <= 0 Then .SuctionPressure.Maximum = CSng(UnitConvert1.DisplayValue) + fTemp
             'MAXIMUM SUCTION PRESSURE (PSI OR BAR)
             'SUCTION PRESSURE TOLERANCE
 
             fTemp = System.Math.Min(100.0#, 0.25 * CSng(UnitConvert2.DisplayValue))
-            If .PointB.Primary <= 0 Then .PointB.Primary = CSng(UnitConvert2.DisplayValue) - fTemp
+            If .DischargePressure.Minimum <= 0 Then .DischargePressure.Minimum = CSng(UnitConvert2.DisplayValue) - fTemp
             'MINIMUM DISCHARGE PRESSURE (PSI OR BAR)
-            If .PointB.Secondary <= 0 Then .PointB.Secondary = CSng(UnitConvert2.DisplayValue) + fTemp
+            If .DischargePressure.Maximum <= 0 Then .DischargePressure.Maximum = CSng(UnitConvert2.DisplayValue) + fTemp
             'MAXIMUM DISCHARGE PRESSURE (PSI OR BAR)
             'PRESSURE TOLERANCE
 
             If Not Single.TryParse(Combo2.Text, fTemp) Then fTemp = 0
             ' Integer division drops the fraction, so 1201 gives a minimum of 600.
-            If .PointC.Primary <= 0 Then .PointC.Primary = fTemp \ 2
+            If .Speed.Minimum <= 0 Then .Speed.Minimum = fTemp \ 2
             'MINIMUM RPM
-            If .PointC.Secondary <= 0 Then .PointC.Secondary = fTemp
+            If .Speed.Maximum <= 0 Then .Speed.Maximum = fTemp
             'MAXIMUM RPM
             'RPM TOLERANCE
 
-            If .PointD.Primary <= 0 Then .PointD.Primary = 0.6F
+            If .LoadRating.Minimum <= 0 Then .LoadRating.Minimum = 0.6F
             'LOAD RATING (LOWER)
 
-            If .PointD.Secondary <= 0 Then .PointD.Secondary = 1
+            If .LoadRating.Maximum <= 0 Then .LoadRating.Maximum = 1
             'LOAD RATING (UPPER)
 
             fTemp = UnitConvert3.DisplayValue                           'SUCTION TEMPERATURE
-            If .StageTemperatures(1).Primary <= 0 Then .StageTemperatures(1).Primary = fTemp - 30
+            If .StageTemperatures(1).Minimum <= 0 Then .StageTemperatures(1).Minimum = fTemp - 30
             'STAGE 1 TEMPERATURE LOWER LIMIT
-            If .StageTemperatures(1).Secondary <= 0 Then .StageTemperatures(1).Secondary = fTemp + 30
+            If .StageTemperatures(1).Maximum <= 0 Then .StageTemperatures(1).Maximum = fTemp + 30
             'STAGE 1 TEMPERATURE UPPER LIMIT
 
             fTemp = CSng(UnitConvert4.DisplayValue)                     'INTERSTAGE COOLER OUTLET TEMPERATURE
             For i_b = 2 To 6
-                If .StageTemperatures(i_b).Primary <= 0 Then .StageTemperatures(i_b).Primary = fTemp - 30
+                If .StageTemperatures(i_b).Minimum <= 0 Then .StageTemperatures(i_b).Minimum = fTemp - 30
                 'STAGE TEMPERATURE LOWER LIMIT
-                If .StageTemperatures(i_b).Secondary <= 0 Then .StageTemperatures(i_b).Secondary = fTemp + 30
+                If .StageTemperatures(i_b).Maximum <= 0 Then .StageTemperatures(i_b).Maximum = fTemp + 30
                 'STAGE TEMPERATURE UPPER LIMIT
             Next i_b
 

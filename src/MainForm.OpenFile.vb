@@ -141,17 +141,17 @@ Partial Public Class MainForm
                 With ExportUtils.CurrentSet
 
                     '====================================================================================================
-                    .PointA.Primary = reader.ReadSingle()																	'version 7 
-                    .PointA.Secondary = reader.ReadSingle()																	'version 7 
+                    .SuctionPressure.Minimum = reader.ReadSingle()																	'version 7 
+                    .SuctionPressure.Maximum = reader.ReadSingle()																	'version 7 
 
-                    .PointB.Primary = reader.ReadSingle()																	'version 7 
-                    .PointB.Secondary = reader.ReadSingle()																	'version 7 
+                    .DischargePressure.Minimum = reader.ReadSingle()																	'version 7 
+                    .DischargePressure.Maximum = reader.ReadSingle()																	'version 7 
 
-                    .PointC.Primary = reader.ReadSingle()																	'version 7 
-                    .PointC.Secondary = reader.ReadSingle()																	'version 7 
+                    .Speed.Minimum = reader.ReadSingle()																	'version 7 
+                    .Speed.Maximum = reader.ReadSingle()																	'version 7 
 
-                    .PointD.Primary = reader.ReadSingle()																	'version 7 
-                    .PointD.Secondary = reader.ReadSingle()																	'version 7 
+                    .LoadRating.Minimum = reader.ReadSingle()																	'version 7 
+                    .LoadRating.Maximum = reader.ReadSingle()																	'version 7 
                     '====================================================================================================
 
                     '====================================================================================================
@@ -159,8 +159,8 @@ Partial Public Class MainForm
                         ' The six entries are read as segment X, segment Y, width and height, 24
                         ' Singles in all. With the eight point coordinates above and the rating
                         ' below, the geometry block is 33 Singles.
-                        .StageTemperatures(i).Primary = reader.ReadSingle()																	'version 7 
-                        .StageTemperatures(i).Secondary = reader.ReadSingle()																	'version 7 
+                        .StageTemperatures(i).Minimum = reader.ReadSingle()																	'version 7 
+                        .StageTemperatures(i).Maximum = reader.ReadSingle()																	'version 7 
                         .RodLoadCompression(i) = reader.ReadSingle()																							'version 7 
                         .RodLoadTension(i) = reader.ReadSingle()																							'version 7 
                     Next
@@ -551,53 +551,53 @@ Partial Public Class MainForm
                                 If reader.Peek <> -1 Then
                                     With ExportUtils.CurrentSet
                                         View = NormalizeDecimalSeparator(reader.ReadLine())
-                                        If Not Single.TryParse(View, .PointA.Primary) Then
-                                            .PointA.Primary = 0
+                                        If Not Single.TryParse(View, .SuctionPressure.Minimum) Then
+                                            .SuctionPressure.Minimum = 0
                                         End If
                                         View = NormalizeDecimalSeparator(reader.ReadLine())
-                                        If Not Single.TryParse(View, .PointA.Secondary) Then
-                                            .PointA.Secondary = 0
-                                        End If
-
-                                        View = NormalizeDecimalSeparator(reader.ReadLine())
-                                        If Not Single.TryParse(View, .PointB.Primary) Then
-                                            .PointB.Primary = 0
+                                        If Not Single.TryParse(View, .SuctionPressure.Maximum) Then
+                                            .SuctionPressure.Maximum = 0
                                         End If
 
                                         View = NormalizeDecimalSeparator(reader.ReadLine())
-                                        If Not Single.TryParse(View, .PointB.Secondary) Then
-                                            .PointB.Secondary = 0
+                                        If Not Single.TryParse(View, .DischargePressure.Minimum) Then
+                                            .DischargePressure.Minimum = 0
                                         End If
 
                                         View = NormalizeDecimalSeparator(reader.ReadLine())
-                                        If Not Single.TryParse(View, .PointC.Primary) Then
-                                            .PointC.Primary = 0
+                                        If Not Single.TryParse(View, .DischargePressure.Maximum) Then
+                                            .DischargePressure.Maximum = 0
                                         End If
 
                                         View = NormalizeDecimalSeparator(reader.ReadLine())
-                                        If Not Single.TryParse(View, .PointC.Secondary) Then
-                                            .PointC.Secondary = 0
+                                        If Not Single.TryParse(View, .Speed.Minimum) Then
+                                            .Speed.Minimum = 0
                                         End If
 
                                         View = NormalizeDecimalSeparator(reader.ReadLine())
-                                        If Not Single.TryParse(View, .PointD.Primary) Then
-                                            .PointD.Primary = 0
+                                        If Not Single.TryParse(View, .Speed.Maximum) Then
+                                            .Speed.Maximum = 0
                                         End If
 
                                         View = NormalizeDecimalSeparator(reader.ReadLine())
-                                        If Not Single.TryParse(View, .PointD.Secondary) Then
-                                            .PointD.Secondary = 0
+                                        If Not Single.TryParse(View, .LoadRating.Minimum) Then
+                                            .LoadRating.Minimum = 0
+                                        End If
+
+                                        View = NormalizeDecimalSeparator(reader.ReadLine())
+                                        If Not Single.TryParse(View, .LoadRating.Maximum) Then
+                                            .LoadRating.Maximum = 0
                                         End If
 
                                         For i As Integer = 1 To 6
                                             View = NormalizeDecimalSeparator(reader.ReadLine())
-                                            If Not Single.TryParse(View, .StageTemperatures(i).Primary) Then
-                                                .StageTemperatures(i).Primary = 0
+                                            If Not Single.TryParse(View, .StageTemperatures(i).Minimum) Then
+                                                .StageTemperatures(i).Minimum = 0
                                             End If
 
                                             View = NormalizeDecimalSeparator(reader.ReadLine())
-                                            If Not Single.TryParse(View, .StageTemperatures(i).Secondary) Then
-                                                .StageTemperatures(i).Secondary = 0
+                                            If Not Single.TryParse(View, .StageTemperatures(i).Maximum) Then
+                                                .StageTemperatures(i).Maximum = 0
                                             End If
 
                                             View = NormalizeDecimalSeparator(reader.ReadLine())

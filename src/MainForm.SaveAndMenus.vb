@@ -289,21 +289,21 @@ Partial Public Class MainForm
                 ' entries, so its place in the file differs from the other UnitConvert values.
                 bw.Write(Me.UnitConvert7.ActualText)
                 With ExportUtils.CurrentSet
-                    bw.Write(.PointA.Primary)
-                    bw.Write(.PointA.Secondary)
+                    bw.Write(.SuctionPressure.Minimum)
+                    bw.Write(.SuctionPressure.Maximum)
 
-                    bw.Write(.PointB.Primary)
-                    bw.Write(.PointB.Secondary)
+                    bw.Write(.DischargePressure.Minimum)
+                    bw.Write(.DischargePressure.Maximum)
 
-                    bw.Write(.PointC.Primary)
-                    bw.Write(.PointC.Secondary)
+                    bw.Write(.Speed.Minimum)
+                    bw.Write(.Speed.Maximum)
 
-                    bw.Write(.PointD.Primary)
-                    bw.Write(.PointD.Secondary)
+                    bw.Write(.LoadRating.Minimum)
+                    bw.Write(.LoadRating.Maximum)
 
                     For i = 1 To 6
-                        bw.Write(.StageTemperatures(i).Primary)
-                        bw.Write(.StageTemperatures(i).Secondary)
+                        bw.Write(.StageTemperatures(i).Minimum)
+                        bw.Write(.StageTemperatures(i).Maximum)
                         bw.Write(.RodLoadCompression(i))
                         bw.Write(.RodLoadTension(i))
                     Next

@@ -197,18 +197,18 @@ Partial Public Class MainForm
                 ' Layout: points A to D as TCVF/Req pairs, then six segments of TCVF, Req, width
                 ' and height, then the rating.
                 With ExportUtils.CurrentSet
-                    myStreamWriter.Write(.PointA.Primary)
-                    myStreamWriter.Write(.PointA.Secondary)
-                    myStreamWriter.Write(.PointB.Primary)
-                    myStreamWriter.Write(.PointB.Secondary)
-                    myStreamWriter.Write(.PointC.Primary)
-                    myStreamWriter.Write(.PointC.Secondary)
-                    myStreamWriter.Write(.PointD.Primary)
-                    myStreamWriter.Write(.PointD.Secondary)
+                    myStreamWriter.Write(.SuctionPressure.Minimum)
+                    myStreamWriter.Write(.SuctionPressure.Maximum)
+                    myStreamWriter.Write(.DischargePressure.Minimum)
+                    myStreamWriter.Write(.DischargePressure.Maximum)
+                    myStreamWriter.Write(.Speed.Minimum)
+                    myStreamWriter.Write(.Speed.Maximum)
+                    myStreamWriter.Write(.LoadRating.Minimum)
+                    myStreamWriter.Write(.LoadRating.Maximum)
 
                     For K = 1 To 6
-                        myStreamWriter.Write(.StageTemperatures(K).Primary)
-                        myStreamWriter.Write(.StageTemperatures(K).Secondary)
+                        myStreamWriter.Write(.StageTemperatures(K).Minimum)
+                        myStreamWriter.Write(.StageTemperatures(K).Maximum)
                         myStreamWriter.Write(.RodLoadCompression(K))
                         myStreamWriter.Write(.RodLoadTension(K))
                     Next

@@ -72,7 +72,7 @@ Partial Public Class MainForm
 
             ' New T(6) {} makes seven elements, indices 0 to 6; the (12) arrays below have
             ' thirteen.
-            ExportUtils.CurrentSet.StageTemperatures = New ExportUtils.Point2(6) {}
+            ExportUtils.CurrentSet.StageTemperatures = New ExportUtils.Limits(6) {}
             ExportUtils.CurrentSet.RodLoadCompression = New Single(6) {}
             ExportUtils.CurrentSet.RodLoadTension = New Single(6) {}
             ExportUtils.CurrentSet.RodLoadCompression = New Single(12) {}

@@ -308,24 +308,24 @@ Public Class RcmViewerForm
         ' least 6.
         With ExportUtils.CurrentSet
             '   - - - Pressures - - -
-            Me.UnitConvert0.DisplayValue = CSng(Format(.PointA.Primary, "####0.0"))
-            Me.UnitConvert1.DisplayValue = CSng(Format(.PointA.Secondary, "####0.0"))
-            Me.UnitConvert2.DisplayValue = CSng(Format(.PointB.Primary, "####0.0"))
-            Me.UnitConvert3.DisplayValue = CSng(Format(.PointB.Secondary, "####0.0"))
+            Me.UnitConvert0.DisplayValue = CSng(Format(.SuctionPressure.Minimum, "####0.0"))
+            Me.UnitConvert1.DisplayValue = CSng(Format(.SuctionPressure.Maximum, "####0.0"))
+            Me.UnitConvert2.DisplayValue = CSng(Format(.DischargePressure.Minimum, "####0.0"))
+            Me.UnitConvert3.DisplayValue = CSng(Format(.DischargePressure.Maximum, "####0.0"))
             '   - - - Speed - - -
-            Me.UnitConvert4.DisplayValue = CSng(Format(.PointC.Primary, "####0"))
-            Me.UnitConvert5.DisplayValue = CSng(Format(.PointC.Secondary, "####0"))
+            Me.UnitConvert4.DisplayValue = CSng(Format(.Speed.Minimum, "####0"))
+            Me.UnitConvert5.DisplayValue = CSng(Format(.Speed.Maximum, "####0"))
             '   - - - Load Rating - - -
-            Me.UnitConvert6.DisplayValue = CSng(Format(.PointD.Primary * 100, "####0.0"))
-            Me.UnitConvert7.DisplayValue = CSng(Format(.PointD.Secondary * 100, "####0.0"))
+            Me.UnitConvert6.DisplayValue = CSng(Format(.LoadRating.Minimum * 100, "####0.0"))
+            Me.UnitConvert7.DisplayValue = CSng(Format(.LoadRating.Maximum * 100, "####0.0"))
             ' Stage i fills four array slots: two temperatures at 6+2i and 7+2i, and two rod loads
             ' at 18+2i and 19+2i. For example, i=1 uses slots 8, 9, 20 and 21, and i=6 uses 18,
             ' 19, 30 and 31. That is why unitArray must keep each control at the index equal to
             ' its number.
             For i = 1 To 6
                 stageOffset = 2 * i
-                Me.unitArray(6 + stageOffset).DisplayValue = CSng(Format(.StageTemperatures(i).Primary, "##0.0"))
-                Me.unitArray(7 + stageOffset).DisplayValue = CSng(Format(.StageTemperatures(i).Secondary, "##0.0"))
+                Me.unitArray(6 + stageOffset).DisplayValue = CSng(Format(.StageTemperatures(i).Minimum, "##0.0"))
+                Me.unitArray(7 + stageOffset).DisplayValue = CSng(Format(.StageTemperatures(i).Maximum, "##0.0"))
                 ' RodLoadCompression and RodLoadTension are rounded to whole numbers for display, and that rounding
                 ' is kept on save.
                 Me.unitArray(18 + stageOffset).DisplayValue = CSng(Format(.RodLoadCompression(i), "#####0"))
@@ -405,22 +405,22 @@ Public Class RcmViewerForm
 
         With ExportUtils.CurrentSet
             'Pressure
-            .PointA.Primary = Me.UnitConvert0.DisplayValue
-            .PointA.Secondary = Me.UnitConvert1.DisplayValue
-            .PointB.Primary = Me.UnitConvert2.DisplayValue
-            .PointB.Secondary = Me.UnitConvert3.DisplayValue
+            .SuctionPressure.Minimum = Me.UnitConvert0.DisplayValue
+            .SuctionPressure.Maximum = Me.UnitConvert1.DisplayValue
+            .DischargePressure.Minimum = Me.UnitConvert2.DisplayValue
+            .DischargePressure.Maximum = Me.UnitConvert3.DisplayValue
             'Speed
-            .PointC.Primary = Me.UnitConvert4.DisplayValue
-            .PointC.Secondary = Me.UnitConvert5.DisplayValue
+            .Speed.Minimum = Me.UnitConvert4.DisplayValue
+            .Speed.Maximum = Me.UnitConvert5.DisplayValue
             'Load Rating
-            .PointD.Primary = Me.UnitConvert6.DisplayValue / 100
-            .PointD.Secondary = Me.UnitConvert7.DisplayValue / 100
+            .LoadRating.Minimum = Me.UnitConvert6.DisplayValue / 100
+            .LoadRating.Maximum = Me.UnitConvert7.DisplayValue / 100
             For i = 1 To 6
                 ' This uses the same slot mapping as InitUserObject, so the two loops must change
                 ' together. Locked stages are written back too, holding whatever value was loaded
                 ' for them.
-                .StageTemperatures(i).Primary = Me.unitArray(6 + 2 * i).DisplayValue
-                .StageTemperatures(i).Secondary = Me.unitArray(7 + 2 * i).DisplayValue
+                .StageTemperatures(i).Minimum = Me.unitArray(6 + 2 * i).DisplayValue
+                .StageTemperatures(i).Maximum = Me.unitArray(7 + 2 * i).DisplayValue
                 .RodLoadCompression(i) = Me.unitArray(18 + 2 * i).DisplayValue
                 .RodLoadTension(i) = Me.unitArray(19 + 2 * i).DisplayValue
             Next i
