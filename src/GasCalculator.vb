@@ -40,7 +40,7 @@ Module GasCalculator
     Private termCoefficients(58) As Double
     Private virialTerms(18) As Double
 
-    Public Function SolveIterativeFactor(ByVal criticalTemperature As Single, ByVal criticalPressure As Single, ByVal pressure As Single, ByVal temperature As Single) As Single
+    Public Function RedlichKwongZ(ByVal criticalTemperature As Single, ByVal criticalPressure As Single, ByVal pressure As Single, ByVal temperature As Single) As Single
         Dim estimate, covolumeRatio, previous As Single
         Dim iterations As Long
         Dim coefficientB, coefficientAOverB As Single
@@ -51,7 +51,7 @@ Module GasCalculator
         ' Outside 0 <= Pr <= 50 and 0.8 <= Tr <= 20 the result is -1, and callers must check for
         ' it before using it as Z.
         If reducedPressure < 0 Or reducedPressure > 50 Or reducedTemperature < 0.8 Or reducedTemperature > 20 Then
-            SolveIterativeFactor = -1
+            RedlichKwongZ = -1
             Exit Function
         End If
 
@@ -73,7 +73,7 @@ Module GasCalculator
                 Exit While
             End If
         End While
-        SolveIterativeFactor = estimate
+        RedlichKwongZ = estimate
 
     End Function
 

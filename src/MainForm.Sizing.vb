@@ -44,7 +44,7 @@ Partial Public Class MainForm
         tempRatio = CSng(ExportUtils.PressureRatio ^ (1 - 1 / ExportUtils.SpecificHeatRatio))
         capacityRatio = CSng(ExportUtils.PressureRatio ^ (1 / ExportUtils.SpecificHeatRatio))
         If ExportUtils.ZMethod = 1 Then
-            zSuction = GasCalculator.SolveIterativeFactor(ExportUtils.CriticalTemperature, ExportUtils.CriticalPressure, ExportUtils.SuctionPsia, ExportUtils.SuctionRankine)
+            zSuction = GasCalculator.RedlichKwongZ(ExportUtils.CriticalTemperature, ExportUtils.CriticalPressure, ExportUtils.SuctionPsia, ExportUtils.SuctionRankine)
         Else
             ' SuctionRankine holds the stage-1 absolute suction temperature in °R, since 459.67 is
             ' later subtracted to show °F. KelvinPerRankine turns it into kelvin, and MpaPerPsi turns psi
@@ -67,7 +67,7 @@ Partial Public Class MainForm
             dischargePressure = ExportUtils.SuctionPsia * ExportUtils.PressureRatio * (1 + ExportUtils.InterstageDropFraction) + ExportUtils.InterstageDropPsi
         End If
         If ExportUtils.ZMethod = 1 Then
-            zDischarge = GasCalculator.SolveIterativeFactor(ExportUtils.CriticalTemperature, ExportUtils.CriticalPressure, dischargePressure, dischargeTemp)
+            zDischarge = GasCalculator.RedlichKwongZ(ExportUtils.CriticalTemperature, ExportUtils.CriticalPressure, dischargePressure, dischargeTemp)
         Else
             _temperatureKelvin = dischargeTemp * ExportUtils.KelvinPerRankine
             GasCalculator.ComputeDerivedCoefficients(_temperatureKelvin)
@@ -178,7 +178,7 @@ Partial Public Class MainForm
                 ' stages.
                 suctionPressure = ExportUtils.SuctionPsia * ExportUtils.PressureRatio ^ (stage - 1)
                 If ExportUtils.ZMethod = 1 Then
-                    zSuctionStage = GasCalculator.SolveIterativeFactor(ExportUtils.CriticalTemperature, ExportUtils.CriticalPressure, suctionPressure, ExportUtils.InterstageRankine)
+                    zSuctionStage = GasCalculator.RedlichKwongZ(ExportUtils.CriticalTemperature, ExportUtils.CriticalPressure, suctionPressure, ExportUtils.InterstageRankine)
                 Else
                     _temperatureKelvin = ExportUtils.InterstageRankine * ExportUtils.KelvinPerRankine
                     GasCalculator.ComputeDerivedCoefficients(_temperatureKelvin)
@@ -193,7 +193,7 @@ Partial Public Class MainForm
                     dischargePressure = suctionPressure * ExportUtils.PressureRatio * (1 + ExportUtils.InterstageDropFraction) + ExportUtils.InterstageDropPsi
                 End If
                 If ExportUtils.ZMethod = 1 Then
-                    zDischargeStage = GasCalculator.SolveIterativeFactor(ExportUtils.CriticalTemperature, ExportUtils.CriticalPressure, dischargePressure, dischargeTemp)
+                    zDischargeStage = GasCalculator.RedlichKwongZ(ExportUtils.CriticalTemperature, ExportUtils.CriticalPressure, dischargePressure, dischargeTemp)
                 Else
                     _temperatureKelvin = dischargeTemp * ExportUtils.KelvinPerRankine
                     GasCalculator.ComputeDerivedCoefficients(_temperatureKelvin)
@@ -320,11 +320,11 @@ Partial Public Class MainForm
             End If
             If stage = 1 Then
                 If ExportUtils.ZMethod = 1 Then
-                    zSuction = GasCalculator.SolveIterativeFactor(ExportUtils.CriticalTemperature, ExportUtils.CriticalPressure, ExportUtils.SuctionPsia, ExportUtils.SuctionRankine)
+                    zSuction = GasCalculator.RedlichKwongZ(ExportUtils.CriticalTemperature, ExportUtils.CriticalPressure, ExportUtils.SuctionPsia, ExportUtils.SuctionRankine)
                     If ExportUtils.StageTotal = 1 Then
-                        zDischarge = GasCalculator.SolveIterativeFactor(ExportUtils.CriticalTemperature, ExportUtils.CriticalPressure, ExportUtils.DischargePsia, ExportUtils.SuctionRankine * tempRatio)
+                        zDischarge = GasCalculator.RedlichKwongZ(ExportUtils.CriticalTemperature, ExportUtils.CriticalPressure, ExportUtils.DischargePsia, ExportUtils.SuctionRankine * tempRatio)
                     Else
-                        zDischarge = GasCalculator.SolveIterativeFactor(ExportUtils.CriticalTemperature, ExportUtils.CriticalPressure, ExportUtils.SuctionPsia * ExportUtils.PressureRatio * (1 + ExportUtils.InterstageDropFraction) + ExportUtils.InterstageDropPsi, ExportUtils.SuctionRankine * tempRatio)
+                        zDischarge = GasCalculator.RedlichKwongZ(ExportUtils.CriticalTemperature, ExportUtils.CriticalPressure, ExportUtils.SuctionPsia * ExportUtils.PressureRatio * (1 + ExportUtils.InterstageDropFraction) + ExportUtils.InterstageDropPsi, ExportUtils.SuctionRankine * tempRatio)
                     End If
                 Else
                     _temperatureKelvin = ExportUtils.SuctionRankine * ExportUtils.KelvinPerRankine
@@ -358,11 +358,11 @@ Partial Public Class MainForm
             Else
                 suctionPressure = ExportUtils.SuctionPsia * ExportUtils.PressureRatio ^ (stage - 1)
                 If ExportUtils.ZMethod = 1 Then
-                    zSuctionStage = GasCalculator.SolveIterativeFactor(ExportUtils.CriticalTemperature, ExportUtils.CriticalPressure, suctionPressure, ExportUtils.InterstageRankine)
+                    zSuctionStage = GasCalculator.RedlichKwongZ(ExportUtils.CriticalTemperature, ExportUtils.CriticalPressure, suctionPressure, ExportUtils.InterstageRankine)
                     If stage = ExportUtils.StageTotal Then
-                        zDischargeStage = GasCalculator.SolveIterativeFactor(ExportUtils.CriticalTemperature, ExportUtils.CriticalPressure, ExportUtils.DischargePsia, ExportUtils.InterstageRankine * tempRatio)
+                        zDischargeStage = GasCalculator.RedlichKwongZ(ExportUtils.CriticalTemperature, ExportUtils.CriticalPressure, ExportUtils.DischargePsia, ExportUtils.InterstageRankine * tempRatio)
                     Else
-                        zDischargeStage = GasCalculator.SolveIterativeFactor(ExportUtils.CriticalTemperature, ExportUtils.CriticalPressure, suctionPressure * ExportUtils.PressureRatio * (1 + ExportUtils.InterstageDropFraction) + ExportUtils.InterstageDropPsi, ExportUtils.InterstageRankine * tempRatio)
+                        zDischargeStage = GasCalculator.RedlichKwongZ(ExportUtils.CriticalTemperature, ExportUtils.CriticalPressure, suctionPressure * ExportUtils.PressureRatio * (1 + ExportUtils.InterstageDropFraction) + ExportUtils.InterstageDropPsi, ExportUtils.InterstageRankine * tempRatio)
                     End If
                 Else
                     _temperatureKelvin = ExportUtils.InterstageRankine * ExportUtils.KelvinPerRankine

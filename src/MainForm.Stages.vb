@@ -161,8 +161,8 @@ Partial Public Class MainForm
         tempRatio = PressureRatio ^ (1 - 1 / SpecificHeatRatio)
 
         If ZMethod = 1 Then
-            factorSuction = GasCalculator.SolveIterativeFactor(CriticalTemperature, ExportUtils.CriticalPressure, SuctionPsia, SuctionRankine)
-            factorDischarge = GasCalculator.SolveIterativeFactor(CriticalTemperature, ExportUtils.CriticalPressure, SuctionPsia * PressureRatio, SuctionRankine * tempRatio)
+            factorSuction = GasCalculator.RedlichKwongZ(CriticalTemperature, ExportUtils.CriticalPressure, SuctionPsia, SuctionRankine)
+            factorDischarge = GasCalculator.RedlichKwongZ(CriticalTemperature, ExportUtils.CriticalPressure, SuctionPsia * PressureRatio, SuctionRankine * tempRatio)
         Else
             ' Rankine times KelvinPerRankine (5/9) gives kelvin, and psia times MpaPerPsi gives MPa.
             _temperatureKelvin = SuctionRankine * KelvinPerRankine

@@ -36,12 +36,12 @@ Public Class RuleTests
     End Sub
 
     <Fact>
-    Public Sub SolveIterativeFactorOnlyInsideItsRange()
-        Assert.Equal(-1.0F, GasCalculator.SolveIterativeFactor(400, 600, 600, 300))
-        Assert.Equal(-1.0F, GasCalculator.SolveIterativeFactor(400, 600, 30001, 600))
-        Assert.Equal(-1.0F, GasCalculator.SolveIterativeFactor(400, 600, -1, 600))
-        Assert.Equal(-1.0F, GasCalculator.SolveIterativeFactor(400, 600, 600, 8001))
-        Assert.Equal(0.907F, GasCalculator.SolveIterativeFactor(400, 600, 600, 600), 3)
+    Public Sub RedlichKwongZOnlyInsideItsRange()
+        Assert.Equal(-1.0F, GasCalculator.RedlichKwongZ(400, 600, 600, 300))
+        Assert.Equal(-1.0F, GasCalculator.RedlichKwongZ(400, 600, 30001, 600))
+        Assert.Equal(-1.0F, GasCalculator.RedlichKwongZ(400, 600, -1, 600))
+        Assert.Equal(-1.0F, GasCalculator.RedlichKwongZ(400, 600, 600, 8001))
+        Assert.Equal(0.907F, GasCalculator.RedlichKwongZ(400, 600, 600, 600), 3)
     End Sub
 
     <Fact>
