@@ -190,7 +190,7 @@ Module ExportUtils
         Dim cylinderNumber As Integer, crankValue As Single
         Dim count As Integer
         '
-        Dim actingChecked As Boolean = MainForm.chkDACylinders.Checked
+        Dim singleActing As Boolean = MainForm.chkDACylinders.Checked
         Dim text As String
         Using writer As New StreamWriter(fileName)
             With MainForm
@@ -342,7 +342,7 @@ Module ExportUtils
                         ' Both branches write the second block of this cylinder record. When
                         ' checked, it holds fixed values. Otherwise it repeats this row's grid
                         ' values.
-                        If actingChecked Then
+                        If singleActing Then
                             writer.WriteLine(" " & 0 & " ")
                             writer.WriteLine(" " & 1 & " ")
                             writer.WriteLine(" " & 1 & " ")
@@ -568,7 +568,7 @@ Module ExportUtils
                         writer.WriteLine(" " & 0 & " ")
                         writer.WriteLine(False)
                         writer.WriteLine(" " & 0 & " ")
-                        writer.WriteLine(actingChecked)
+                        writer.WriteLine(singleActing)
                         text = FormatDecimal(crankValue)
                         writer.WriteLine(" " & text & " ")
                         text = FormatDecimal(crankValue)

@@ -305,8 +305,8 @@ Partial Public Class MainForm
                 '----------------------------------------------------------------------
 
                 For i_a = 1 To 6
-                    Dim bRepeatStageSizeTemp As Integer = CInt(Grid1(i_a, 0).Value)
-                    For i_b = 1 To bRepeatStageSizeTemp
+                    Dim stageCylinders As Integer = CInt(Grid1(i_a, 0).Value)
+                    For i_b = 1 To stageCylinders
                         iTemp = iTemp + 1
                         If iTemp > 12 Then iTemp = 12
                         ' iTemp is capped at 12 because CylinderVolumes is filled only through index 12.
@@ -364,15 +364,15 @@ Partial Public Class MainForm
 
                         System.Threading.Thread.Sleep(1000)
 
-                        Dim psiToStartWith As New ProcessStartInfo
-                        psiToStartWith.FileName = sTemp
+                        Dim startInfo As New ProcessStartInfo
+                        startInfo.FileName = sTemp
 
 
-                        psiToStartWith.Verb = "open"
-                        psiToStartWith.UseShellExecute = True
+                        startInfo.Verb = "open"
+                        startInfo.UseShellExecute = True
                         ' Mono's shell execute no longer reaches the desktop's opener, so there it is named.
-                        If Environment.OSVersion.Platform = PlatformID.Unix Then psiToStartWith = New ProcessStartInfo("xdg-open", """" & sTemp.Replace("\", "/") & """")
-                        Process.Start(psiToStartWith)
+                        If Environment.OSVersion.Platform = PlatformID.Unix Then startInfo = New ProcessStartInfo("xdg-open", """" & sTemp.Replace("\", "/") & """")
+                        Process.Start(startInfo)
                     Catch ex As Exception
                         MsgBox("eRCM Viewer could not be loaded!", MsgBoxStyle.OkOnly, "Mini Sizing Warning:")
                     End Try

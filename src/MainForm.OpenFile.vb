@@ -127,7 +127,7 @@ Partial Public Class MainForm
 
                 'Temperature Limit Warnings
                 For Index As Integer = 1 To 21																										'version 7 
-                    ' Exactly 21 coefficients, indices 1 to 21, read as eight-byte Doubles. Index
+                    ' Exactly 21 mole fractions, indices 1 to 21, read as eight-byte Doubles. Index
                     ' 0 is never filled from the file.
                     ExportUtils.MoleFractions(Index) = reader.ReadDouble()																	'version 7 
                 Next
@@ -628,7 +628,7 @@ Partial Public Class MainForm
                                 End If
                             End If
                         Else
-                            ' A file that ends right after the coefficients is taken as
+                            ' A file that ends right after the mole fractions is taken as
                             ' configuration 1. A file that ends right after the spring rates sets
                             ' no configuration, so the number keeps whatever value it had before.
                             _configVersion = 1

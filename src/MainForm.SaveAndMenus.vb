@@ -172,12 +172,10 @@ Partial Public Class MainForm
     ''' </summary>
     Private Sub FilterNumericKey(ByVal sender As Object, ByVal e As KeyPressEventArgs)
         Dim dataGridViewTextBoxEditingControl As DataGridViewTextBoxEditingControl = DirectCast(sender, DataGridViewTextBoxEditingControl)
-        Dim CCChrCount As Short
 
 
         If e.KeyChar <> ChrW(Keys.Back) AndAlso e.KeyChar <> ChrW(Keys.Escape) Then
 
-            CCChrCount = Len(Grid1.EditingControl.Text)
 
             Select Case e.KeyChar
                 Case "0"c To "9"c
@@ -206,8 +204,8 @@ Partial Public Class MainForm
     Private Sub SaveFile(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuSave.Click
         ' Stage data sits in grid columns 1 to N, so index 0 of the first dimension is never
         ' filled or written.
-        Dim P1A(,) As Single = New Single(lblNumStages.Text, Grid1.RowCount - 1) {}
-        Dim BJP(,) As Single = New Single(lblNumStages.Text, Grid2.RowCount - 1) {}
+        Dim cylinderData(,) As Single = New Single(lblNumStages.Text, Grid1.RowCount - 1) {}
+        Dim resultData(,) As Single = New Single(lblNumStages.Text, Grid2.RowCount - 1) {}
         Dim fstream As Stream
         Dim i, ii As Integer
 
@@ -252,22 +250,22 @@ Partial Public Class MainForm
 
                 For i = 1 To lblNumStages.Text
                     For ii = 0 To Grid1.RowCount - 1
-                        P1A(i, ii) = Grid1.Item(i, ii).Value
+                        cylinderData(i, ii) = Grid1.Item(i, ii).Value
                     Next
                 Next
 
                 For i = 1 To lblNumStages.Text
                     For ii = 0 To Grid2.RowCount - 1
-                        BJP(i, ii) = Grid2.Item(i, ii).Value
+                        resultData(i, ii) = Grid2.Item(i, ii).Value
                     Next
                 Next
 
                 ' For each stage, every Grid1 row is written, then only row 0 of Grid2.
                 For i = 1 To lblNumStages.Text
                     For ii = 0 To Grid1.RowCount - 1
-                        bw.Write(P1A(i, ii))
+                        bw.Write(cylinderData(i, ii))
                     Next
-                    bw.Write(BJP(i, 0))
+                    bw.Write(resultData(i, 0))
                 Next
 
                 bw.Write(ExportUtils.SuctionDropPsi)
@@ -407,12 +405,12 @@ Partial Public Class MainForm
 
     Private Function CaptureControl(ByVal target As System.Windows.Forms.Control) As Bitmap
 
-        Dim _NewImage As New Bitmap(target.Width, target.Height)
-        target.DrawToBitmap(_NewImage, New Rectangle(0, 0, target.Width, target.Height))
+        Dim capture As New Bitmap(target.Width, target.Height)
+        target.DrawToBitmap(capture, New Rectangle(0, 0, target.Width, target.Height))
         ' Mono's DrawToBitmap draws the control alone, without the controls on it.
-        If Environment.OSVersion.Platform = PlatformID.Unix Then DrawChildren(target, target, _NewImage)
+        If Environment.OSVersion.Platform = PlatformID.Unix Then DrawChildren(target, target, capture)
 
-        Return _NewImage
+        Return capture
 
     End Function
 
@@ -448,7 +446,7 @@ Partial Public Class MainForm
     End Sub
 
     Private Sub MetricUnitsChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuMetricUnits.Click
-        Dim Mult_Out As Single
+        Dim fStroke As Single
         Dim oldSelectedRow As Integer
 
         If mnuMetricUnits.Checked = True Then
@@ -457,10 +455,10 @@ Partial Public Class MainForm
             oldSelectedRow = Grid1.Item(1, 0).Value
             _convertGridUnits = True
             Call SetMetricUnits(2)
-            If Single.TryParse(Combo4.Text, Mult_Out) = False Then Mult_Out = 0
+            If Single.TryParse(Combo4.Text, fStroke) = False Then fStroke = 0
             ' Combo4 holds a length: inches in imperial units and millimetres in metric. Text that
             ' does not parse becomes 0.
-            Combo4.Text = CStr(ConvertUnit(Mult_Out, "IN", "MM"))
+            Combo4.Text = CStr(ConvertUnit(fStroke, "IN", "MM"))
             _convertGridUnits = False
             UnitConvert1.Focus()
 
@@ -476,8 +474,8 @@ Partial Public Class MainForm
             oldSelectedRow = Grid1.Item(1, 0).Value
             _convertGridUnits = True
             Call SetMetricUnits(1)
-            If Single.TryParse(Combo4.Text, Mult_Out) = False Then Mult_Out = 0
-            Combo4.Text = CStr(ConvertUnit(Mult_Out, "MM", "IN"))
+            If Single.TryParse(Combo4.Text, fStroke) = False Then fStroke = 0
+            Combo4.Text = CStr(ConvertUnit(fStroke, "MM", "IN"))
             _convertGridUnits = False
             UnitConvert1.Focus()
 

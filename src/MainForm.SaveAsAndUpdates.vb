@@ -64,13 +64,13 @@ Partial Public Class MainForm
     Private Sub SaveFileAs(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuSaveAs.Click
         Dim myStream As Stream
         Dim K, L As Integer
-        Dim LoadArray(,) As Single
-        Dim LoadArray2(,) As Single
+        Dim cylinderData(,) As Single
+        Dim resultData(,) As Single
         ' Both arrays are sized from the stage count in the label text, so a non-numeric label
         ' throws here, before the dialog opens. Index 0 of the first dimension is never filled
         ' because the stage loops start at 1.
-        ReDim LoadArray(CInt(lblNumStages.Text), Grid1.RowCount - 1)
-        ReDim LoadArray2(CInt(lblNumStages.Text), Grid2.RowCount - 1)
+        ReDim cylinderData(CInt(lblNumStages.Text), Grid1.RowCount - 1)
+        ReDim resultData(CInt(lblNumStages.Text), Grid2.RowCount - 1)
 
         SaveFD.Filter = "Mini Sizing file(*.arsf)|*.arsf"
         SaveFD.FilterIndex = 1
@@ -145,7 +145,7 @@ Partial Public Class MainForm
                     ' Grid column K holds stage K, so grid column 0 is never read.
                     For L = 0 To Grid1.RowCount - 1
 
-                        LoadArray(K, L) = CSng(Grid1(K, L).Value)
+                        cylinderData(K, L) = CSng(Grid1(K, L).Value)
 
                     Next
                 Next
@@ -153,7 +153,7 @@ Partial Public Class MainForm
                 For K = 1 To CInt(lblNumStages.Text)
                     For L = 0 To Grid2.RowCount - 1
 
-                        LoadArray2(K, L) = CSng(Grid2(K, L).Value)
+                        resultData(K, L) = CSng(Grid2(K, L).Value)
 
                     Next
                 Next
@@ -166,12 +166,12 @@ Partial Public Class MainForm
                     For L = 0 To Grid1.RowCount - 1
 
                         'Write grid Datagrid1
-                        myStreamWriter.Write(LoadArray(K, L))
+                        myStreamWriter.Write(cylinderData(K, L))
 
                     Next
 
                     'Write Datagrid2
-                    myStreamWriter.Write(LoadArray2(K, 0))
+                    myStreamWriter.Write(resultData(K, 0))
 
                 Next
 
@@ -183,7 +183,7 @@ Partial Public Class MainForm
                 myStreamWriter.Write(ExportUtils.DischargeDropPsi)
                 myStreamWriter.Write(ExportUtils.DischargeDropFraction)
 
-                ' The counts are fixed at 32 spring rates (indices 0 to 31) and 21 coefficients
+                ' The counts are fixed at 32 spring rates (indices 0 to 31) and 21 mole fractions
                 ' (indices 1 to 21). The reader must use the same counts and order.
                 For K = 0 To 31
                     myStreamWriter.Write(ExportUtils.SpringRates(K))

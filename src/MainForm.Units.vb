@@ -29,13 +29,11 @@ Partial Public Class MainForm
         '---------------------------------------------
 
         Dim StringResult As String
-        Dim FormFilled As Boolean
 
         Dim response As Integer
 
         Dim mMsgBox As New NORLETEC_Message_Box.NORLETECMsgBox
 
-        FormFilled = ExportUtils.MetricUnits
 
         If iFlag = 0 Then
 
@@ -409,9 +407,9 @@ Partial Public Class MainForm
     ''' </summary>
     Private Sub UpdateResults()
 
-        Dim mConvForm1 As FlowInputDialog
+        Dim gasPropertiesForm As FlowInputDialog
 
-        Dim mConvForm2 As PressureInputDialog
+        Dim compositionForm As PressureInputDialog
 
 
         Dim mOptionSelection As Integer
@@ -438,39 +436,39 @@ Partial Public Class MainForm
 
                 Case 1
 
-                    mConvForm1 = My.Forms.FlowInputDialog
+                    gasPropertiesForm = My.Forms.FlowInputDialog
 
                     ' The dialog's result is ignored, so its text boxes are read even after a
                     ' cancel. With _convertGridUnits set, no dialog is shown and the current text
                     ' is reused.
-                    If _convertGridUnits = False Then mConvForm1.ShowDialog(Me)
+                    If _convertGridUnits = False Then gasPropertiesForm.ShowDialog(Me)
 
                     ' Text that fails to parse stores 0 rather than keeping the previous value.
-                    If Single.TryParse(mConvForm1.TextBox0.Text, ExportUtils.SpecificHeatRatio) = False Then
+                    If Single.TryParse(gasPropertiesForm.TextBox0.Text, ExportUtils.SpecificHeatRatio) = False Then
 
                         ExportUtils.SpecificHeatRatio = 0
 
                     End If
 
-                    If Single.TryParse(mConvForm1.TextBox1.Text, ExportUtils.SpecificGravity) = False Then
+                    If Single.TryParse(gasPropertiesForm.TextBox1.Text, ExportUtils.SpecificGravity) = False Then
 
                         ExportUtils.SpecificGravity = 0
 
                     End If
 
-                    If Single.TryParse(mConvForm1.TextBox3.Text, ExportUtils.CriticalTemperature) = False Then '°R
+                    If Single.TryParse(gasPropertiesForm.TextBox3.Text, ExportUtils.CriticalTemperature) = False Then '°R
 
                         ExportUtils.CriticalTemperature = 0
 
                     End If
 
-                    If Single.TryParse(mConvForm1.TextBox2.Text, ExportUtils.CriticalPressure) = False Then 'Psia
+                    If Single.TryParse(gasPropertiesForm.TextBox2.Text, ExportUtils.CriticalPressure) = False Then 'Psia
 
                         ExportUtils.CriticalPressure = 0
 
                     End If
 
-                    mConvForm1 = Nothing
+                    gasPropertiesForm = Nothing
 
                     ExportUtils.ZMethod = 1
 
@@ -478,23 +476,23 @@ Partial Public Class MainForm
 
                     ' Only two values are read here. CriticalTemperature and CriticalPressure keep their earlier values,
                     ' and ZMethod 2 makes them show as N/A.
-                    mConvForm2 = My.Forms.PressureInputDialog
+                    compositionForm = My.Forms.PressureInputDialog
 
-                    If _convertGridUnits = False Then mConvForm2.ShowDialog(Me)
+                    If _convertGridUnits = False Then compositionForm.ShowDialog(Me)
 
-                    If Single.TryParse(mConvForm2.TextBox00.Text, ExportUtils.SpecificHeatRatio) = False Then
+                    If Single.TryParse(compositionForm.TextBox00.Text, ExportUtils.SpecificHeatRatio) = False Then
 
                         ExportUtils.SpecificHeatRatio = 0
 
                     End If
 
-                    If Single.TryParse(mConvForm2.TextBox01.Text, ExportUtils.SpecificGravity) = False Then
+                    If Single.TryParse(compositionForm.TextBox01.Text, ExportUtils.SpecificGravity) = False Then
 
                         ExportUtils.SpecificGravity = 0
 
                     End If
 
-                    mConvForm2 = Nothing
+                    compositionForm = Nothing
 
                     ' This runs after the two parsed values are stored, so it works on the new
                     ' entries.
