@@ -17,7 +17,7 @@ Partial Public Class MainForm
 
 
     ''' <summary>
-    ''' Switches every shown unit, grid caption and the Combo4 size list between imperial and
+    ''' Switches every shown unit, grid caption and the Combo4 stroke list between imperial and
     ''' metric, then recalculates. iFlag 0 asks the user first.
     ''' </summary>
     Private Sub SetMetricUnits(Optional ByVal iFlag As Long = 0)
